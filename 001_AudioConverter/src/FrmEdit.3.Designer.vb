@@ -1,0 +1,4 @@
+Partial Class FrmEdit
+    Inherits System.Windows.Forms.Form
+
+End Class
