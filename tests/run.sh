@@ -1,0 +1,21 @@
+#!/usr/bin/env bash
+# Builds every part of the suite that is in the build, then runs the xunit tests under Mono.
+set -uo pipefail
+root=$(cd "$(dirname "$0")/.." && pwd)
+cd "$root"
+export MONO_IOMAP=all
+dotnet build tests/AudioSuite.Tests/AudioSuite.Tests.vbproj -nologo -v q -clp:ErrorsOnly || { echo "build failed"; exit 1; }
+packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: *//')
+runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+mkdir -p tests/out
+xvfb-run -a mono "$runner" tests/AudioSuite.Tests/bin/Debug/AudioSuite.Tests.dll -noshadow -xml tests/out/results.xml "$@"
+code=$?
+python3 - <<'PY'
+import xml.etree.ElementTree as ET
+try:
+    a = ET.parse("tests/out/results.xml").getroot().find("assembly")
+    print(f"{a.get('passed')} passed, {a.get('failed')} failed")
+except Exception as e:
+    print(f"0 passed, 1 failed")
+PY
+exit $code
