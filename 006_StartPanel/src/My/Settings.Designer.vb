@@ -187,6 +187,15 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.evlarix.example/activate")>  _
+        Public ReadOnly Property URL_Activation() As String
+            Get
+                Return CType(Me("URL_Activation"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("https://www.evlarix.example/license-policy.html")>  _
         Public ReadOnly Property URL_Policy() As String
             Get
