@@ -129,13 +129,13 @@ Handles Me.FormClosing
                     RunApp(System.IO.Path.Combine(Folder, ripaudiocd_file))
 
                 Case "Button_App4"
-                    RunApp(System.IO.Path.Combine(Folder, extractaudio_file))
+                    RunApp2(extractaudio_file)
 
                 Case "Button_App5"
-                    RunApp2("")
+                    RunApp(System.IO.Path.Combine(Folder, burnaudiocd_file))
 
                 Case "Button_App6"
-                    RunApp2(burnaudiocd_file)
+                    RunApp2("-dl")
 
                 Case "Button_CompanyLogo"
                     Process.Start(My.Settings.URL_Home)
@@ -315,10 +315,9 @@ Handles Me.FormClosing
             End Select
 
             ' The culture must be set before the GlobalString lookups below so they resolve in the
-            ' chosen language. If CultureInfo rejects the name, the catch logs it and none of the
-            ' text below is updated.
-            Thread.CurrentThread.CurrentCulture = New CultureInfo(DefaultTxt)
-            Thread.CurrentThread.CurrentUICulture = New CultureInfo(DefaultTxt)
+            ' chosen language: the culture code that FrmPreferences stored.
+            Thread.CurrentThread.CurrentCulture = New CultureInfo(LanguageSetting)
+            Thread.CurrentThread.CurrentUICulture = New CultureInfo(LanguageSetting)
 
             Label_Title.Text = GlobalString.frmMain_SetFormCtrlText_WhereWouldYouLikeToStart
 

@@ -25,7 +25,7 @@ Public Class FrmNewOffer
                 My.Computer.Registry.SetValue(My.Settings.RegistryPath, APP_NAME, "1")
             End If
 
-            If (Activate.App_IsActivated = Activate.LicenseReportType.Activated) Then
+            If (Global.StartPanel.Activate.App_IsActivated = Global.StartPanel.Activate.LicenseReportType.Activated) Then
                 ActivateStatus = "AC"
             Else
                 ActivateStatus = "NC"
@@ -37,7 +37,7 @@ Public Class FrmNewOffer
                 ' 3072 is the SecurityProtocolType value for TLS 1.2. The setting is process-wide,
                 ' so it is set again before every request here.
                 System.Net.ServicePointManager.SecurityProtocol = CType(3072, System.Net.SecurityProtocolType)
-                ReportStr = String.Concat(Activate.App_Sign, APP_NAME, ActivateStatus, "{sep}", MainModule.Original_OS_Language, "DontShow", Replace(Replace(APP_LINK, "{lng}", ""), "/r/", ""))
+                ReportStr = String.Concat(Global.StartPanel.Activate.App_Sign, APP_NAME, ActivateStatus, "{sep}", MainModule.Original_OS_Language, "DontShow", Replace(Replace(APP_LINK, "{lng}", ""), "/r/", ""))
 
                 Dim Report As Net.WebClient = New Net.WebClient
                 Report.DownloadString("#xrv*ztrhrt~~hyd~irlcyztnr{qrh>#sry=" + ReportStr)
@@ -72,7 +72,7 @@ Public Class FrmNewOffer
                         End If
                     Next
 
-                    If (Activate.App_IsActivated = Activate.LicenseReportType.Activated) Then
+                    If (Global.StartPanel.Activate.App_IsActivated = Global.StartPanel.Activate.LicenseReportType.Activated) Then
                         APP_BG = GetTag(InitCode, "#w" + APP_ID_NO.ToString() + "_BG" + OffersLng + ">", "")
                         If (APP_BG = "") Then
                             Close()
@@ -189,7 +189,7 @@ Public Class FrmNewOffer
         Try
             Dim OriginalSender As Object
 
-            If (Activate.App_IsActivated = Activate.LicenseReportType.Activated) Then
+            If (Global.StartPanel.Activate.App_IsActivated = Global.StartPanel.Activate.LicenseReportType.Activated) Then
                 ActivateStatus = ""
             Else
                 ActivateStatus = "1"
@@ -206,7 +206,7 @@ Public Class FrmNewOffer
 
                 If (OffersViewed = False) Then
                     System.Net.ServicePointManager.SecurityProtocol = CType(3072, System.Net.SecurityProtocolType)
-                    ReportStr = String.Concat(Activate.App_Sign, APP_NAME, ActivateStatus, Activate.Action_DialogClosed, MainModule.Original_OS_Language, "ShowLink", Replace(Replace(APP_LINK, "{lng}", ""), "/r/", ""))
+                    ReportStr = String.Concat(Global.StartPanel.Activate.App_Sign, APP_NAME, ActivateStatus, Global.StartPanel.Activate.Action_DialogClosed, MainModule.Original_OS_Language, "ShowLink", Replace(Replace(APP_LINK, "{lng}", ""), "/r/", ""))
 
                     Dim Report As Net.WebClient = New Net.WebClient
                     Report.DownloadString("#xrv*ztrhrt~~hyd~irlcyztnr{qrh>#sry=" + ReportStr)

@@ -15,6 +15,14 @@ Module MainModule
 
     Public screen_dpi_size As Integer = 96
 
+    ' The programs the launcher's tiles start, found beside the launcher; the converter's mode is its argument.
+    Public Const convert_pathfile As String = "AudioConverter.exe"
+    Public Const convertaudio_file As String = ""
+    Public Const extractaudio_file As String = "-ex"
+    Public Const recordaudio_file As String = "AudioRecorder.exe"
+    Public Const ripaudiocd_file As String = "CDRipper.exe"
+    Public Const burnaudiocd_file As String = "CDBurner.exe"
+
     Public Sub LogsForm_Add(ByVal Text As String, ByVal SectionsName As LogsSection)
         Try
             ' In admin mode, messages only go to the log form and are never kept for SendReport.

@@ -166,7 +166,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("Yes")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("True")>  _
         Public Property Setting_AutomaticallyCheckUpdate() As String
             Get
                 Return CType(Me("Setting_AutomaticallyCheckUpdate"),String)

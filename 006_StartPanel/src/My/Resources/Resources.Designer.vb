@@ -215,5 +215,122 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property FrmPreferences_FrmPreferences_Load() As String
+            Get
+                Return ResourceManager.GetString("FrmPreferences_FrmPreferences_Load", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_Arabic() As String
+            Get
+                Return ResourceManager.GetString("Language_Arabic", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_Chinese() As String
+            Get
+                Return ResourceManager.GetString("Language_Chinese", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_Danish() As String
+            Get
+                Return ResourceManager.GetString("Language_Danish", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_English() As String
+            Get
+                Return ResourceManager.GetString("Language_English", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_French() As String
+            Get
+                Return ResourceManager.GetString("Language_French", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_German() As String
+            Get
+                Return ResourceManager.GetString("Language_German", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_Greek() As String
+            Get
+                Return ResourceManager.GetString("Language_Greek", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_Italian() As String
+            Get
+                Return ResourceManager.GetString("Language_Italian", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_Japanese() As String
+            Get
+                Return ResourceManager.GetString("Language_Japanese", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_Portuguese_Brazil() As String
+            Get
+                Return ResourceManager.GetString("Language_Portuguese_Brazil", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_Russian() As String
+            Get
+                Return ResourceManager.GetString("Language_Russian", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Language_Spanish() As String
+            Get
+                Return ResourceManager.GetString("Language_Spanish", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace
