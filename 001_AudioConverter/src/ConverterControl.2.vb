@@ -4,8 +4,6 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
 
 #Region "Declarations"
 
-    Public Property Input_Length As Double
-    Public Property ProcessFileName As String
 
 #End Region
 

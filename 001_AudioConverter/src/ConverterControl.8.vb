@@ -29,6 +29,8 @@ Partial Public Class ConverterControl
         IsAudio = 1
         IsDVD = 2
         IsBluray = 3
+        IsImage = 4
+        IsPSP = 5
     End Enum
 
     Public Enum ProcessReadLineMethod As Integer

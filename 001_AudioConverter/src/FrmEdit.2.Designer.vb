@@ -94,7 +94,7 @@ Partial Public Class FrmEdit
         Me.Button_Cancel = New System.Windows.Forms.Button()
         Me.Button_Apply = New System.Windows.Forms.Button()
         Me.Timer_TrimPlay = New System.Windows.Forms.Timer(Me.components)
-        Me.DataSet = New System.Data.DataSet()
+        Me.DataSet = New Global.AudioConverter.DataSet()
         Me.Panel_TabButtons = New System.Windows.Forms.Panel()
         Me.TableLayoutPanel_Tab = New System.Windows.Forms.TableLayoutPanel()
         Me.Button_TabTrim = New System.Windows.Forms.Button()

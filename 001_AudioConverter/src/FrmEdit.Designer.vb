@@ -73,7 +73,7 @@ Partial Class FrmEdit
     Friend WithEvents Button_Audio_Karaoke As System.Windows.Forms.Button
     Friend WithEvents Button_Audio_Mono As System.Windows.Forms.Button
     Friend WithEvents Button_Audio_Stereo As System.Windows.Forms.Button
-    Friend WithEvents DataSet As System.Data.DataSet
+    Friend WithEvents DataSet As Global.AudioConverter.DataSet
     Friend WithEvents Button_RemoveEQPreset As System.Windows.Forms.Button
     Friend WithEvents Button_AddEQPreset As System.Windows.Forms.Button
     Friend WithEvents Panel_TabTrim As System.Windows.Forms.Panel

@@ -185,8 +185,8 @@ Partial Public Class FrmMain
 
                 'Disable open file location for temporary files
                 If Path.GetDirectoryName(strOriginalMediaPath) = Path.Combine(Path.GetTempPath(), My.Settings.TempFolder) Then _
-                    ContextMenu_FileList.Items(StripMenu_FileLocation.Name).Enabled = False _
-                Else ContextMenu_FileList.Items(StripMenu_FileLocation.Name).Enabled = True
+                    ContextMenu_FileList.Items(StripMenu_OpenFileLocation.Name).Enabled = False _
+                Else ContextMenu_FileList.Items(StripMenu_OpenFileLocation.Name).Enabled = True
 
                 ' The location is relative to the clicked row control, so the menu opens where the
                 ' click happened.
@@ -260,7 +260,7 @@ Partial Public Class FrmMain
                 MediaTools.AddFile(Split(MediaTools.GetMediaInfo(FileList.GetFileData(CInt(strFileName_Full)), MediaTools.MediaInfoType.ORIGINAL_MEDIA_PATH), "|", -1, CompareMethod.Text), False)
             ElseIf sender_ButtonName = StripMenu_Properties.Name Then
                 FrmProperties.ShowDialog(Me)                                               'Load audio file properties info
-            ElseIf sender_ButtonName = StripMenu_FileLocation.Name Then
+            ElseIf sender_ButtonName = StripMenu_OpenFileLocation.Name Then
                 strOriginalMediaPath = MediaTools.GetMediaInfo(FileList.GetFileData(CInt(strFileName_Full)), MediaTools.MediaInfoType.ORIGINAL_MEDIA_PATH)
                 ' The path is quoted so explorer's /select gets it as one argument even when it
                 ' contains spaces, and the file is highlighted in its folder.

@@ -45,7 +45,7 @@ Partial Public Class FrmMain
                             ' folder is remembered for the next dialog.
                             My.Settings.History_OpenFolder = FileOpen.FileName.GetParentFolder
 
-                            MediaTools.AddFile(FileOpen.GetFiles, IsFirstFile:=False)
+                            MediaTools.AddFile(FileOpen.GetFiles, HideAddTitle:=False)
 
                         Case Else
 
@@ -91,7 +91,7 @@ Partial Public Class FrmMain
 
                             My.Settings.History_OpenAudioFolder = FileOpen.FileName.GetParentFolder
 
-                            MediaTools.AddFile(FileOpen.GetFiles, IsFirstFile:=False)
+                            MediaTools.AddFile(FileOpen.GetFiles, HideAddTitle:=False)
 
                         Case Else
 

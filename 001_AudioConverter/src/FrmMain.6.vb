@@ -185,7 +185,7 @@ Partial Public Class FrmMain
 
         Catch ex As Exception
             ' The entry carries the button name and the event, so the log shows which call failed.
-            LogsForm_Add(New String() {ex.ToString, "ErrorMsg_OutputButtons", Name, "Eventname=", EventName}, LogsSection.ErrorMsg)
+            LogsForm_Add(Join(New String() {ex.ToString, "ErrorMsg_OutputButtons", Name, "Eventname=", EventName}), LogsSection.ErrorMsg)
         End Try
     End Sub
 

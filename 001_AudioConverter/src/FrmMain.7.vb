@@ -33,8 +33,8 @@ Partial Class FrmMain
             ' The search path seeds the preset dialog with the found preset. If the search
             ' button's name matches none of the cases below, that preset stays as the dialog's
             ' starting value.
-            If sender.Tag = "search" Then
-                OutputButtons("search", OutButtonEvent.Selected)
+            If sender.Tag = "Search" Then
+                OutputButtons("Search", OutButtonEvent.Selected)
                 Dim FrmPresetSearch As New FrmSearch
                 If FrmPresetSearch.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
                     FrmPresetSearch.Dispose()
@@ -60,28 +60,28 @@ Partial Class FrmMain
                 Case Button_Output1.Name
                     FrmPresetSelect.SettingValues = OutputFormatSetting_MP3
                     OutputButtons(sender.Tag, OutButtonEvent.Selected)
-                Case Button_Output8.Name
+                Case Button_Output2.Name
                     FrmPresetSelect.SettingValues = OutputFormatSetting_WAV
                     OutputButtons(sender.Tag, OutButtonEvent.Selected)
-                Case Button_Output2.Name
+                Case Button_Output3.Name
                     FrmPresetSelect.SettingValues = OutputFormatSetting_OGG
                     OutputButtons(sender.Tag, OutButtonEvent.Selected)
-                Case Button_Output3.Name
+                Case Button_Output4.Name
                     FrmPresetSelect.SettingValues = OutputFormatSetting_WMA
                     OutputButtons(sender.Tag, OutButtonEvent.Selected)
-                Case Button_Output4.Name
+                Case Button_Output5.Name
                     FrmPresetSelect.SettingValues = OutputFormatSetting_M4A
                     OutputButtons(sender.Tag, OutButtonEvent.Selected)
                 Case Button_Output6.Name
                     FrmPresetSelect.SettingValues = OutputFormatSetting_AAC
                     OutputButtons(sender.Tag, OutButtonEvent.Selected)
-                Case Button_Output5.Name
+                Case Button_Output7.Name
                     FrmPresetSelect.SettingValues = OutputFormatSetting_PLAYER
                     OutputButtons(sender.Tag, OutButtonEvent.Selected)
-                Case Button_Output7.Name
+                Case Button_Output9.Name
                     FrmPresetSelect.SettingValues = OutputFormatSetting_FLAC
                     OutputButtons(sender.Tag, OutButtonEvent.Selected)
-                Case Button_OutputMore.Name
+                Case Button_Output8.Name
                     FrmPresetSelect.SettingValues = OutputFormatSetting_MORE
                     OutputButtons(sender.Tag, OutButtonEvent.Selected)
             End Select

@@ -134,8 +134,8 @@ Public Class FrmProperties
             ' the form, giving 291 px at 150%. Resize later sets both to half the list width less
             ' 11.
             If ListView_Info.Columns.Count = 0 Then
-                ListView_Info.Columns.Add(My.Resources.GlobalString.FrmProperties_AddLine_Property, 194 * AdjustDpiScale.GetDpiScale(Me).Value, HorizontalAlignment.Left)
-                ListView_Info.Columns.Add(My.Resources.GlobalString.FrmProperties_AddLine_Value, 194 * AdjustDpiScale.GetDpiScale(Me).Value, HorizontalAlignment.Left)
+                ListView_Info.Columns.Add(My.Resources.GlobalString.FrmProperties_AddLine_Property, CInt(194 * AdjustDpiScale.GetDpiScale(Me).Value), HorizontalAlignment.Left)
+                ListView_Info.Columns.Add(My.Resources.GlobalString.FrmProperties_AddLine_Value, CInt(194 * AdjustDpiScale.GetDpiScale(Me).Value), HorizontalAlignment.Left)
             End If
 
             ' A value of "", "N/A", "N/D" or "0" is shown as not available and its unit is

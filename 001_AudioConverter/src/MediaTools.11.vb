@@ -7,6 +7,7 @@ Partial Module MediaTools
         ClassicNo
         ModernNo
         FullDescription
+        Modern
     End Enum
 
     Enum ImageSizeStyle

@@ -180,7 +180,7 @@ Public Module AdjustDpiScale
     ''' <param name="scale"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Function ScaleSize(size As Size, scale As Single) As Size
+    Public Function ScaleSize(size As Size, scale As Single) As Size
         ' Each side is rounded on its own, e.g. 16x16 at 1.25 gives 20x20.
         Return New Size(CInt(Math.Round(size.Width * scale)), CInt(Math.Round(size.Height * scale)))
     End Function

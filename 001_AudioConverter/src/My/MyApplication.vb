@@ -33,7 +33,10 @@ Namespace My
         End Sub
 
         Private Sub MyApplication_UnhandledException(sender As Object, e As ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
-
+            ' A failed start is shown and logged, then the program ends.
+            Console.Error.WriteLine(e.Exception.ToString)
+            LogsForm_Add(e.Exception.ToString, LogsSection.ErrorMsg)
+            MessageBox.Show(e.Exception.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Sub
 
         Private Sub MyApplication_StartupNextInstance(sender As Object, e As StartupNextInstanceEventArgs) Handles Me.StartupNextInstance
