@@ -89,7 +89,7 @@ Public Class FrmActivate
 
     End Sub
 
-    Private Sub TextBox_Code_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox_Code_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox_Code.KeyDown
 
         If (e.KeyCode = Keys.Enter) Then
             ActivateApp()
@@ -97,7 +97,7 @@ Public Class FrmActivate
 
     End Sub
 
-    Private Sub TextBox_Code_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox_Code_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Code.KeyPress
 
         If e.KeyChar() = Microsoft.VisualBasic.ChrW(Keys.Space) Then
             e.Handled = True

@@ -40,8 +40,8 @@ Public Class TrainingMotionImage
         Try
             Canvas = CanvasName
             Movement_Size = MovementSize
-            Start_X = CanvasName.Image.Width
-            Start_Y = CanvasName.Image.Height
+            Start_X = CanvasName.Location.X
+            Start_Y = CanvasName.Location.Y
 
             CurrentPos = CanvasName.Location
 
