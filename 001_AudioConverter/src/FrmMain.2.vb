@@ -7,7 +7,7 @@ Partial Public Class FrmMain
 
 #Region "Form Events"
 
-    Private Sub FrmMain_DragDrop(sender As Object, e As DragEventArgs)
+    Private Sub FrmMain_DragDrop(sender As Object, e As DragEventArgs) Handles Me.DragDrop, Panel_FileListMain.DragDrop, Panel_DragFile.DragDrop, Label_DragInstruction.DragDrop
 
         If AppTypeMode = AppType.AppDownloader Then Exit Sub
 
@@ -60,7 +60,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub FrmMain_DragEnter(sender As Object, e As DragEventArgs)
+    Private Sub FrmMain_DragEnter(sender As Object, e As DragEventArgs) Handles Me.DragEnter, Panel_FileListMain.DragEnter, Panel_DragFile.DragEnter, Label_DragInstruction.DragEnter
 
         If AppTypeMode = AppType.AppDownloader Then Exit Sub
 
@@ -84,7 +84,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub FrmMain_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub FrmMain_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.F12 And AdminMode = True Then
 
@@ -98,18 +98,18 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub FrmMain_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub FrmMain_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
 
 
     End Sub
 
-    Private Sub FrmMain_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub FrmMain_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
 
         FileList.ShowMouseHover(-1)
 
     End Sub
 
-    Private Sub FrmMain_Load(sender As Object, e As EventArgs)
+    Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
 
@@ -148,9 +148,8 @@ Partial Public Class FrmMain
             ' A saved value matching no case keeps English.
             Dim language As String = "en"
 
-            ' If the registry key itself is absent, GetValue returns Nothing and ToString throws.
-            ' The catch then skips every remaining setup step.
-            Dim savedLanguage As String = My.Computer.Registry.GetValue(My.Settings.RegistryPath, "", "").ToString().Trim()
+            ' A fresh user has no registry key yet: GetValue then gives Nothing, read as "".
+            Dim savedLanguage As String = CStr(My.Computer.Registry.GetValue(My.Settings.RegistryPath, "", "")).Trim()
 
             Select Case savedLanguage
 
@@ -219,7 +218,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub FrmMain_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub FrmMain_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
 
         Me.Refresh()
 

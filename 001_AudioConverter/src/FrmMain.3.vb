@@ -203,22 +203,22 @@ Partial Public Class FrmMain
         Form_ElementsStatus()               'Update label data messages
     End Sub
 
-    Private Sub Panel_FileListMain_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Panel_FileListMain_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel_FileListMain.Click
         FileList.SelectAll(-1)         'Disable file selection
     End Sub
 
-    Private Sub Panel_FileListMain_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Panel_FileListMain_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel_FileListMain.MouseLeave
         FileList.ShowMouseHover(-1)           'Disable mouse hover
     End Sub
 
-    Private Sub Panel_FileListMain_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Panel_FileListMain_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel_FileListMain.MouseEnter
         Panel_FileListMain.Focus()
         FileList.ShowMouseHover(-1)
     End Sub
 
 #Region "Timers events"
 
-    Private Sub Timer_RowPulse_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_RowPulse_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_RowPulse.Tick
         Try            '### Control for the color width size ###
             ' The colour is read from the first pixel row of RowPulseColorImage at column
             ' PulseColorIndex.
@@ -241,7 +241,7 @@ Partial Public Class FrmMain
 
 #End Region
 
-    Private Sub StripMenu_Properties_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StripMenu_Properties_Click(ByVal sender As Object, ByVal e As EventArgs) Handles StripMenu_Play.Click, StripMenu_OpenFileLocation.Click, StripMenu_Edit.Click, StripMenu_Remove.Click, StripMenu_Rename.Click, StripMenu_Properties.Click
         Dim strFileName_Full As String
         Dim sender_ButtonName As Object
         Dim strOriginalMediaPath As String

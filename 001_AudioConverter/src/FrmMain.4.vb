@@ -5,7 +5,7 @@ Imports System.Text.RegularExpressions
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub StripMenu_CapitalizeEachWord_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StripMenu_CapitalizeEachWord_Click(ByVal sender As Object, ByVal e As EventArgs) Handles StripMenu_CapitalizeEachWord.Click, StripMenu_SentenceCase.Click, StripMenu_Lowercase.Click, StripMenu_UPPERCASE.Click, StripMenu_Numbers123.Click, StripMenu_AddBeforeName.Click, StripMenu_AddAfterName.Click, StripMenu_Replace.Click, StripMenu_ResetAll.Click
 
         Try
 
@@ -13,23 +13,23 @@ Partial Public Class FrmMain
             ' of these strings exactly. An unmatched name does nothing.
             Select Case sender.Name
 
-                Case "Rename_CapitalizeEachWord"
+                Case "StripMenu_CapitalizeEachWord"
 
                     FileList.RenameAll(FileListControl.Rename_All.CapitalizeEachWord, "", "")
 
-                Case "Rename_SentenceCase"
+                Case "StripMenu_SentenceCase"
 
                     FileList.RenameAll(FileListControl.Rename_All.SentenceCase, "", "")
 
-                Case "Rename_LowerCase"
+                Case "StripMenu_Lowercase"
 
                     FileList.RenameAll(FileListControl.Rename_All.LowerCase, "", "")
 
-                Case "Rename_UpperCase"
+                Case "StripMenu_UPPERCASE"
 
                     FileList.RenameAll(FileListControl.Rename_All.UpperCase, "", "")
 
-                Case "Rename_RenameToNumber"
+                Case "StripMenu_Numbers123"
 
                     Dim Rename As New FrmRename With {.Rename_FormInputStyle = FrmRename.RenameFormInputStyle.RenameToNumber}
                     If Rename.ShowDialog(Me) = DialogResult.OK Then
@@ -39,7 +39,7 @@ Partial Public Class FrmMain
                         FileList.RenameAll(FileListControl.Rename_All.Numbers, CleanedTxtNumber, "")
                     End If
 
-                Case "Rename_AddBeforeName"
+                Case "StripMenu_AddBeforeName"
 
                     Dim Rename As New FrmRename With {.Rename_FormInputStyle = FrmRename.RenameFormInputStyle.AddBeforeName}
                     If Rename.ShowDialog(Me) = DialogResult.OK Then
@@ -47,7 +47,7 @@ Partial Public Class FrmMain
                         FileList.RenameAll(FileListControl.Rename_All.AddBeforeName, CleanedTxtAdd, "")
                     End If
 
-                Case "Rename_AddAfterName"
+                Case "StripMenu_AddAfterName"
 
                     Dim Rename As New FrmRename With {.Rename_FormInputStyle = FrmRename.RenameFormInputStyle.AddAfterName}
                     If Rename.ShowDialog(Me) = DialogResult.OK Then
@@ -55,7 +55,7 @@ Partial Public Class FrmMain
                         FileList.RenameAll(FileListControl.Rename_All.AddAfterName, CleanedTxtAdd, "")
                     End If
 
-                Case "Rename_ReplaceText"
+                Case "StripMenu_Replace"
 
                     Dim Rename As New FrmReplace
                     If Rename.ShowDialog(Me) = DialogResult.OK Then
@@ -64,7 +64,7 @@ Partial Public Class FrmMain
                         FileList.RenameAll(FileListControl.Rename_All.Replace, CleanedTxtFind, CleanedTxtReplace)
                     End If
 
-                Case "Rename_TitleToFile"
+                Case "StripMenu_ResetAll"
 
                     ' With an empty list this is -1, so the loop does not run.
                     Dim FileListTotal As Integer = FileList.Count - 1
@@ -103,7 +103,7 @@ Partial Public Class FrmMain
 
     End Function
 
-    Private Sub Button_FileListRemoveAll_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button_FileListRemoveAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_FileListRemoveAll.Click
 
         If FileList.Count > 0 Then
             FileList.RemoveAll()
@@ -111,7 +111,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub Button_FileListSetting_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub Button_FileListSetting_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Button_FileListSetting.MouseDown
         ' The point is in the button's own coordinates, so (0, Height) opens the menu at the
         ' button's bottom-left corner.
         StripMenu_RenameAll.Show(Button_FileListSetting, New Point(0, Button_FileListSetting.Height))
@@ -224,13 +224,13 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub Button_AddFiles_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button_AddFiles_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles Button_AddFiles.MouseEnter, Button_AddDVD.MouseEnter, Button_AddMusic.MouseEnter, Button_AddURL.MouseEnter
         ' Recolours the icon to white with a tolerance of 50. MouseLeave reverses this, so the two
         ' handlers must stay paired.
         sender.Image = MediaTools.ReplaceImageColor(CType(sender.Image, Image), SkinColors.Color_ButtonIcon, Color.White, 50)
     End Sub
 
-    Private Sub Button_AddFiles_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button_AddFiles_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles Button_AddFiles.MouseLeave, Button_AddDVD.MouseLeave, Button_AddMusic.MouseLeave, Button_AddURL.MouseLeave
         sender.Image = MediaTools.ReplaceImageColor(CType(sender.Image, Image), Color.White, SkinColors.Color_ButtonIcon, 50)
     End Sub
 

@@ -5,13 +5,13 @@ Partial Public Class FrmMain
 
 #Region "Buttons"
 
-    Private Sub Buttons_ClickAction(sender As Object, e As EventArgs)
+    Private Sub Buttons_ClickAction(sender As Object, e As EventArgs) Handles Button_AddFiles.Click, Button_AddMusic.Click, Button_AddDVD.Click, Button_AddURL.Click, Button_Pause.Click, Button_Convert.Click, Button_Preferences.Click
 
         ' One handler serves several buttons and branches on the control's Name, so renaming a
         ' button in the designer silently sends it to Case Else.
         Select Case sender.Name
             ' Button2 takes the same path as Button_Audio.
-            Case "Button_Audio", "Button2"
+            Case "Button_AddFiles"
 
                 Try
 
@@ -61,7 +61,7 @@ Partial Public Class FrmMain
                     MainModule.LogsForm_Add(ex.ToString & "Sub: [Buttons_ClickAction] Error sender name is " & sender.Name, LogsSection.ErrorMsg)
 
                 End Try
-            Case "Button_CD"
+            Case "Button_AddMusic"
 
                 Try
 
@@ -108,7 +108,7 @@ Partial Public Class FrmMain
             ' This button needs no action here.
             Case "Button_EventsSummary"
 
-            Case "Button_DVD"
+            Case "Button_AddDVD"
 
                 TrainingMotion.Hide()
 
@@ -134,7 +134,7 @@ Partial Public Class FrmMain
                     Button_Pause.BackgroundImage = My.Resources.out_pause
                 End If
 
-            Case "Button_Cancel"
+            Case "Button_Convert"
 
                 ' Clicks while nothing is converting do nothing.
                 If Converter.IsBusy() Then
@@ -149,7 +149,7 @@ Partial Public Class FrmMain
 
                 End If
 
-            Case "Button_Download"
+            Case "Button_AddURL"
 
                 TrainingMotion.Hide()
 
@@ -181,7 +181,7 @@ Partial Public Class FrmMain
     ''' Clearing all four items and then checking the sender leaves exactly one final action
     ''' checked.
     ''' </summary>
-    Private Sub DoNothingToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DoNothingToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StripMenu_FinalAction_DoNothing.Click, StripMenu_FinalAction_CloseApp.Click, StripMenu_FinalAction_PlaySound.Click, StripMenu_FinalAction_Shutdown.Click
 
         StripMenu_FinalAction_DoNothing.Checked = False
         StripMenu_FinalAction_CloseApp.Checked = False
@@ -192,7 +192,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub Button_ConvertMore_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Button_ConvertMore_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_ConvertMore.MouseDown
 
         ' The point is in button coordinates, so the menu opens just below the button's left edge.
         ContextMenu_FinalActions.Show(Me.Button_ConvertMore, New Point(0, Me.Button_ConvertMore.Height))

@@ -1,15 +1,15 @@
 Partial Class FrmMain
     Inherits Form
 
-    Private Sub Button_Output1_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub Button_Output1_MouseEnter(sender As Object, e As EventArgs) Handles Button_Output1.MouseEnter, Button_Output2.MouseEnter, Button_Output3.MouseEnter, Button_Output4.MouseEnter, Button_Output5.MouseEnter, Button_Output6.MouseEnter, Button_Output7.MouseEnter, Button_Output8.MouseEnter, Button_Output9.MouseEnter, Button_Search.MouseEnter
         OutputButtons(sender.Tag, OutButtonEvent.MouseEnter)
     End Sub
 
-    Private Sub Button_Output1_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub Button_Output1_MouseLeave(sender As Object, e As EventArgs) Handles Button_Output1.MouseLeave, Button_Output2.MouseLeave, Button_Output3.MouseLeave, Button_Output4.MouseLeave, Button_Output5.MouseLeave, Button_Output6.MouseLeave, Button_Output7.MouseLeave, Button_Output8.MouseLeave, Button_Output9.MouseLeave, Button_Search.MouseLeave
         OutputButtons(sender.Tag, OutButtonEvent.MouseLeave)
     End Sub
 
-    Private Sub Button_Output1_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Output1_Click(sender As Object, e As EventArgs) Handles Button_Output1.Click, Button_Output2.Click, Button_Output3.Click, Button_Output4.Click, Button_Output5.Click, Button_Output6.Click, Button_Output7.Click, Button_Output8.Click, Button_Output9.Click, Button_Search.Click
 
         Try
             TrainingMotion.Hide()

@@ -222,7 +222,7 @@ Partial Public Class FrmMain
     ''' Each tick adds 1%. Ticks slow from 350 ms to 1500 ms at 80%, so reaching 80% takes about 28
     ''' s and the last 20% about 30 s.
     ''' </summary>
-    Private Sub Timer_Progress_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_Progress_Tick(sender As Object, e As EventArgs) Handles Timer_Progress.Tick
         TotalProgreesbar(0, True)
         If TotalProgressPercent < 80 Then
             Timer_Progress.Interval = 350
@@ -242,7 +242,7 @@ Partial Public Class FrmMain
         Timer_Elapsed.Enabled = ShowTime
     End Sub
 
-    Private Sub Timer_Elapsed_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_Elapsed_Tick(sender As Object, e As EventArgs) Handles Timer_Elapsed.Tick
         Try
             ' Each tick counts as one second.
             ElapsedTime = ElapsedTime + 1

@@ -434,6 +434,7 @@ Partial Class FrmMain
         Me.Panel_FileListMain.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel_FileListMain.Location = New System.Drawing.Point(0, 0)
         Me.Panel_FileListMain.Name = "Panel_FileListMain"
+        Me.Panel_FileListMain.AllowDrop = True
         Me.Panel_FileListMain.Size = New System.Drawing.Size(984, 300)
         Me.Panel_FileListMain.TabIndex = 52
         '
@@ -445,6 +446,7 @@ Partial Class FrmMain
         Me.Panel_DragFile.Controls.Add(Me.Label_DragInstruction)
         Me.Panel_DragFile.Location = New System.Drawing.Point(222, 62)
         Me.Panel_DragFile.Name = "Panel_DragFile"
+        Me.Panel_DragFile.AllowDrop = True
         Me.Panel_DragFile.Size = New System.Drawing.Size(544, 222)
         Me.Panel_DragFile.TabIndex = 10
         '
@@ -459,6 +461,7 @@ Partial Class FrmMain
         Me.Label_DragInstruction.Image = Global.AudioConverter.My.Resources.Resources.dragfilehere
         Me.Label_DragInstruction.Location = New System.Drawing.Point(13, 4)
         Me.Label_DragInstruction.Name = "Label_DragInstruction"
+        Me.Label_DragInstruction.AllowDrop = True
         Me.Label_DragInstruction.Padding = New System.Windows.Forms.Padding(0, 50, 0, 0)
         Me.Label_DragInstruction.Size = New System.Drawing.Size(519, 213)
         Me.Label_DragInstruction.TabIndex = 8
@@ -574,6 +577,7 @@ Partial Class FrmMain
         Me.Button_Output6.Image = Global.AudioConverter.My.Resources.Resources.out_aac
         Me.Button_Output6.Location = New System.Drawing.Point(483, 3)
         Me.Button_Output6.Name = "Button_Output6"
+        Me.Button_Output6.Tag = "Output6"
         Me.Button_Output6.Size = New System.Drawing.Size(90, 102)
         Me.Button_Output6.TabIndex = 13
         Me.Button_Output6.Text = "AAC"
@@ -592,6 +596,7 @@ Partial Class FrmMain
         Me.Button_Output5.Image = Global.AudioConverter.My.Resources.Resources.out_m4a
         Me.Button_Output5.Location = New System.Drawing.Point(387, 3)
         Me.Button_Output5.Name = "Button_Output5"
+        Me.Button_Output5.Tag = "Output5"
         Me.Button_Output5.Size = New System.Drawing.Size(90, 102)
         Me.Button_Output5.TabIndex = 10
         Me.Button_Output5.Text = "M4A"
@@ -610,6 +615,7 @@ Partial Class FrmMain
         Me.Button_Search.Image = Global.AudioConverter.My.Resources.Resources.out_search
         Me.Button_Search.Location = New System.Drawing.Point(867, 3)
         Me.Button_Search.Name = "Button_Search"
+        Me.Button_Search.Tag = "Search"
         Me.Button_Search.Size = New System.Drawing.Size(98, 102)
         Me.Button_Search.TabIndex = 12
         Me.Button_Search.Text = "Search"
@@ -628,6 +634,7 @@ Partial Class FrmMain
         Me.Button_Output4.Image = Global.AudioConverter.My.Resources.Resources.out_wma
         Me.Button_Output4.Location = New System.Drawing.Point(291, 3)
         Me.Button_Output4.Name = "Button_Output4"
+        Me.Button_Output4.Tag = "Output4"
         Me.Button_Output4.Size = New System.Drawing.Size(90, 102)
         Me.Button_Output4.TabIndex = 7
         Me.Button_Output4.Text = "WMA"
@@ -648,6 +655,7 @@ Partial Class FrmMain
         Me.Button_Output1.Image = Global.AudioConverter.My.Resources.Resources.out_mp3
         Me.Button_Output1.Location = New System.Drawing.Point(3, 3)
         Me.Button_Output1.Name = "Button_Output1"
+        Me.Button_Output1.Tag = "Output1"
         Me.Button_Output1.Size = New System.Drawing.Size(90, 102)
         Me.Button_Output1.TabIndex = 8
         Me.Button_Output1.Text = "MP3"
@@ -666,6 +674,7 @@ Partial Class FrmMain
         Me.Button_Output9.Image = Global.AudioConverter.My.Resources.Resources.out_flac
         Me.Button_Output9.Location = New System.Drawing.Point(579, 3)
         Me.Button_Output9.Name = "Button_Output9"
+        Me.Button_Output9.Tag = "Output9"
         Me.Button_Output9.Size = New System.Drawing.Size(90, 102)
         Me.Button_Output9.TabIndex = 15
         Me.Button_Output9.Text = "FLAC"
@@ -684,6 +693,7 @@ Partial Class FrmMain
         Me.Button_Output8.Image = Global.AudioConverter.My.Resources.Resources.out_more
         Me.Button_Output8.Location = New System.Drawing.Point(771, 3)
         Me.Button_Output8.Name = "Button_Output8"
+        Me.Button_Output8.Tag = "Output8"
         Me.Button_Output8.Size = New System.Drawing.Size(90, 102)
         Me.Button_Output8.TabIndex = 11
         Me.Button_Output8.Text = "More"
@@ -702,6 +712,7 @@ Partial Class FrmMain
         Me.Button_Output7.Image = Global.AudioConverter.My.Resources.Resources.out_player
         Me.Button_Output7.Location = New System.Drawing.Point(675, 3)
         Me.Button_Output7.Name = "Button_Output7"
+        Me.Button_Output7.Tag = "Output7"
         Me.Button_Output7.Size = New System.Drawing.Size(90, 102)
         Me.Button_Output7.TabIndex = 14
         Me.Button_Output7.Text = "Player"
@@ -720,6 +731,7 @@ Partial Class FrmMain
         Me.Button_Output3.Image = Global.AudioConverter.My.Resources.Resources.out_ogg
         Me.Button_Output3.Location = New System.Drawing.Point(195, 3)
         Me.Button_Output3.Name = "Button_Output3"
+        Me.Button_Output3.Tag = "Output3"
         Me.Button_Output3.Size = New System.Drawing.Size(90, 102)
         Me.Button_Output3.TabIndex = 6
         Me.Button_Output3.Text = "OGG"
@@ -738,6 +750,7 @@ Partial Class FrmMain
         Me.Button_Output2.Image = Global.AudioConverter.My.Resources.Resources.out_wav
         Me.Button_Output2.Location = New System.Drawing.Point(99, 3)
         Me.Button_Output2.Name = "Button_Output2"
+        Me.Button_Output2.Tag = "Output2"
         Me.Button_Output2.Size = New System.Drawing.Size(90, 102)
         Me.Button_Output2.TabIndex = 9
         Me.Button_Output2.Text = "WAV"
@@ -945,6 +958,7 @@ Partial Class FrmMain
         Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MinimumSize = New System.Drawing.Size(940, 610)
+        Me.AllowDrop = True
         Me.Name = "FrmMain"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Panel_Top.ResumeLayout(False)

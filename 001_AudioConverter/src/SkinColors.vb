@@ -180,7 +180,7 @@ Module SkinColors
             allControls.Clear()
 
             'File List
-            If Form.Name = "" Then
+            If Form.Name = "FrmMain" Then
                 ' This block always styles FrmMain and the shared FileList, whichever control was
                 ' passed in.
                 With FrmMain
