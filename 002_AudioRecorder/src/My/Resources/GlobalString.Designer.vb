@@ -845,5 +845,71 @@ Namespace My.Resources
                 Return ResourceManager.GetString("WaitForm_Show_PleaseWait", resourceCulture)
             End Get
         End Property
+
+        Friend Shared ReadOnly Property AudioFiles() As String
+            Get
+                Return ResourceManager.GetString("AudioFiles", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property [Error]() As String
+            Get
+                Return ResourceManager.GetString("Error", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Forms_Logs_ExportFile_SaveFileLOG_1() As String
+            Get
+                Return ResourceManager.GetString("Forms_Logs_ExportFile_SaveFileLOG_1", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Forms_Logs_ExportFile_SaveFileLOG_2() As String
+            Get
+                Return ResourceManager.GetString("Forms_Logs_ExportFile_SaveFileLOG_2", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Forms_Logs_ExportFile_SaveFileLOG_3() As String
+            Get
+                Return ResourceManager.GetString("Forms_Logs_ExportFile_SaveFileLOG_3", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Forms_Logs_ExportFile_SaveFileLOG_4() As String
+            Get
+                Return ResourceManager.GetString("Forms_Logs_ExportFile_SaveFileLOG_4", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmMain_SaveFile_FileFormatErrorLog() As String
+            Get
+                Return ResourceManager.GetString("FrmMain_SaveFile_FileFormatErrorLog", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmMain_WaveEditor_SoundExportDone_FailedToSaveSpecifiedFile() As String
+            Get
+                Return ResourceManager.GetString("FrmMain_WaveEditor_SoundExportDone_FailedToSaveSpecifiedFile", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmMain_WaveEditor_SoundExportDone_OrDisplayName() As String
+            Get
+                Return ResourceManager.GetString("FrmMain_WaveEditor_SoundExportDone_OrDisplayName", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property FrmMain_WaveEditor_SoundExportDone_PleaseTryAgainUsingDifferentDirectory() As String
+            Get
+                Return ResourceManager.GetString("FrmMain_WaveEditor_SoundExportDone_PleaseTryAgainUsingDifferentDirectory", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property SoundExportDone() As String
+            Get
+                Return ResourceManager.GetString("SoundExportDone", resourceCulture)
+            End Get
+        End Property
     End Class
 End Namespace
