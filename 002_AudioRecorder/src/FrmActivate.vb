@@ -72,13 +72,13 @@ Public Class FrmActivate
     End Sub
 
 #Region "KEY"
-    Private Sub TextBox_Code_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub TextBox_Code_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBox_Code.KeyDown
         If e.KeyCode = Keys.Enter Then
             ActivateApp()
         End If
     End Sub
 
-    Private Sub TextBox_Code_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub TextBox_Code_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBox_Code.KeyPress
         If (e.KeyChar = ChrW(Keys.Space)) Then
             e.Handled = True
         End If

@@ -71,11 +71,11 @@ Partial Public Class FrmAudioRecorder
 
             '—————————————————————————————————————
 
-            WaveEditor_Current = Panel_Wave.Controls.Item(0).Controls.Item(0)
-
             ' If WaveEditor_CreateNew reports failure, the editor hosted in the last child of
             ' Panel_Wave is disposed.
             If WaveEditor_CreateNew(Panel_Wave) = False Then CType(Panel_Wave.Controls.Item(Panel_Wave.Controls.Count - 1).Controls.Item(0), AudioSoundEditor.AudioSoundEditor).Dispose()
+
+            WaveEditor_Current = Panel_Wave.Controls.Item(0).Controls.Item(0)
 
             '—————————————————————————————————————
 
@@ -137,14 +137,14 @@ Partial Public Class FrmAudioRecorder
                     ' cannot end the wait below at once.
                     ExportedFileDone = False
 
-                    SaveFile(SaveType.SaveAs, True)
-
                     ' Only a True value of ExportedFileDone ends this loop, and nothing in
-                    ' this method sets it. DoEvents keeps messages flowing, so the save dialog
-                    ' and the export can run while closing waits.
-                    Do
-                        My.Application.DoEvents()
-                    Loop Until ExportedFileDone
+                    ' this method sets it. DoEvents keeps messages flowing, so the export can
+                    ' run while closing waits; a cancelled or failed save has nothing to wait for.
+                    If SaveFile(SaveType.SaveAs, True) = DialogResult.OK Then
+                        Do
+                            My.Application.DoEvents()
+                        Loop Until ExportedFileDone
+                    End If
 
                 End If
 
@@ -182,7 +182,7 @@ Partial Public Class FrmAudioRecorder
 
             '—————————————————————————————————————
 
-            If My.Settings.SendReport = "Yes" Then SendReport()
+            If My.Settings.SendReport = "True" Then SendReport()
 
             '—————————————————————————————————————
 
@@ -194,7 +194,7 @@ Partial Public Class FrmAudioRecorder
     '—————————————————————————————————————
     ' Blinker
     '—————————————————————————————————————
-    Private Sub Timer_Blink_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_Blink_Tick(sender As Object, e As EventArgs) Handles Timer_Blink.Tick
 
         ' Each tick flips the colour once, so one full blink of the record button takes two
         ' ticks.

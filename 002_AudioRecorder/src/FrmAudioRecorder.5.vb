@@ -25,13 +25,13 @@ Partial Public Class FrmAudioRecorder
 #Region "Button Rec Click"
 
 
-    Private Sub Button_Rec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Rec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Rec.Click, Button_Setting.Click, Button_Stop.Click
 
         Try
 
             Select Case sender.Name
 
-                Case "start_recording"
+                Case "Button_Rec"
 
                     ' A "ready" tag means nothing is being recorded. Any other tag makes this
                     ' button toggle between pause and resume.
@@ -53,14 +53,15 @@ Partial Public Class FrmAudioRecorder
                                 ' Reset before saving so a True left over from an earlier save
                                 ' cannot end the wait below at once.
                                 ExportedFileDone = False
-                                SaveFile(SaveType.SaveAs, True)
                                 ' The loop pumps window messages so the form keeps responding
                                 ' during the save, and it ends only when ExportedFileDone becomes
-                                ' True. Whatever finishes the save must set that flag, or this
-                                ' never exits.
-                                Do
-                                    My.Application.DoEvents()
-                                Loop Until ExportedFileDone
+                                ' True, which the export's done event sets; a cancelled or failed
+                                ' save has nothing to wait for.
+                                If SaveFile(SaveType.SaveAs, True) = DialogResult.OK Then
+                                    Do
+                                        My.Application.DoEvents()
+                                    Loop Until ExportedFileDone
+                                End If
                             End If
 
                         End If
@@ -73,7 +74,7 @@ Partial Public Class FrmAudioRecorder
                             ' continues whatever the user answers.
                             If Global.AudioRecorder.Activate.App_IsActivated <> Global.AudioRecorder.Activate.LicenseReportType.Activated Then
                                 Dim FrmTrial As New FrmTrialReminder
-                                If FrmTrial.ShowDialog(Me) = DialogResult.OK Then
+                                If FrmTrial.ShowDialog(Me) = DialogResult.Retry Then
                                     FrmActivate.ShowDialog(Me)
                                 End If
                                 FrmTrial.Dispose()
@@ -160,11 +161,11 @@ Partial Public Class FrmAudioRecorder
 
                     End If
 
-                Case "start_recording_options"
+                Case "Button_Setting"
 
                     FrmPreferences.Show()
 
-                Case "stop_recording"
+                Case "Button_Stop"
 
                     AudioRecorder.Stop()
 
@@ -182,7 +183,7 @@ Partial Public Class FrmAudioRecorder
 
     End Sub
 
-    Private Sub Button_Rec_Options_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Button_Rec_Options_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_Rec_Options.MouseDown
         Try
 
             If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -198,11 +199,11 @@ Partial Public Class FrmAudioRecorder
     End Sub
 
 
-    Private Sub Record_MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Record_MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Record_MenuItem1.Click, Record_MenuItem2.Click
 
         Select Case sender.Name
 
-            Case "normal_speed_recording"
+            Case "Record_MenuItem1"
 
                 Record_MenuItem1.Checked = True
                 Record_MenuItem2.Checked = False
@@ -292,7 +293,7 @@ Partial Public Class FrmAudioRecorder
 
 #Region "ComboBox_InputDevices"
 
-    Private Sub ComboBox_InputDevices_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_InputDevices_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_InputDevices.SelectedIndexChanged
         Try
             Dim Input_Device_Index As Short = ComboBox_InputDevices.SelectedIndex
 
@@ -318,7 +319,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub ComboBox_InputChannels_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_InputChannels_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_InputChannels.SelectedIndexChanged
         Try
 
             Dim volume As Integer
@@ -349,7 +350,7 @@ Partial Public Class FrmAudioRecorder
 
 #Region "Timer_GetStatus"
     'refreshes the input volume and the status of the form elements
-    Private Sub Timer_GetStatus_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_GetStatus_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_GetStatus.Tick
         Try
 
 
@@ -373,7 +374,7 @@ Partial Public Class FrmAudioRecorder
 
 #Region "Timer_CheckInputDevices"
 
-    Private Sub Timer_CheckInputDevices_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_CheckInputDevices_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_CheckInputDevices.Tick
         Try
 
             Dim DevicesList As System.Management.ManagementObjectCollection
@@ -408,7 +409,7 @@ Partial Public Class FrmAudioRecorder
 #End Region
 
 
-    Private Sub ComboBox_InputFormats_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_InputFormats_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_InputFormats.SelectedIndexChanged
         Try
             ComboBox_OutputCBR.Items.Clear()
 
@@ -437,7 +438,7 @@ Partial Public Class FrmAudioRecorder
     ''' <summary>
     ''' Sets the input volume from the volume track bar
     ''' </summary>
-    Private Sub TrackBar_Volume_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar_Volume_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar_Volume.Scroll
         Try
 
             ' This applies to the device and channel last picked in the combo boxes.

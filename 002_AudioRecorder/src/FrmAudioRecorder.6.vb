@@ -218,7 +218,7 @@ Partial Public Class FrmAudioRecorder
     ''' Polls until the recorder status is no longer -1, then stops itself and fills the formats
     ''' once.
     ''' </summary>
-    Private Sub Timer_RecorderReady_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Timer_RecorderReady_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer_RecorderReady.Tick
 
         Try
             'Wait until the recorder is ready
@@ -341,6 +341,7 @@ Partial Public Class FrmAudioRecorder
         Button_Play.Image = My.Resources.canvas_play
         Call AdjustDpiScale.AdjustButtonImageDpiScale(Button_Play)
         Me.Button_Rec.Text = "Record"
+        Me.Button_Rec.Tag = "ready"
         Me.Button_Rec.Image = My.Resources.record_rec
         Call AdjustDpiScale.AdjustButtonImageDpiScale(Button_Rec)
 
@@ -451,7 +452,7 @@ Partial Public Class FrmAudioRecorder
     ''' Disabled before setup runs so it fires once; SetupRecorder can show a modal MessageBox, and
     ''' form timers keep ticking while it is open. The True/False result is not used here.
     ''' </summary>
-    Private Sub Timer_SetupRecorder_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Timer_SetupRecorder_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer_SetupRecorder.Tick
         'Disable setup timer
         Timer_SetupRecorder.Enabled = False
         'Setup recorder

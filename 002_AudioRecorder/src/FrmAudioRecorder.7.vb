@@ -125,8 +125,10 @@ Partial Public Class FrmAudioRecorder
     Private Sub WaveEditor_SoundExportDone(sender As Object, e As AudioSoundEditor.SoundExportDoneEventArgs)
         Try
             WaitForm_Hide()
+            ' The export has ended however it ended, so a save waiting for it goes on.
+            ExportedFileDone = True
             ' On cancel the export still raises this event, so returning here skips both the error
-            ' and success messages and leaves ExportedFileDone unchanged.
+            ' and success messages.
             If WaitForm_PushedCancel = True Then Return
 
             If e.nResult <> AudioSoundEditor.enumErrorCodes.success Then
@@ -142,9 +144,6 @@ Partial Public Class FrmAudioRecorder
                                     My.Resources.GlobalString.FrmMain_WaveEditor_SoundExportDone_PleaseTryAgainUsingDifferentDirectory & SPACE & My.Resources.GlobalString.FrmMain_WaveEditor_SoundExportDone_OrDisplayName, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
 
-                ' This is set even when the file was not found, so it marks the export as finished
-                ' rather than successful.
-                ExportedFileDone = True
             End If
 
         Catch ex As Exception

@@ -185,28 +185,28 @@ Partial Public Class FrmAudioRecorder
 
     End Sub
 
-    Private Sub Button_Play_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Play_Click(sender As Object, e As EventArgs) Handles Button_Play.Click
         WaveEditorPlayer(FrmAudioRecorder.PlayType.Play, False)
     End Sub
 
-    Private Sub Button_Wave_Edit_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Wave_Edit_Click(sender As Object, e As EventArgs) Handles Button_Delete.Click, Button_SelectAll.Click, Button_RemoveSelection.Click, Button_Copy.Click, Button_Paste.Click, Button_RemoveSilence.Click, Button_Undo.Click, Button_Amplify.Click
         Try
-            Select Case sender.Tag
-                Case ""
+            Select Case sender.Name
+                Case "Button_Delete"
                     WaveEdit(FrmAudioRecorder.EditType.edit_DeleteSelection)
-                Case ""
+                Case "Button_SelectAll"
                     WaveEdit(FrmAudioRecorder.EditType.edit_SelectAll)
-                Case ""
+                Case "Button_RemoveSelection"
                     WaveEdit(FrmAudioRecorder.EditType.edit_DeSelect)
-                Case ""
+                Case "Button_Copy"
                     WaveEdit(FrmAudioRecorder.EditType.edit_Copy)
-                Case ""
+                Case "Button_Paste"
                     WaveEdit(FrmAudioRecorder.EditType.edit_PasteInsert)
-                Case ""
+                Case "Button_RemoveSilence"
                     RemoveSilence()
-                Case ""
+                Case "Button_Undo"
                     WaveEdit(FrmAudioRecorder.EditType.edit_Undo)
-                Case ""
+                Case "Button_Amplify"
                     Dim amplifyForm As New FrmAmplify()
                     ' Cancelling disposes the dialog and applies nothing.
                     If amplifyForm.ShowDialog(Me) = DialogResult.Cancel Then
@@ -232,7 +232,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub Button_Open_Recording_ControlPanel_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Open_Recording_ControlPanel_Click(sender As Object, e As EventArgs) Handles Button_Open_Recording_ControlPanel.Click
         Me.AudioRecorder.CoreAudioDevices.OpenControlPanel("")
     End Sub
 
@@ -332,6 +332,10 @@ Partial Public Class FrmAudioRecorder
 
         End Try
 
+    End Sub
+
+    Private Sub Timer_EnDis_Tick(sender As Object, e As EventArgs) Handles Timer_EnDis.Tick
+        UpdateSelectionView()
     End Sub
 
 #End Region

@@ -19,18 +19,18 @@ Partial Public Class FrmAudioRecorder
     ''' Shared click handler for both selection time labels. It does nothing until an editor is
     ''' loaded.
     ''' </summary>
-    Private Sub Label_Time_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label_Time_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label_SelectionStart.Click, Label_SelectionEnd.Click
         If IsNothing(WaveEditor_Current) Then Exit Sub
 
-        ' Times under 3600000 ms (60 × 60 × 1000, one hour) are edited as plain milliseconds;
-        ' anything longer uses an hours, minutes and seconds mask.
+        ' Times under 3600000 ms (60 × 60 × 1000, one hour) are edited as minutes, seconds and
+        ' milliseconds; anything longer adds the hours to the mask.
         Dim format As String = ""
 
         'define the time format
         If WaveEditor_Current.TotalTime < 3600000 Then
-            format = "ms"
+            format = "00:00.000"
         Else
-            format = "hh:mm:ss"
+            format = "00:00:00.000"
         End If
 
         ' The sender is late-bound, so the Case strings must match the control names exactly. Any
@@ -63,12 +63,12 @@ Partial Public Class FrmAudioRecorder
     ''' <summary>
     ''' Shared hover handler for the time labels. Only the last colour assigned is the one shown.
     ''' </summary>
-    Private Sub Label_Time_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label_Time_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_SelectionStart.MouseEnter, Label_SelectionEnd.MouseEnter
         sender.ForeColor = Color.Black
         sender.ForeColor = Color.White
     End Sub
 
-    Private Sub Label_Time_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label_Time_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_SelectionStart.MouseLeave, Label_SelectionEnd.MouseLeave
         sender.ForeColor = SkinColors.Color_ButtonText
         sender.ForeColor = SkinColors.Color_FileList_BackColor
     End Sub
@@ -80,7 +80,7 @@ Partial Public Class FrmAudioRecorder
     ''' <summary>
     ''' Both labels are shown again, not only the one that was replaced by this edit box.
     ''' </summary>
-    Private Sub Edit_Time_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Edit_Time_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Edit_SelectionStart.LostFocus, Edit_SelectionEnd.LostFocus
         sender.ReadOnly = False
 
         'Show the labels again
@@ -91,7 +91,7 @@ Partial Public Class FrmAudioRecorder
     ''' <summary>
     ''' Only Enter commits the typed time. Other keys are left to the masked box.
     ''' </summary>
-    Private Sub Edit_Time_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Edit_Time_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Edit_SelectionStart.KeyDown, Edit_SelectionEnd.KeyDown
         ' Handle Enter key
         If e.KeyCode = Keys.Enter Then
             Dim rangeStart As Integer = 0
@@ -150,7 +150,7 @@ Partial Public Class FrmAudioRecorder
     ''' <summary>
     ''' Click the SaveAs Button
     ''' </summary>
-    Private Sub Button_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save.Click
         ' This button always runs Save As on the whole recording.
         SaveFile(SaveType.SaveAs)
     End Sub

@@ -505,6 +505,7 @@ Partial Class FrmAudioRecorder
         Me.Button_Rec.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Rec.Location = New System.Drawing.Point(30, 10)
         Me.Button_Rec.Name = "Button_Rec"
+        Me.Button_Rec.Tag = "ready"
         Me.Button_Rec.Size = New System.Drawing.Size(92, 42)
         Me.Button_Rec.TabIndex = 19
         Me.Button_Rec.TextAlign = System.Drawing.ContentAlignment.BottomCenter

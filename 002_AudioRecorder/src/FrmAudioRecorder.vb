@@ -59,8 +59,6 @@ Partial Public Class FrmAudioRecorder
     ''' </summary>
     Dim REC_TotalSoundDevices As Integer = -1,
         REC_TotalInputDevices As Integer = 0,
-        REC_CurrentInputDevice As Integer = 0,
-        REC_CurrentInputChannel As Integer = 0,
         REC_hWndVuMeterLeft,
         REC_hWndVuMeterRight As IntPtr,
         REC_hWndSpectrumBands() As IntPtr = New IntPtr(48) {},

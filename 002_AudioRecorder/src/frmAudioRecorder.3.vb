@@ -115,7 +115,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub FrmAudioRecorder_Activated(sender As Object, e As EventArgs)
+    Private Sub FrmAudioRecorder_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
             ' Activated fires each time the window gains focus. This flag limits the styling and
             ' title setup to the first activation.
@@ -196,7 +196,7 @@ Partial Public Class FrmAudioRecorder
         End Try
     End Sub
 
-    Private Sub FrmAudioRecorder_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub FrmAudioRecorder_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' F12 opens the log window only in admin mode. BringToFront also raises it when it is
         ' already open behind other windows.
         Select Case e.KeyCode = Keys.F12 And AdminMode = True
