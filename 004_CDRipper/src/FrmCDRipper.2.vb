@@ -50,7 +50,7 @@ Partial Public Class FrmCDRipper
             MainModule.LogsForm_Add(ex.ToString, MainModule.LogsSection.ErrorMsg)
         End Try
     End Sub
-    Private Sub FrmCDRipper_Activated(sender As Object, e As EventArgs)
+    Private Sub FrmCDRipper_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         Try
             ' Activated fires each time the window regains focus. This flag limits the setup to
             ' the first activation, so the recorder control is added and its handlers attached
@@ -117,7 +117,7 @@ Partial Public Class FrmCDRipper
         End Try
     End Sub
 
-    Private Sub FrmCDRipper_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub FrmCDRipper_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             'Checks if ripping is started
             If CD_RippingStatus = RippingStatus.RippingStarted Then
@@ -139,14 +139,14 @@ Partial Public Class FrmCDRipper
             My.Settings.Save()
 
             'Send a utilisation report
-            If My.Settings.SendReport = "No" Then
+            If My.Settings.SendReport = "True" Then
                 MainModule.SendReport()
             End If
         Catch ex As Exception
             MainModule.LogsForm_Add(ex.ToString, MainModule.LogsSection.ErrorMsg)
         End Try
     End Sub
-    Private Sub FrmCDRipper_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub FrmCDRipper_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
 
         ' The log window opens only in admin mode. BringToFront brings an already open log window
         ' forward on a repeated F12.

@@ -6,16 +6,15 @@ Partial Public Class FrmCDRipper
 
 #Region "OK button to start and complete ripping"
     ''' <summary>
-    ''' One handler serves several buttons and dispatches on the exact string sender.ToString()
-    ''' returns, so each branch matches only that value.
+    ''' One handler serves several buttons and dispatches on which button sent the click.
     ''' </summary>
-    Private Sub Button_Setting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Setting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Eject.Click, Button_OutputBrowse.Click, Button_OpenFolder.Click, Button_OpenOutput.Click, Button_Stop.Click, Button_Convert.Click
         Dim FolderBrowserDialog1 As FolderBrowserDialog
         Dim tracks() As String
         Dim TrialResult As DialogResult
         Dim i As Integer
         Try
-            If sender.ToString() = "Eject" Then
+            If sender Is Button_Eject Then
 
                 ' Status values 1 and 2 send action 0 and any other status sends action 1, so the
                 ' button toggles.
@@ -25,7 +24,7 @@ Partial Public Class FrmCDRipper
                     AudioSoundRecorder1.CdActionEx(ComboBox_CDROM.SelectedIndex, CType(1, AudioSoundRecorder.enumCdActions))
                 End If
 
-            ElseIf sender.ToString() = My.Resources.GlobalString.frmDVDFormatSetting_Button_OpenOutput_Click_SelectOutput Then
+            ElseIf sender Is Button_OutputBrowse Then
 
                 FolderBrowserDialog1 = New FolderBrowserDialog
                 FolderBrowserDialog1.ShowNewFolderButton = True
@@ -49,17 +48,17 @@ Partial Public Class FrmCDRipper
                     LogsForm_Add(ex.Message & My.Resources.GlobalString.Button_Setting_Click & sender.ToString(), LogsSection.ErrorMsg)
                 End Try
 
-            ElseIf sender.ToString() = "Open Folder" Then
+            ElseIf sender Is Button_OpenFolder Or sender Is Button_OpenOutput Then
 
                 ' Quoting keeps a path with spaces as one argument.
                 Process.Start("explorer.exe", """" & TextBox_OutputPath.Text & """")
 
-            ElseIf sender.ToString() = My.Resources.GlobalString.frmCDRipper_Button_Setting_Click_CancelRipping Then
+            ElseIf sender Is Button_Stop Then
 
                 CD_RippingStopped = True
                 AudioSoundRecorder1.Stop()
 
-            ElseIf sender.ToString() = My.Resources.GlobalString.frmCDRipper_Button_Setting_Click_StartRipping Then
+            ElseIf sender Is Button_Convert Then
 
                 If ListView_CdTracks.Items.Count <> 0 Then
                     CD_RippingStopped = False
@@ -153,8 +152,7 @@ Partial Public Class FrmCDRipper
         Dim Call_StartRipping As String, Call_CdDriveIndex As Short
         Dim strFormat As String
         Try
-            ' The name is compared in upper case. An unlisted format leaves the previous
-            ' ForCdRipping value in place.
+            ' The name is compared in upper case.
             strFormat = ComboBox_OutputFormat.Text.ToUpper()
 
             If strFormat = "MP3" Then
@@ -167,6 +165,10 @@ Partial Public Class FrmCDRipper
                 AudioSoundRecorder1.EncodeFormats.ForCdRipping = CType(8, AudioSoundRecorder.enumEncodingFormats)
             ElseIf strFormat = "OGG" Then
                 AudioSoundRecorder1.EncodeFormats.ForCdRipping = CType(19, AudioSoundRecorder.enumEncodingFormats)
+            ElseIf strFormat = "WMA" Then
+                AudioSoundRecorder1.EncodeFormats.ForCdRipping = CType(3, AudioSoundRecorder.enumEncodingFormats)
+            ElseIf strFormat = "M4A" Then
+                AudioSoundRecorder1.EncodeFormats.ForCdRipping = CType(5, AudioSoundRecorder.enumEncodingFormats)
             End If
 
             Call_StartRipping = ""
@@ -181,7 +183,7 @@ Partial Public Class FrmCDRipper
 
             If m_bCddbInfoAvailable = True Then
                 AudioSoundRecorder1.UseCddbInfo = True
-                Call_StartRipping = Call_StartRipping & AudioSoundRecorder1.GetCddbCdArtist(Call_CdDriveIndex, nTrack)
+                Call_StartRipping = Call_StartRipping & AudioSoundRecorder1.CddbGetTrackTitle(Call_CdDriveIndex, nTrack)
             Else
                 AudioSoundRecorder1.UseCddbInfo = False
                 ' Without CDDB info the whole name is replaced, so the author prefix built above
@@ -189,13 +191,13 @@ Partial Public Class FrmCDRipper
                 Call_StartRipping = My.Resources.GlobalString.frmCDRipper_StartRipping_AudioTrack & " " & nTrack.ToString()
             End If
 
-            ' The extension is the format text in lower case, e.g. author "A", CDDB value "B" and
+            ' The extension is the format text in lower case, e.g. author "A", track title "B" and
             ' "MP3" give "A - B.mp3".
             Call_StartRipping = Call_StartRipping & "." & ComboBox_OutputFormat.Text.ToLower()
             Call_StartRipping = Path.Combine(TextBox_OutputPath.Text, Call_StartRipping)
 
-            ' Outside "Rename" mode an existing file's path is passed on unchanged.
-            If My.Settings.Setting_OutputFileNameAction = "Rename" Then
+            ' Outside "AutoRename" mode an existing file's path is passed on unchanged.
+            If My.Settings.Setting_OutputFileNameAction = "AutoRename" Then
                 Call_StartRipping = GetOutputFileName(Call_StartRipping)
             End If
 

@@ -260,7 +260,7 @@ Partial Public Class FrmCDRipper
     ''' A drive change clears the disc display and the album-info flag before the new drive's tracks
     ''' are read.
     ''' </summary>
-    Private Sub ComboBox_CDROM_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_CDROM_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_CDROM.SelectedIndexChanged
         Try
             ShowDiscInfo(DiscInfoType.Disc_Empty)
             Me.m_bCddbInfoAvailable = False
@@ -274,7 +274,7 @@ Partial Public Class FrmCDRipper
         End Try
     End Sub
 
-    Private Sub ListView_CdTracks_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView_CdTracks_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView_CdTracks.ColumnClick
 
         Try
             Dim bCheckState As Boolean

@@ -112,7 +112,7 @@ Partial Class FrmCDRipper
 		'
 		Me.TableLayoutPanel_Steps.ColumnCount = 3
 		Me.TableLayoutPanel_Steps.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.33333!))
-		Me.TableLayoutPanel_Steps.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
+		Me.TableLayoutPanel_Steps.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.33333!))
 		Me.TableLayoutPanel_Steps.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.33333!))
 		Me.TableLayoutPanel_Steps.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 33.33333!))
 		Me.TableLayoutPanel_Steps.Controls.Add(Me.Label_SelectStep3, 2, 1)
@@ -339,7 +339,8 @@ Partial Class FrmCDRipper
 		Me.ListView_CdTracks.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.ListView_CdTracks.FullRowSelect = True
 		Me.ListView_CdTracks.GridLines = True
-		Me.ListView_CdTracks.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+		Me.ListView_CdTracks.CheckBoxes = True
+		Me.ListView_CdTracks.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Clickable
 		Me.ListView_CdTracks.HideSelection = False
 		Me.ListView_CdTracks.Location = New System.Drawing.Point(11, 85)
 		Me.ListView_CdTracks.MultiSelect = False
