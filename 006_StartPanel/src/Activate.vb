@@ -53,7 +53,7 @@ Module Activate
                 Return True
             Case "DISABLED"
                 If MessageBox.Show(My.Resources.GlobalString.UserActivate_YourActivationKeyHasBeenDisabledDueToSecurityReasonsSomeoneMightHaveAttemptedToUseTheSameActivationKey & vbCrLf & My.Resources.GlobalString.UserActivate_DoYouWantToContactEvlaRixSupportTeamForFurtherAssistance, My.Resources.GlobalString.UserActivate_Attention, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
-                    Process.Start(My.Settings.URL_Support)
+                    Process.Start("xdg-open", My.Settings.URL_Support)
                 End If
             Case Else
                 MessageBox.Show(My.Resources.GlobalString.UserActivate_TheActivationKeyIsIncorrect, My.Resources.GlobalString.UserActivate_Attention, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -80,7 +80,7 @@ Module Activate
 
             If Newest IsNot Nothing AndAlso Newest > My.Application.Info.Version Then
                 If MessageBox.Show(My.Application.Info.ProductName & " " & Newest.ToString & vbCrLf & My.Resources.GlobalString.CheckUpdate_WouldYouLikeToDownloadItNow, My.Resources.GlobalString.CheckUpdate_CheckForUpdates, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
-                    Process.Start(My.Settings.URL_Home)
+                    Process.Start("xdg-open", My.Settings.URL_Home)
                 End If
             ElseIf Manual Then
                 MessageBox.Show(My.Resources.GlobalString.CheckUpdate_YourSoftwareIsUpToDate, My.Resources.GlobalString.CheckUpdate_CheckForUpdates, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -55,7 +55,7 @@ Public Class FrmActivate
                 '----------------------------------------------------------------
                 '   Activate Link
                 '----------------------------------------------------------------
-                Process.Start(My.Settings.URL_Buy_App)
+                Process.Start("xdg-open", My.Settings.URL_Buy_App)
             Case "Button_Activate"
                 '----------------------------------------------------------------
                 '   Activate Application

@@ -12,7 +12,7 @@ Public Class FrmFeedback
         If Trim(TextBox_Feedback.Text) = "" Then Exit Sub
         Try
             System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
-            Call New System.Net.WebClient().UploadString(My.Settings.URL_Support, "input=" & Uri.EscapeDataString(TextBox_Feedback.Text))
+            Call New System.Net.WebClient().DownloadString(My.Settings.URL_Support & "?input=" & Uri.EscapeDataString(TextBox_Feedback.Text))
             Me.Close()
         Catch ex As Exception
             MessageBox.Show(GlobalString.UserActivate_YourInternetConnectionIsNotValid, "", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -138,7 +138,7 @@ Handles Me.FormClosing
                     RunApp2("-dl")
 
                 Case "Button_CompanyLogo"
-                    Process.Start(My.Settings.URL_Home)
+                    Process.Start("xdg-open", My.Settings.URL_Home)
             End Select
 
         Catch ex As Exception
@@ -237,13 +237,13 @@ Handles Me.FormClosing
             ' This dispatches by control Name string, the same as Buttons_Click.
             Select Case sender.Name
                 Case "HelpMenu"
-                    Process.Start(My.Settings.URL_Help)
+                    Process.Start("xdg-open", My.Settings.URL_Help)
 
                 Case "ContactSupportMenu"
-                    Process.Start(My.Settings.URL_Support)
+                    Process.Start("xdg-open", My.Settings.URL_Support)
 
                 Case "EvlaRixMoreProductMenu"
-                    Process.Start(My.Settings.URL_MoreProduct)
+                    Process.Start("xdg-open", My.Settings.URL_MoreProduct)
 
                 Case "FeedbackMenu"
                     FrmFeedback.ShowDialog()

@@ -1,7 +1,7 @@
 Public Class frmAbout
 
     Private Sub Label_EULA_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles Label_EULA.LinkClicked
-        Process.Start(My.Settings.URL_Policy)
+        Process.Start("xdg-open", My.Settings.URL_Policy)
     End Sub
 
     Private Sub FrmAbout_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
@@ -29,7 +29,7 @@ Public Class frmAbout
         Button_Twitter.BackColor = Color.FromArgb(85, 172, 238)
         Button_FaceBook.BackColor = Color.FromArgb(59, 89, 152)
 
-        Label_Ver.Text = Replace(My.Application.Info.Version.ToString(), "0", "")
+        Label_Ver.Text = Replace(My.Application.Info.Version.ToString(), ".0", "")
 
         Label_Copyright.Text = GlobalString.FrmAbout_Load_2018EvlaRixIncAllRightsReserved
         Label_Version.Text = GlobalString.frmAbout_FrmAbout_Load_Version
@@ -46,11 +46,11 @@ Public Class frmAbout
         ' click silently do nothing.
         Select Case sender.Name
             Case "Button_Site"
-                Process.Start(My.Settings.URL_Home)
+                Process.Start("xdg-open", My.Settings.URL_Home)
             Case "Button_Twitter"
-                Process.Start(My.Settings.URL_Twitter)
+                Process.Start("xdg-open", My.Settings.URL_Twitter)
             Case "Button_FaceBook"
-                Process.Start(My.Settings.URL_Facebook)
+                Process.Start("xdg-open", My.Settings.URL_Facebook)
         End Select
     End Sub
 End Class
