@@ -16,6 +16,7 @@ Public Class DownloadControl
     Private _ProcessPriority As ProcessPriorityClass
     Private _ProcessResult As String
     Private _ProcessErrorMessage As String
+    Private _ProcessErrors As String
     Private _ProcessParameters As String
     Private _DownloadCompleted As Boolean
     Private _DisableCompleteEvent As Boolean
@@ -58,6 +59,7 @@ Public Class DownloadControl
                     If Trim(RemainingLine) <> "" Then _ProcessResult &= RemainingLine & vbCrLf
                     RemainingLine = PS.StandardOutput.ReadLine()
                 End While
+                PS.WaitForExit() 'and for the last stderr lines
             End If
 
             ' A non-zero exit code is reported to RunWorkerCompleted as a cancellation.
@@ -123,7 +125,7 @@ Public Class DownloadControl
         CheckProcessErrorResult() 'Check the ProcessErrorResult
 
         'Raise Events
-        RaiseEvent Download_Log(_ProcessResult)
+        RaiseEvent Download_Log(_ProcessResult & _ProcessErrors)
         If _DisableCompleteEvent = False Then
             RaiseEvent Download_Completed(sender, e)
         End If
@@ -133,7 +135,7 @@ Public Class DownloadControl
         Try
             Dim iError As Integer
             Dim CheckError As String
-            Dim ProcessLog As String() = Split(_ProcessResult, vbCrLf, -1, CompareMethod.Text)
+            Dim ProcessLog As String() = Split(_ProcessResult & _ProcessErrors, vbCrLf, -1, CompareMethod.Text)
             ' Walks back from the end and stops at the first non-empty line, so only the last line
             ' of output can become the error message. Index 0 is never checked. The trailing
             ' vbCrLf makes the last element empty, and it is skipped.
@@ -173,7 +175,7 @@ Public Class DownloadControl
     Sub New()
         _DisableCompleteEvent = False
         _DownloadCompleted = False
-        YoutubeDownloader = My.Application.Info.DirectoryPath & "\youtube-dl.exe"
+        YoutubeDownloader = IO.Path.Combine(My.Application.Info.DirectoryPath, HostProgram("yt-dlp"))
         _ProcessPriority = ProcessPriorityClass.Normal
         _ProcessResult = ""
         _ProcessErrorMessage = ""
@@ -188,8 +190,8 @@ Public Class DownloadControl
             AddHandler BW.DoWork, AddressOf BW_DoWork
             AddHandler BW.ProgressChanged, AddressOf BW_ProgressChanged
             AddHandler BW.RunWorkerCompleted, AddressOf BW_RunWorkerCompleted
-            ' One Process instance is reused for every download and info call. Only StartInfo
-            ' arguments change between runs.
+            ' StartProcess makes a new Process with this StartInfo for every download and info call.
+            ' Only StartInfo arguments change between runs.
             PS = New Process
             With PS.StartInfo
                 .ErrorDialog = False
@@ -274,7 +276,7 @@ Public Class DownloadControl
                 PlaylistCommand = " --playlist-start " & PlaylistIndex & " --playlist-end " & PlaylistIndex & " "
             End If
 
-            _ProcessParameters = " " & PlaylistCommand & FormatList & QuoteArgument(URL) & " -o """ & OutputDestination & """ --ffmpeg-location "".\"""
+            _ProcessParameters = " " & PlaylistCommand & FormatList & QuoteArgument(URL) & " -o """ & OutputDestination & """ --ffmpeg-location """ & IO.Path.Combine(My.Application.Info.DirectoryPath, FFmpeg_Name) & """"
             With PS.StartInfo
                 .Arguments = _ProcessParameters
             End With
@@ -284,9 +286,7 @@ Public Class DownloadControl
             With PS.StartInfo
                 .FileName = YoutubeDownloader
             End With
-            PS.Start()
-            ' PriorityClass can only be set on a started process, so it must follow Start.
-            PS.PriorityClass = _ProcessPriority
+            StartProcess()
             BW.RunWorkerAsync()
 
             Return True
@@ -296,6 +296,22 @@ Public Class DownloadControl
             Return False
         End Try
     End Function
+
+    Private Sub StartProcess()
+        Dim Info As ProcessStartInfo = PS.StartInfo
+        PS.Dispose()
+        PS = New Process With {.StartInfo = Info}
+        ' youtube-dl writes its warnings and errors to stderr; it is read as it comes, so its pipe never fills.
+        _ProcessErrors = ""
+        AddHandler PS.ErrorDataReceived, Sub(sender, e) If Trim(e.Data) <> "" Then _ProcessErrors &= e.Data & vbCrLf
+        PS.Start()
+        PS.BeginErrorReadLine()
+        Try
+            ' PriorityClass can only be set on a started process, which may have ended already.
+            PS.PriorityClass = _ProcessPriority
+        Catch ex As Exception
+        End Try
+    End Sub
 
     Private Shared Function QuoteArgument(Value As String) As String
         ' Double quotes are stripped so the value cannot close the surrounding quotes and add
@@ -384,8 +400,7 @@ Public Class DownloadControl
             With PS.StartInfo
                 .FileName = YoutubeDownloader
             End With
-            PS.Start()
-            PS.PriorityClass = _ProcessPriority
+            StartProcess()
             BW.RunWorkerAsync()
 
             ' Pumps messages until the worker finishes, so RunWorkerCompleted can run on the UI

@@ -335,7 +335,7 @@ Public Class FrmDownload
                 End If
 
                 ProgressBar_Download.Value = 100
-                Dim allExtension() As String = Split("avi|wmv|mpg|mpeg|mp4|m4v|mov|flv|3gp|3g2|webm|vob|mts", "|", -1, CompareMethod.Text)
+                Dim allExtension() As String = Split(".avi|.wmv|.mpg|.mpeg|.mp4|.m4v|.mov|.flv|.3gp|.3g2|.webm|.vob|.mts", "|", -1, CompareMethod.Text)
                 For index As Integer = 0 To UBound(allExtension)
                     Dim nextFile As String = Replace(DownloadFileName, IO.Path.GetExtension(DownloadFileName), allExtension(index))
                     If My.Computer.FileSystem.FileExists(nextFile) = True Then

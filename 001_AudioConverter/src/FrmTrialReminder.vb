@@ -7,8 +7,9 @@ Public Class FrmTrialReminder
 #Region "Form Closed"
 
     Private Sub FrmTrialReminder_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        ' Only a user close (title bar, Alt+F4) maps to Cancel.
-        If e.CloseReason = CloseReason.UserClosing Then
+        ' Only a user close (title bar, Alt+F4) maps to Cancel. Mono reports the buttons' Dispose as a
+        ' user close too, so a result a button has set stays.
+        If e.CloseReason = CloseReason.UserClosing AndAlso Me.DialogResult = DialogResult.None Then
             Me.DialogResult = DialogResult.Cancel
             Me.Dispose()
         End If
