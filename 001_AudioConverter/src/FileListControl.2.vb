@@ -27,6 +27,7 @@ Partial Public Class FileListControl
 
                         FilePanelScreenShot(I).Tag = FilePanelScreenShot(I + 1).Tag
                         FilePanelScreenShot(I).Image = FilePanelScreenShot(I + 1).Image
+                        FilePanelScreenShot(I).BackgroundImage = FilePanelScreenShot(I + 1).BackgroundImage
                         FilePanelTitle(I).Text = FilePanelTitle(I + 1).Text
                         FilePanelInfo(I).Text = FilePanelInfo(I + 1).Text
                         FilePanelData(I).Text = FilePanelData(I + 1).Text

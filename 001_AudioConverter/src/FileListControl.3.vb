@@ -15,8 +15,8 @@ Partial Public Class FileListControl
             HostPanelName.Tag = CanvasStatus.List_Busy
 
             Dim i As Integer = 0
-            Dim subtitleNames() As String = Split(SubtitleList, "", -1, CompareMethod.Text)
-            Dim audioNames() As String = Split(AudioList, "", -1, CompareMethod.Text)
+            Dim subtitleNames() As String = Split(SubtitleList, ", ", -1, CompareMethod.Text)
+            Dim audioNames() As String = Split(AudioList, ", ", -1, CompareMethod.Text)
             Dim centerPadding As Padding
             Dim titlePadding As Padding
             Dim infoPadding As Padding
@@ -225,13 +225,13 @@ Partial Public Class FileListControl
             FilePanelSubtitle(i).Left = comboMargin
             AddHandler FilePanelSubtitle(i).SelectedIndexChanged, AddressOf FilePanelSubtitle_SelectedIndexChanged
             FilePanelCenterSide(i).Controls.Add(FilePanelSubtitle(i))
-            ' "0" in SubtitleListID means no subtitle picker. The combo keeps no items and is
-            ' hidden further down.
-            If SubtitleListID <> "0" Then
+            ' "0" or an empty SubtitleListID means no subtitle picker. The combo keeps no items and
+            ' is hidden further down.
+            If SubtitleListID <> "0" And SubtitleListID <> "" Then
                 FilePanelSubtitle(i).Enabled = Not CanvasIsLock
                 FilePanelSubtitle(i).TabStop = False
                 FilePanelSubtitle(i).Items.Clear()
-                Dim subtitleIDs() As String = Split(SubtitleListID, "", -1, CompareMethod.Text)
+                Dim subtitleIDs() As String = Split(SubtitleListID, ", ", -1, CompareMethod.Text)
                 subtitleIndex = 0
                 For Each subtitleName As String In subtitleNames
                     If Trim(subtitleName) <> "" Then
@@ -289,12 +289,14 @@ Partial Public Class FileListControl
             ' no audio picker.
             If AudioListID <> "" Then
                 FilePanelAudio(i).Items.Clear()
-                Dim audioIDs() As String = Split(AudioListID, "", -1, CompareMethod.Text)
+                Dim audioIDs() As String = Split(AudioListID, ", ", -1, CompareMethod.Text)
                 For Each audioName As String In audioNames
                     If Trim(audioName) <> "" Then
                         FilePanelAudio(i).Items.Add(New MyList(audioName, audioIDs(FilePanelAudio(i).Items.Count).ToString))
                     End If
                 Next
+                ' The last entry lets the user add an audio track from a file (FrmMain).
+                FilePanelAudio(i).Items.Add(New MyList("Add audio track...", ""))
                 ' Preselects the first track, so at least one non-blank audio name is expected
                 ' whenever AudioListID is set.
                 FilePanelAudio(i).SelectedIndex = 0
@@ -396,7 +398,7 @@ Partial Public Class FileListControl
             FilePanelRow(i).Refresh()
             FilePanelRow(i).Visible = True
 
-            If SubtitleListID = "0" Then
+            If SubtitleListID = "0" Or SubtitleListID = "" Then
                 FilePanelSubtitleTitle(i).Visible = False
                 FilePanelSubtitle(i).Visible = False
             Else

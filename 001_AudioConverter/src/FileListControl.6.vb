@@ -18,18 +18,18 @@ Partial Public Class FileListControl
 
     Private Sub FilePanelInfo_MouseLeave(sender As Object, e As EventArgs)
         If Not CanvasIsLock Then
-            FilePanelInfo.Item(CInt(sender.Index)).BackColor = RowInfo
+            FilePanelInfo.Item(CInt(sender.Tag)).BackColor = RowInfo
         End If
     End Sub
 
     Private Sub FilePanelRow_Click(sender As Object, e As MouseEventArgs)
         If Not CanvasIsLock Then
             Try
-                SelectRow(CInt(sender.Index), MultiSelect)
+                SelectRow(CInt(sender.Tag), MultiSelect)
                 MultiSelect = False
                 RaiseEvent FileRow_Click(sender, e)
             Catch ex As Exception
-                LogsForm_Add(ex.Message & " Error when set FileRow_Click in: " & sender.Index & " Count: " & Count().ToString() & " item : ", LogsSection.ErrorMsg)
+                LogsForm_Add(ex.Message & " Error when set FileRow_Click in: " & sender.Tag & " Count: " & Count().ToString() & " item : ", LogsSection.ErrorMsg)
             End Try
         End If
     End Sub
@@ -42,31 +42,31 @@ Partial Public Class FileListControl
 
     Private Sub FilePanelTitle_Click(sender As Object, e As EventArgs)
         If Not CanvasIsLock Then
-            GetNewTitle(CInt(sender.Index))
+            GetNewTitle(CInt(sender.Tag))
         End If
     End Sub
 
     Private Sub FilePanelTitle_MouseEnter(sender As Object, e As EventArgs)
         If Not CanvasIsLock Then
             Try
-                ShowMouseHover(CInt(sender.Index))
-                FilePanelEditTitle(CInt(sender.Index)).Image = MediaTools.ResizeImage(My.Resources.row_edit_title, New Size(FilePanelEditTitle(CInt(sender.Index)).Width, FilePanelEditTitle(CInt(sender.Index)).Height), MediaTools.ImageSizeStyle.AutoResize)
-                FilePanelEditTitle(CInt(sender.Index)).Visible = True
-                Refresh(CInt(sender.Index))
+                ShowMouseHover(CInt(sender.Tag))
+                FilePanelEditTitle(CInt(sender.Tag)).Image = MediaTools.ResizeImage(My.Resources.row_edit_title, New Size(FilePanelEditTitle(CInt(sender.Tag)).Width, FilePanelEditTitle(CInt(sender.Tag)).Height), MediaTools.ImageSizeStyle.AutoResize)
+                FilePanelEditTitle(CInt(sender.Tag)).Visible = True
+                Refresh(CInt(sender.Tag))
             Catch ex As Exception
-                LogsForm_Add(ex.Message & vbLf & "Error at Click in List component." & vbLf & sender.Index & vbLf & "Count:" & Count().ToString & " item : ", LogsSection.ErrorMsg)
+                LogsForm_Add(ex.Message & vbLf & "Error at Click in List component." & vbLf & sender.Tag & vbLf & "Count:" & Count().ToString & " item : ", LogsSection.ErrorMsg)
             End Try
         End If
     End Sub
 
     Private Sub FilePanelTitle_MouseLeave(sender As Object, e As EventArgs)
         If Not CanvasIsLock Then
-            FilePanelEditTitle(CInt(sender.Index)).Image = Nothing
+            FilePanelEditTitle(CInt(sender.Tag)).Image = Nothing
         End If
     End Sub
 
     Private Sub FilePanelTitle_SizeChanged(sender As Object, e As EventArgs)
-        Refresh(CInt(sender.Index))
+        Refresh(CInt(sender.Tag))
     End Sub
     Public Sub Refresh(ByVal RowIndex As Integer)
         Try
@@ -81,7 +81,7 @@ Partial Public Class FileListControl
         End Try
     End Sub
     Private Function CleanInput(ByVal StrIn As String) As String
-        Return Regex.Replace(StrIn, "[a-zA-Z0-9%._+-@]", "")
+        Return Regex.Replace(StrIn, "[\/:\\\*\?\<\>]{1,}", String.Empty)
     End Function
     Public Sub GetNewTitle(ByVal rowindex As Integer)
         Try
@@ -108,9 +108,9 @@ Partial Public Class FileListControl
     Private Sub FilePanelEditButton_MouseEnter(sender As Object, e As EventArgs)
         If Not CanvasIsLock Then
             Try
-                ShowMouseHover(CInt(sender.Index))
+                ShowMouseHover(CInt(sender.Tag))
             Catch ex As Exception
-                LogsForm_Add(ex.Message & vbLf & "Error at Click in List component editing title for Index:" & sender.Index & vbLf & "Count:" & Count().ToString & " item : ", LogsSection.ErrorMsg)
+                LogsForm_Add(ex.Message & vbLf & "Error at Click in List component editing title for Index:" & sender.Tag & vbLf & "Count:" & Count().ToString & " item : ", LogsSection.ErrorMsg)
             End Try
         End If
     End Sub

@@ -120,12 +120,12 @@ Partial Public Class FileListControl
                     End If
 
                     '### Get Task Status
-                    FileStatus$ = Me.FilePanelStatus(x%).Tag
+                    FileStatus$ = Me.FilePanelStatus(x%).Text
 
                     '### Set Status Icon
                     Select Case FileStatus$
-                        ' Status tags are compared as strings. "0" and "1" show no icon, "2" shows
-                        ' done and "3" shows error. Any other tag leaves the current image in
+                        ' Status texts are compared as strings. "0" and "1" show no icon, "2" shows
+                        ' done and "3" shows error. Any other text leaves the current image in
                         ' place.
                         Case CStr(0)
                             Me.FilePanelScreenShot(x%).Image = Nothing

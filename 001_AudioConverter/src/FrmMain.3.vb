@@ -106,14 +106,14 @@ Partial Public Class FrmMain
                         My.Settings.History_OpenAudioFolder = Path.GetDirectoryName(.FileName)
 
                         'Copy previous data to new data
-                        strRowFile_NewFileData = FileList.GetFileData(CInt(sender.Name))
+                        strRowFile_NewFileData = FileList.GetFileData(CInt(sender.Tag))
                         ' SetMediaInfo returns a new data string; it must be written back with
                         ' SetFileData before the track name is added to the row.
                         strRowFile_NewFileData = MediaTools.SetMediaInfo(strRowFile_NewFileData, MediaTools.MediaInfoType.EDIT_AUDIO_ADD, .FileName)
 
-                        FileList.SetFileData(CInt(sender.Name), strRowFile_NewFileData)
+                        FileList.SetFileData(CInt(sender.Tag), strRowFile_NewFileData)
                         'Add Audio File Track
-                        FileList.AddAudioTrack(CInt(sender.Name), Path.GetFileName(.FileName))
+                        FileList.AddAudioTrack(CInt(sender.Tag), Path.GetFileName(.FileName))
                     Else
                         ' Setting SelectedIndex raises this handler again; when item 0 is not the
                         ' add entry, that second call only updates the edited tag.
@@ -126,7 +126,7 @@ Partial Public Class FrmMain
 
             ' Runs on every selection change, including the one caused by resetting the index to 0
             ' on cancel.
-            FileList.EditedTag(CInt(sender.Name), MediaTools.IsFileEdited(CInt(sender.Name)))
+            FileList.EditedTag(CInt(sender.Tag), MediaTools.IsFileEdited(CInt(sender.Tag)))
         Catch ex As Exception
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             LogsForm_Add(ex.Message & " -> FileList_Row_Audio_SelectedIndexChanged", LogsSection.ErrorMsg)
@@ -136,9 +136,9 @@ Partial Public Class FrmMain
     '##### Play the file #####
     Private Sub FileList_Image_Click(ByVal sender As Object, ByVal e As MouseEventArgs)
         Try
-            ' The row control's Name is its index; this late-bound assignment relies on Option
+            ' The row control's Tag is its index; this late-bound assignment relies on Option
             ' Strict being off.
-            FileList_SelectedItemIndex = sender.name          'Get selected row index
+            FileList_SelectedItemIndex = sender.Tag           'Get selected row index
             FrmPlayer.ShowDialog(Me)                          'Load Player
         Catch ex As Exception
             LogsForm_Add(ex.Message & " -> FileList_Image_Click: " & sender.Name, LogsSection.ErrorMsg)
@@ -147,7 +147,7 @@ Partial Public Class FrmMain
 
     Private Sub FileList_Info_Click(ByVal sender As Object, ByVal e As MouseEventArgs)
         Try
-            FileList_SelectedItemIndex = sender.name                      'Get selected row index
+            FileList_SelectedItemIndex = sender.Tag                       'Get selected row index
             FrmProperties.ShowDialog(Me)                                  'Load Properties
         Catch ex As Exception
             LogsForm_Add(ex.Message & " -> " & sender.Name, LogsSection.ErrorMsg)
@@ -155,7 +155,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub FileList_Edit_Click(ByVal sender As Object, ByVal e As MouseEventArgs)
-        FileList_SelectedItemIndex = sender.Name                   'Get selected row index
+        FileList_SelectedItemIndex = sender.Tag                    'Get selected row index
         ' Outside admin mode the edit window is modal; with Show the call returns at once and this
         ' form stays usable.
         If AdminMode = False Then
@@ -167,7 +167,7 @@ Partial Public Class FrmMain
 
     Private Sub FileList_Row_Click(ByVal sender As Object, ByVal e As MouseEventArgs)
         Try            'Set selected file as row choosed
-            FileList_SelectedItemIndex = sender.name        'Get selected row index
+            FileList_SelectedItemIndex = sender.Tag         'Get selected row index
 
             Dim strRowFile_FilePath As String = FileList.GetFileData(FileList_SelectedItemIndex)
             Dim strOriginalMediaPath As String = MediaTools.GetMediaInfo(strRowFile_FilePath, MediaTools.MediaInfoType.ORIGINAL_MEDIA_PATH)
@@ -241,7 +241,7 @@ Partial Public Class FrmMain
 
 #End Region
 
-    Private Sub StripMenu_Properties_Click(ByVal sender As Object, ByVal e As EventArgs) Handles StripMenu_Play.Click, StripMenu_OpenFileLocation.Click, StripMenu_Edit.Click, StripMenu_Remove.Click, StripMenu_Rename.Click, StripMenu_Properties.Click
+    Private Sub StripMenu_Properties_Click(ByVal sender As Object, ByVal e As EventArgs) Handles StripMenu_Play.Click, StripMenu_Duplicate.Click, StripMenu_OpenFileLocation.Click, StripMenu_Edit.Click, StripMenu_Remove.Click, StripMenu_Rename.Click, StripMenu_Properties.Click
         Dim strFileName_Full As String
         Dim sender_ButtonName As Object
         Dim strOriginalMediaPath As String
@@ -254,7 +254,7 @@ Partial Public Class FrmMain
 
             If sender_ButtonName = StripMenu_Play.Name Then                                'If click button is Play file
                 FrmPlayer.ShowDialog(Me)                                                   'Load Player
-            ElseIf sender_ButtonName = StripMenu_Replace.Name Then                         'If click button is Replace source file
+            ElseIf sender_ButtonName = StripMenu_Duplicate.Name Then                        'If click button is Replace source file
                 ' The original media path can hold several paths joined by "|"; all parts are
                 ' passed to AddFile, and -1 means no limit on the number of parts.
                 MediaTools.AddFile(Split(MediaTools.GetMediaInfo(FileList.GetFileData(CInt(strFileName_Full)), MediaTools.MediaInfoType.ORIGINAL_MEDIA_PATH), "|", -1, CompareMethod.Text), False)
@@ -262,9 +262,9 @@ Partial Public Class FrmMain
                 FrmProperties.ShowDialog(Me)                                               'Load audio file properties info
             ElseIf sender_ButtonName = StripMenu_OpenFileLocation.Name Then
                 strOriginalMediaPath = MediaTools.GetMediaInfo(FileList.GetFileData(CInt(strFileName_Full)), MediaTools.MediaInfoType.ORIGINAL_MEDIA_PATH)
-                ' The path is quoted so explorer's /select gets it as one argument even when it
-                ' contains spaces, and the file is highlighted in its folder.
-                Process.Start("explorer.exe", "/select,""" & strOriginalMediaPath & """")   'Open current file location
+                ' The folder is quoted so xdg-open gets it as one argument even when it contains
+                ' spaces.
+                Process.Start("xdg-open", """" & Path.GetDirectoryName(strOriginalMediaPath) & """")   'Open current file location
             ElseIf sender_ButtonName = StripMenu_Edit.Name Then
                 FrmEdit.ShowDialog(Me)
             ElseIf sender_ButtonName = StripMenu_Remove.Name Then                          'If click button is Remove

@@ -16,7 +16,8 @@ Public Class FrmPlayer
         Me.Controls.Add(PlayCanvas)
     End Sub
 
-    Private Sub FrmPlayer_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub FrmPlayer_Shown(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Not Visible Then Exit Sub
         Try
             Me.Text = FileList.GetTitle(CInt(FileList_SelectedItemIndex))
             Player = New PlayerControl(PlayCanvas)

@@ -48,25 +48,18 @@ Public Class FrmReplace
     End Sub
 
     Private Sub Cmd_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Cancel.Click
-        Me.DialogResult = DialogResult.OK
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub Txt_Find_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Find.KeyPress
-        ' Only a decimal digit survives CleanInput, so every other character is swallowed, control
-        ' keys such as Backspace included.
+        ' A character that a file name can't hold is stripped by CleanInput and swallowed.
         If CleanInput(e.KeyChar) = "" Then
             e.Handled = True
         End If
     End Sub
 
-    ''' <summary>
-    ''' Solo Numeros
-    ''' </summary>
-    ''' <param name="sender"></param>
-    ''' <param name="e"></param>
-    ''' <remarks></remarks>
     Private Sub Txt_Replace_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Replace.KeyPress
-        ' Same digit-only filter as the Find box.
+        ' Same filter as the Find box.
         If CleanInput(e.KeyChar) = "" Then
             e.Handled = True
         End If
@@ -90,9 +83,9 @@ Public Class FrmReplace
     End Sub
 
     ''' <summary>
-    ''' Strips every non-digit; for example "a1b2" becomes "12" and "x" becomes "".
+    ''' Strips the characters a file name can't hold; "a/b" becomes "ab" and "?" becomes "".
     ''' </summary>
     Private Function CleanInput(ByVal StrIn As String) As String
-        Return Regex.Replace(StrIn, "[^\d]", "")
+        Return Regex.Replace(StrIn, "[\/:\\\*\?\<\>]{1,}", "")
     End Function
 End Class

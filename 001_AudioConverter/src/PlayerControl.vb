@@ -2,8 +2,8 @@ Public Class PlayerControl
     Implements IDisposable
 
 #Region "Construct"
-    Private MPlayer As String = My.Application.Info.DirectoryPath & "\BIN\MPlayer.exe"
-    Private MPlayerBD As String = My.Application.Info.DirectoryPath & "\BIN\MPlayer-BD.exe"
+    Private MPlayer As String = IO.Path.Combine(My.Application.Info.DirectoryPath, Prog_Name)
+    Private MPlayerBD As String = IO.Path.Combine(My.Application.Info.DirectoryPath, BD_Name)
     ''' <summary>
     ''' Load creates this Process. Play, StopPlayer and the commands all need Load to have run
     ''' first.
@@ -332,7 +332,7 @@ Public Class PlayerControl
             PRM = ""
             Select Case VideoOutputDriver
                 Case PlayerControl.VideoDrivers.Null : PRM = "null"
-                Case PlayerControl.VideoDrivers.OpenGL : PRM = "opengl" '高質播放
+                Case PlayerControl.VideoDrivers.OpenGL : PRM = "gl,xv,x11" '高質播放
                 Case PlayerControl.VideoDrivers.DirectX : PRM = "xv" '一般直接輸出
                 Case PlayerControl.VideoDrivers.Direct3D : PRM = "direct3d" '高速播放
                 Case PlayerControl.VideoDrivers.PNG_File : PRM = "PNG"
@@ -348,7 +348,7 @@ Public Class PlayerControl
             AudioDriver = ""
             Select Case AudioOutputDriver
                 Case PlayerControl.AudioDrivers.Null : AudioDriver = "null"
-                Case PlayerControl.AudioDrivers.Win32 : AudioDriver = "win32"
+                Case PlayerControl.AudioDrivers.Win32 : AudioDriver = "pulse,alsa,null"
                 Case PlayerControl.AudioDrivers.DSound : AudioDriver = "dsound"
                 Case PlayerControl.AudioDrivers.PCM : AudioDriver = "pcm"
             End Select
