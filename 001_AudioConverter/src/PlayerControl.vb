@@ -402,7 +402,7 @@ Public Class PlayerControl
             CmdArguments = ""
             Select Case MediaInfo_Type
                 Case MediaTools.m_MediaType.MediaType_VIDEO, MediaTools.m_MediaType.MediaType_AUDIO
-                    CmdArguments = " -framedrop -identify -autosync 0 -initial-audio-sync -quiet -subfont-text-scale 1000 " & PRM & AudioDriver & AudioPreDriverParameters & CanvasWnd & PreCmd & PreAudioFilter & " """ & MediaFile & """"
+                    CmdArguments = " -framedrop -identify -autosync 0 -quiet -subfont-text-scale 100 " & PRM & AudioDriver & AudioPreDriverParameters & CanvasWnd & PreCmd & PreAudioFilter & " """ & MediaFile & """"
                 Case MediaTools.m_MediaType.MediaType_DVD
                     CmdArguments = """dvdnav://" & Replace(MediaTools.GetMediaInfo(MediaInfo_Data, MediaTools.MediaInfoType.SOURCE_MEDIA_PATH), "\", "/", 1, -1, CompareMethod.Text) & """ " & MediaFile & " " & PRM & AudioDriver & AudioPreDriverParameters & CanvasWnd & PreCmd & PreAudioFilter
                 Case MediaTools.m_MediaType.MediaType_BD
