@@ -207,7 +207,7 @@ Public Class PlayerControl
 
             ' "-wid" with the picture box handle makes MPlayer draw into the canvas instead of its
             ' own window. The handle is read here, at Load time.
-            CanvasWnd = "-wid " & PlayCanvas.Handle.ToInt32
+            CanvasWnd = " -wid " & PlayCanvas.Handle.ToInt32
             ' Load resets the drivers, thread count, extra filter and speed on every call, so
             ' values set before Load are replaced.
             VideoOutputDriver = PlayerControl.VideoDrivers.OpenGL
