@@ -126,7 +126,7 @@ Public Class FrmDownload
                 Case "Cancel"
                     Download.Cancel(False)
                     FormElementsStatus(FormStatus.Idle)
-                    Me.Dispose()
+                    Me.Close() ' FormClosing disposes it; Mono leaves the owner disabled after a bare Dispose
             End Select
         Catch ex As Exception
             If DownloadIsCancelled = False Then
@@ -349,7 +349,7 @@ Public Class FrmDownload
                     ' Finished when the next index reaches the total; with 3 items that is after
                     ' index 2.
                     FormElementsStatus(FormStatus.Idle)
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     'lets download the next playlist video
                     PlayListIndex += 1
