@@ -156,6 +156,7 @@ Handles Me.FormClosing
             ' The launcher hides while the child runs. WaitForExit blocks the UI thread until the
             ' child exits.
             Me.Hide()
+            My.Application.DoEvents()
 
             Using RunApp As New Process
                 Dim Folder As String = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location.ToString)
@@ -187,6 +188,7 @@ Handles Me.FormClosing
     Private Sub RunApp(ByVal file As String)
         Try
             Me.Hide()
+            My.Application.DoEvents()
             Using RunApp As New Process
                 With RunApp.StartInfo
                     .FileName = file

@@ -52,6 +52,13 @@ Public Class StartPanelTests
         Return Message
     End Function
 
+    ' Puts a registry value of the launcher back as it was (Nothing: there was none).
+    Private Shared Sub Restore(Name As String, Saved As Object)
+        Using Key = Registry.CurrentUser.CreateSubKey(StartPanel.My.MySettings.Default.RegistryPath.Substring("HKEY_CURRENT_USER\".Length).TrimEnd("\"c))
+            If Saved Is Nothing Then Key.DeleteValue(Name, False) Else Key.SetValue(Name, Saved)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub EachTileStartsItsProgramWithItsArgument()
         ' A copy of the launcher in a folder beside stand-in programs that write down how they were started.
@@ -77,7 +84,7 @@ Public Class StartPanelTests
 
     <Fact>
     Public Sub LauncherStartsInTheLanguagePreferencesStored()
-        Dim Saved = Registry.GetValue(StartPanel.My.MySettings.Default.RegistryPath, "Language", "")
+        Dim Saved = Registry.GetValue(StartPanel.My.MySettings.Default.RegistryPath, "Language", Nothing)
         Try
             Using Preferences As New StartPanel.FrmPreferences
                 Preferences.Show()
@@ -93,7 +100,7 @@ Public Class StartPanelTests
                 Assert.EndsWith("(30-day Trial)", Launcher.Text)
             End Using
         Finally
-            Registry.SetValue(StartPanel.My.MySettings.Default.RegistryPath, "Language", If(Saved, ""))
+            Restore("Language", Saved)
             Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
             Thread.CurrentThread.CurrentUICulture = CultureInfo.InvariantCulture
         End Try
@@ -117,7 +124,7 @@ Public Class StartPanelTests
     <Fact>
     Public Sub LicenceServerRefusesTheKeySoTheLauncherStaysInTrial()
         Dim KeyPath = StartPanel.My.MySettings.Default.RegistryPath
-        Dim Saved = Registry.GetValue(KeyPath, "LicenseKey", "")
+        Dim Saved = Registry.GetValue(KeyPath, "LicenseKey", Nothing)
         Using Listener = Serve(File.ReadAllText(Path.Combine(Path.GetDirectoryName(GetType(StartPanelTests).Assembly.Location), "../../../../stubs/licence-server/activate"))), Dialog As New StartPanel.FrmActivate
             Dialog.Show()
             Dialog.TextBox_Code.Text = "ABCD-1234"
@@ -128,7 +135,7 @@ Public Class StartPanelTests
             Registry.SetValue(KeyPath, "LicenseKey", "ABCD-1234")
             Assert.Equal(StartPanel.Activate.LicenseReportType.Trial, StartPanel.Activate.IsAppActivated())
         End Using
-        Registry.SetValue(KeyPath, "LicenseKey", If(Saved, ""))
+        Restore("LicenseKey", Saved)
     End Sub
 
     <Fact>
