@@ -7,8 +7,15 @@ Imports Microsoft.Win32
 Imports Xunit
 
 Public Class StartPanelTests
-    Private Const Server As String = "http://127.0.0.1:18006/"
+    Private Shared ReadOnly Server As String = "http://127.0.0.1:" & FreePort() & "/"
     Private Shared ReadOnly Requests As New List(Of String)
+
+    Private Shared Function FreePort() As Integer
+        Dim Probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        Probe.Start()
+        FreePort = CType(Probe.LocalEndpoint, IPEndPoint).Port
+        Probe.Stop()
+    End Function
 
     ' The addresses of the settings point at a listener on this machine that answers every request with Answer.
     Private Shared Function Serve(Answer As String) As HttpListener
@@ -62,10 +69,9 @@ Public Class StartPanelTests
     <Fact>
     Public Sub EachTileStartsItsProgramWithItsArgument()
         ' A copy of the launcher in a folder beside stand-in programs that write down how they were started.
-        Dim Folder = Path.Combine(Path.GetTempPath(), "StartPanelTiles")
+        Dim Folder = Path.Combine(Path.GetTempPath(), "StartPanelTiles" & Process.GetCurrentProcess().Id)
         Directory.CreateDirectory(Folder)
         File.Copy(GetType(StartPanel.FrmMain).Assembly.Location, Path.Combine(Folder, "StartPanel.exe"), True)
-        File.Delete(Path.Combine(Folder, "started.txt"))
         For Each Program In {"AudioConverter.exe", "AudioRecorder.exe", "CDRipper.exe", "CDBurner.exe"}
             File.WriteAllText(Path.Combine(Folder, Program), "#!/bin/sh" & vbLf & "echo ""$(basename ""$0"") [$*]"" >> """ & Folder & "/started.txt""" & vbLf)
             Process.Start("chmod", "+x """ & Path.Combine(Folder, Program) & """").WaitForExit()
@@ -79,7 +85,9 @@ Public Class StartPanelTests
             Next
         End Using
 
-        Assert.Equal({"AudioConverter.exe []", "AudioRecorder.exe []", "CDRipper.exe []", "AudioConverter.exe [-ex]", "CDBurner.exe []", "AudioConverter.exe [-dl]"}, File.ReadAllLines(Path.Combine(Folder, "started.txt")))
+        Dim Started = File.ReadAllLines(Path.Combine(Folder, "started.txt"))
+        Directory.Delete(Folder, True)
+        Assert.Equal({"AudioConverter.exe []", "AudioRecorder.exe []", "CDRipper.exe []", "AudioConverter.exe [-ex]", "CDBurner.exe []", "AudioConverter.exe [-dl]"}, Started)
     End Sub
 
     <Fact>
