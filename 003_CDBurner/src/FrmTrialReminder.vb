@@ -3,9 +3,9 @@ Public Class FrmTrialReminder
 #Region "Form Closing"
 
     Private Sub FrmTrialReminder_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' Only a close by the user maps to Cancel; a close for any other reason keeps whatever
-        ' DialogResult was already set.
-        If e.CloseReason = CloseReason.UserClosing Then
+        ' Only a close by the user with no answer given maps to Cancel; a close for any other
+        ' reason, or by a button (Mono reports it as UserClosing too), keeps the DialogResult set.
+        If e.CloseReason = CloseReason.UserClosing And Me.DialogResult = DialogResult.None Then
             Me.DialogResult = DialogResult.Cancel
             Me.Dispose()
         End If
