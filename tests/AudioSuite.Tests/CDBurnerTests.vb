@@ -145,17 +145,22 @@ Public Class CDBurnerTests
 
     <Fact>
     Public Sub ReminderActivateOpensTheActivationThatTheServerRefuses()
+        Dim Port As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Port.Start()
+        Dim Address As String = "http://127.0.0.1:" & CType(Port.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        Port.Stop()
+        ' The licence server's stand-in refuses every key.
         Dim Server As New Net.HttpListener
-        Server.Prefixes.Add("http://127.0.0.1:8931/")
+        Server.Prefixes.Add(Address)
         Server.Start()
         Dim Asked As String = Nothing
         Server.BeginGetContext(Sub(Result)
                                    Dim Context As Net.HttpListenerContext = Server.EndGetContext(Result)
                                    Asked = Context.Request.Url.Query
-                                   Context.Response.OutputStream.Write(Text.Encoding.ASCII.GetBytes("INVALID"), 0, 7)
+                                   Context.Response.OutputStream.Write(Text.Encoding.ASCII.GetBytes("REFUSED"), 0, 7)
                                    Context.Response.Close()
                                End Sub, Nothing)
-        CDBurner.My.MySettings.Default("URL_Activation") = "http://127.0.0.1:8931/activate"
+        CDBurner.My.MySettings.Default("URL_Activation") = Address & "activate"
         Form.AddFiles({MakeAudio("a.wav", 1)})
         Dim Typed As String = Nothing, Message As String = Nothing
         OnDialogs(Sub(Dialog)
