@@ -8,7 +8,7 @@ dotnet build tests/AudioSuite.Tests/AudioSuite.Tests.vbproj -nologo -v q -clp:Er
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: *//')
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 mkdir -p tests/out
-xvfb-run -a mono "$runner" tests/AudioSuite.Tests/bin/Debug/AudioSuite.Tests.dll -noshadow -xml tests/out/results.xml "$@"
+xvfb-run -a mono "$runner" tests/AudioSuite.Tests/bin/Debug/AudioSuite.Tests.dll -noshadow -parallel none -xml tests/out/results.xml "$@"
 code=$?
 python3 - <<'PY'
 import xml.etree.ElementTree as ET
