@@ -55,9 +55,9 @@ Partial Public Class ConverterControl
 
             If ClearPart = ClearTempPart.Wipe Then
 
-                ' Wipe empties the configured temp folder under the startup path but keeps the
-                ' folder itself.
-                Dim DelTmp_Path As String = IO.Path.Combine(Application.StartupPath, My.Settings.TempFolder)
+                ' Wipe empties the configured temp folder (Create_TempFolder makes it in the system
+                ' temp path) but keeps the folder itself.
+                Dim DelTmp_Path As String = IO.Path.Combine(IO.Path.GetTempPath, My.Settings.TempFolder)
                 If My.Computer.FileSystem.DirectoryExists(DelTmp_Path) Then
 
                     For Each Tmp_File As String In Directory.GetFiles(DelTmp_Path)

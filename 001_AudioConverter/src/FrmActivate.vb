@@ -112,7 +112,7 @@ Public Class FrmActivate
         End If
     End Sub
 
-    Private Sub TextBox_Code_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox_Code_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox_Code.KeyDown
         ' Try to activate ourself
         If e.KeyCode = Keys.Enter Then
             ' Activate software
@@ -120,7 +120,7 @@ Public Class FrmActivate
         End If
     End Sub
 
-    Private Sub TextBox_Code_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox_Code_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_Code.KeyPress
         If e.KeyChar = " "c Then
             e.Handled = True
         End If

@@ -159,8 +159,8 @@ Partial Public Class FrmMain
 
                 .ProcessPriority = ProcessPriorityClass.Normal  'Для некоторых форматов динамическая смена приоритета процесса во время выполнения вызывает ошибку
 
-                ' Any value other than "0" turns auto-rename off.
-                If My.Settings.Setting_OutputFileNameAction <> "0" Then
+                ' Any value other than "AutoRename" (Preferences) turns auto-rename off.
+                If My.Settings.Setting_OutputFileNameAction <> "AutoRename" Then
                     .Output_FileNameAutoRename = False
                 Else
                     .Output_FileNameAutoRename = True

@@ -79,7 +79,7 @@ Public Class FrmPreferences
         Try
             Select Case sender.Name
 
-                Case "Cmd_OK"
+                Case "Button_OK"
 
                     'CHECK CHECKBOXES
                     If Chk_CheckUpdates.Checked = True Then
@@ -106,7 +106,7 @@ Public Class FrmPreferences
 
                     Return
 
-                Case "Cmd_Cancel"
+                Case "Button_Cancel"
 
                     ' Closes without writing to My.Settings, so changes made to the controls are
                     ' dropped.
@@ -114,7 +114,7 @@ Public Class FrmPreferences
 
                     Return
 
-                Case "Cmd_Default"
+                Case "Button_Default"
 
                     ' Changes only the controls. Nothing is stored until OK.
                     Chk_CheckUpdates.Checked = True

@@ -48,7 +48,7 @@ Public Class TrainingMotionImage
             Movement_Size = MovementSize
 
             '// The initial (X,Y)
-            Start_X = CInt(CanvasName.CurrentImageLocation.X)
+            Start_X = CInt(CanvasName.Location.X)
             Start_Y = CInt(CanvasName.Location.Y)
 
             '// Whathever new value assigned to <Canvas.Location.XY> 
