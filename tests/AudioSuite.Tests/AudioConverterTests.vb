@@ -4,6 +4,9 @@ Imports AudioConverter
 Imports Microsoft.VisualBasic.ApplicationServices
 Imports Xunit
 
+' The parts' forms share one Mono WinForms loop, which is not safe from several threads at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class AudioConverterTests
 
     Shared Sub New()
