@@ -51,10 +51,9 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
                 If InStr(ProcessLine, "time") = 0 Then
                     Current = -1
                 Else
-                    ' Takes the 8 characters after the marker as hh:mm:ss and splits them on
-                    ' colons. Fewer than three parts throws and ends in the Catch, which returns
-                    ' 0.
-                    Dim Resolve As String() = Split(Mid(ProcessLine, InStr(ProcessLine, "time") + 6, 8), ":")
+                    ' Takes the 8 characters after "time=" as hh:mm:ss and splits them on colons.
+                    ' Fewer than three parts throws and ends in the Catch, which returns 0.
+                    Dim Resolve As String() = Split(Mid(ProcessLine, InStr(ProcessLine, "time") + 5, 8), ":")
 
                     Dim Current_S As New TimeSpan(Val(Resolve(0)), Val(Resolve(1)), Val(Resolve(2)))
                     ' Elapsed time is divided by the trimmed span only, and the start offset is
@@ -109,7 +108,8 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
                     If InStr(Cmd, "Processing:", CompareMethod.Text) <> 0 Then _ProcessErrorMessage = Resolve(i)
                     If InStr(Cmd, "Extracting:", CompareMethod.Text) <> 0 Then _ProcessErrorMessage = Resolve(i)
                     If InStr(Cmd, "Invalid:", CompareMethod.Text) <> 0 Then _ProcessErrorMessage = Resolve(i)
-                    If InStr(Cmd, "Error:", CompareMethod.Text) <> 0 Then _ProcessErrorMessage = ""
+                    ' A tool that failed reports its last line (ffmpeg: "x.mp3: Invalid data found").
+                    If PS.ExitCode <> 0 Then _ProcessErrorMessage = Resolve(i)
                     _ProcessErrorMessage = Replace(_ProcessErrorMessage, "%appname%", My.Application.Info.ProductName)
                     _ProcessErrorMessage = Replace(_ProcessErrorMessage, "%output_filename%", "Pos:" & My.Application.Info.ProductName & "")
                     Exit For

@@ -106,6 +106,7 @@ Partial Public Class ConverterControl
         Me.ConvertPassCurrent = 1
         Me.ConvertPassTotal = 1
         Me.Output_DestFolder = ""
+        Me.ConvertedFileInfoList = ""
 
     End Sub
 
@@ -202,9 +203,11 @@ Partial Public Class ConverterControl
             If MergeOutputFiles And FileList.Count() > 1 Then
                 Create_TempFolder()
                 ' When several files are merged, each part goes to the temp folder instead, e.g.
-                ' for "mp3" a name ending in "_.000mp3".
-                Output_FileName = IO.Path.Combine(TempFolder, MediaTools.MakeRandomeName(20) & "_.000" & iOutputExt)
+                ' for "mp3" a name ending in "_000.mp3".
+                Output_FileName = IO.Path.Combine(TempFolder, MediaTools.MakeRandomeName(20) & "_000." & iOutputExt)
             End If
+            ' The merge reads the outputs back as Converter(i, "OUTPUT_FILE").
+            ConvertedFileInfoList(, "OUTPUT_FILE") = Output_FileName
 
             If Not My.Computer.FileSystem.FileExists(Output_FileName) Then
                 ' DeleteOnClose removes the file again as soon as it is closed, so this only

@@ -120,7 +120,8 @@ Partial Public Class ConverterControl
                     Run_PS2(FFmpeg, " -y -i " & PathStr & " -ss " & MediaTools.Convert_TimeSecToHHMMSS(FrameSecond, False) & " -vframes " & TotalFrame.ToString & " -f image2 -qscale:v 1 " & Tmp_OutputVideoFileName & " ", ProcessReadLineMethod.ReadLine, False, True)
                 Case InputTypeName.IsAudio
                     Tmp_OutputVideoFileName = Path.Combine(TempFolder, MediaTools.MakeRandomeName(10) & ".jpg")
-                    Run_PS2(FFmpeg, "" & PathStr & "" & Tmp_OutputVideoFileName & "", ProcessReadLineMethod.ReadLine, False, True)
+                    ' The cover picture of the audio file, if it has one.
+                    Run_PS2(FFmpeg, " -y -i """ & PathStr & """ -an -frames:v 1 """ & Tmp_OutputVideoFileName & """", ProcessReadLineMethod.ReadLine, False, True)
                 Case InputTypeName.IsDVD
                     ' The player writes numbered frames into the out folder. The file whose name
                     ' is built from TotalFrame is the one loaded below.
@@ -185,22 +186,23 @@ Partial Public Class ConverterControl
         Try
 
             Dim Tmp_OutputFileName As String
-            Tmp_OutputFileName = Path.Combine(Path.GetDirectoryName(OutputFileName), Path.GetFileNameWithoutExtension(OutputFileName) & "" & Path.GetExtension(OutputFileName))
+            Tmp_OutputFileName = Path.Combine(Path.GetDirectoryName(OutputFileName), Path.GetFileNameWithoutExtension(OutputFileName) & "_merged" & Path.GetExtension(OutputFileName))
 
             Dim fileContent_ffmpeg As String
             ' The list file gets a random name, so opening it in append mode still starts from an
             ' empty file.
-            fileContent_ffmpeg = Path.Combine(Application.StartupPath, My.Settings.TempFolder & "" & LCase(MediaTools.MakeRandomeName(10)) & ".txt")
+            fileContent_ffmpeg = Path.Combine(Create_TempFolder(), LCase(MediaTools.MakeRandomeName(10)) & ".txt")
 
-            Dim SW_ffmpeg As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(fileContent_ffmpeg, True, Encoding.UTF8)
+            ' Without a byte order mark, which the concat demuxer would take for part of a keyword.
+            Dim SW_ffmpeg As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(fileContent_ffmpeg, True, New UTF8Encoding(False))
             ' Writes one line per input in the concat list format, in the order the inputs are
             ' joined.
             SW_ffmpeg.WriteLine("file '" & InputFile_1 & "'")
             SW_ffmpeg.WriteLine("file '" & InputFile_2 & "'")
             SW_ffmpeg.Close()
 
-            ' "-c copy" copies the streams without re-encoding.
-            Run_PS2(FFmpeg, " -y -i " & fileContent_ffmpeg & " -c copy " & Tmp_OutputFileName & "", ProcessReadLineMethod.ReadLine, False, True)
+            ' The concat demuxer reads the list; "-c copy" copies the streams without re-encoding.
+            Run_PS2(FFmpeg, " -y -f concat -safe 0 -i """ & fileContent_ffmpeg & """ -c copy """ & Tmp_OutputFileName & """", ProcessReadLineMethod.ReadLine, False, True)
 
             If My.Computer.FileSystem.FileExists(fileContent_ffmpeg) Then
                 My.Computer.FileSystem.DeleteFile(fileContent_ffmpeg)

@@ -40,9 +40,9 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
             Dim CheckerStr As String
             Dim IndexSplit As Integer
 
-            ' Every option appended before the " -i" at the end comes ahead of the input file on
-            ' the command line.
-            FFMpegParameter += " -hide_banner"
+            ' The input comes first, so every option appended below applies to the output; -y
+            ' overwrites an existing output, as nothing answers ffmpeg's question.
+            FFMpegParameter += String.Concat(" -hide_banner -y -i """, _Input_FileName, """")
 
             Select Case _Output_Format
                 Case "WAV"
@@ -106,7 +106,7 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
                     ' For FLAC and every other format except M4A, strCodecOutput is set. For M4A
                     ' it stays 0, which matches no codec case below, so no -c:a is written.
                     strCodecOutput = q.ComputeStringHash(_Output_AudioCodec)
-                    Select Case _Output_AudioBitSize
+                    Select Case CStr(_Output_AudioBitSize)
                         Case "Keep Ori"
                             If _Output_AudioCodec = "Vorbis Encoder" Then
                                 BitSize = Convert.ToInt32(_Output_AudioBitSize)
@@ -127,7 +127,7 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
                         IntRateOutput = Convert.ToInt32(_Output_AudioSampleRate)
                     End If
                 Case "M4A Encoder"
-                    If _Output_AudioBitrate = "Keep Ori" Then
+                    If CStr(_Output_AudioBitrate) = "Keep Ori" Then
                         IntRateOutput = Convert.ToInt32(_Input_AudioBitrate)
                     Else
                         IntRateOutput = Convert.ToInt32(_Output_AudioBitrate)
@@ -162,10 +162,10 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
 
             If _Edit_Audio_Volume > 0 Then
                 ' Converts a percentage boost to a gain factor, e.g. 50 gives 150 / 100 = 1.5.
-                ' Zero or negative input gives 0.
+                ' Zero or negative input keeps the level (1).
                 sngVolume = Convert.ToDouble(_Edit_Audio_Volume + 100) / Convert.ToDouble(100)
             Else
-                sngVolume = 0
+                sngVolume = 1
             End If
 
             'Trim option
@@ -179,9 +179,9 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
 
             AuthorsIsActivate = Activate.App_IsActivated
 
-            ' Empty parts leave bare commas, e.g. no equalizer and volume 50 pass ",,volume=1.5"
-            ' to AddAudioFilter.
-            Dim NewAudioFilters1 As String = AddAudioFilter(String.Concat(FFMpeg_AudioEQ, ",", FFMpeg_AudioFilters, ",volume=", sngVolume.ToString))
+            ' Empty parts are skipped by AddAudioFilter, e.g. no equalizer and volume 50 pass
+            ' "||volume=1.5", which gives " -af volume=1.5".
+            Dim NewAudioFilters1 As String = AddAudioFilter(String.Concat(FFMpeg_AudioEQ, "|", FFMpeg_AudioFilters, "|volume=", sngVolume.ToString(Globalization.CultureInfo.InvariantCulture)))
             Dim NewAudioFilters2 As String
             Dim NewVideoFilters As String
             Dim GetInputFormatType As InputTypeName = _Input_FormatType
@@ -191,7 +191,7 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
 
             'Method custom
             FFMpegParameter += NewAudioFilters2
-            ' Duration is appended before start; both end up before the input file.
+            ' Duration is appended before start; both apply to the output.
             FFMpegParameter += FFMpeg_Trim_Duration
             FFMpegParameter += FFMpeg_Trim_Start
             FFMpegParameter += NewVideoFilters
@@ -222,10 +222,10 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
                     If IsOpr_iAPI = False Then
                         BitRateEQ_Output = True
 
-                        If _Output_AudioBitrate = "Keep Ori" Then
+                        If CStr(_Output_AudioBitrate) = "Keep Ori" Then
                         ElseIf Edit_RateControl_VBR Then
                         Else
-                            If _Output_AudioBitrate = CodecsAudioAutoText Then
+                            If CStr(_Output_AudioBitrate) = CodecsAudioAutoText Then
                             Else
                                 ' An explicit bitrate is written only when it is neither kept from
                                 ' the input, auto, nor in VBR mode.
@@ -236,13 +236,13 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
                     End If
 
                 Case 2167361649UI 'Audio Codecs MP3
-                    FFMpegParameter += " -c:a"
+                    FFMpegParameter += " -c:a libmp3lame"
 
                 Case 3540447563UI 'Audio Codecs Others
-                    FFMpegParameter += " -c:a"
+                    FFMpegParameter += " -c:a " & LCase(_Output_AudioCodec)
 
                 Case 3701776333UI, 3706716075UI, 88055096UI 'Audio Codecs WAV
-                    FFMpegParameter += String.Concat(" -c:a ", _Output_AudioCodec)
+                    FFMpegParameter += " -c:a "
                     CodecsInsteadOfCodecs = True
             End Select
 
@@ -271,7 +271,8 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
                             _Output_AudioCodec = "PCM_" & _Output_AudioCodec
                         End If
                 End Select
-                FFMpegParameter += _Output_AudioCodec
+                ' ffmpeg's encoder names are lower case ("pcm_s24le").
+                FFMpegParameter += LCase(_Output_AudioCodec)
             End If
 
             'Audio bitrate Freq Bit_Size Channels
@@ -306,6 +307,7 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
             If AudioChannelsString <> "" Then
                 FFMpegParameter += String.Concat(" -ac ", AudioChannelsString)
             End If
+            If Val(_Output_AudioSampleRate) > 0 Then FFMpegParameter += String.Concat(" -ar ", CLng(Val(_Output_AudioSampleRate)))
 
             FFMpegParameter += FFMpeg_Other_Args
 
@@ -319,18 +321,18 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
                     If BitRateEQ_Output = False Then
 
                         If AuthorsIsActivate = Activate.LicenseReportType.Activated Then
-                            If _Output_AudioBitrate = "Keep Ori" Then
+                            If CStr(_Output_AudioBitrate) = "Keep Ori" Then
                             Else
-                                If _Output_AudioBitrate = CodecsAudioAutoText Then
+                                If CStr(_Output_AudioBitrate) = CodecsAudioAutoText Then
                                 Else
                                     FFMpegParameter += String.Concat(" -b:a ", CStr(Re_Get_AudioBitrate) & "")
                                 End If
                             End If
 
                         Else
-                            If _Output_AudioBitrate = "Keep Ori" Then
+                            If CStr(_Output_AudioBitrate) = "Keep Ori" Then
                             Else
-                                If _Output_AudioBitrate = CodecsAudioAutoText Then
+                                If CStr(_Output_AudioBitrate) = CodecsAudioAutoText Then
                                 Else
                                     FFMpegParameter += String.Concat(" -b:a ", CStr(Re_Get_AudioBitrate) & "")
                                 End If
@@ -349,9 +351,6 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
             FFMpegParameter += FFMpeg_Video_Format
             FFMpegParameter += FFMpeg_Video_Audio
             FFMpegParameter += FFMpeg_Video_Audio_Map
-
-            'Input Files
-            FFMpegParameter += String.Concat(" -i """, _Input_FileName, """")
 
             'Output File
             FFMpegParameter += String.Concat(" """, _Output_FileName, """")

@@ -67,7 +67,7 @@ Partial Public Class ConverterControl
             End If
 
             If ParamC <> "" Then
-                ParamC = "" + ParamC
+                ParamC = " -af " + ParamC
             End If
 
         Catch ex As Exception

@@ -377,14 +377,15 @@ Partial Public Class ConverterControl
             Dim I As Int32 = 0
             Dim Data As String
             Dim DataV As String = ""
-            ' The list holds one TAG[index]="value" entry per line. The lookup upper-cases the
-            ' tag, and when several lines match, the last one wins.
+            ' The list holds one TAG[index]="value" entry per line; the value comes back without
+            ' its quotes. The lookup upper-cases the tag, and when several lines match, the last
+            ' one wins.
             Dim DataArray() As String = Split(_ConvertedFileInfoList, vbNewLine)
 
             While I < DataArray.Length
                 Data = DataArray(I)
                 If Data.Contains(UCase(TagInfo) & "[" & FileIndex.ToString & "]=""") Then
-                    DataV = Data.Replace(UCase(TagInfo) & "[" & FileIndex.ToString & "]=""", "")
+                    DataV = Data.Replace(UCase(TagInfo) & "[" & FileIndex.ToString & "]=""", "").TrimEnd(""""c)
                 End If
                 I += 1
             End While
@@ -471,9 +472,9 @@ Partial Public Class ConverterControl
                 ' until the process exits.
                 If _ConverterPaused = False Then
                     Try
-                        ' MEncoder writes its progress to standard error and FFmpeg to standard
-                        ' output. Any other program name reads nothing, so the loop only polls
-                        ' HasExited until the process ends.
+                        ' MEncoder and FFmpeg write their progress to standard error. Any other
+                        ' program name reads nothing, so the loop only polls HasExited until the
+                        ' process ends.
                         Select Case ProcessFileName
                             Case MEncoder, MEncoderBD
                                 ' ReadLine blocks until the encoder writes a line, so a cancel
@@ -482,7 +483,7 @@ Partial Public Class ConverterControl
                                 PSData = PS.StandardError.ReadLine
                                 BW.ReportProgress(GetProcessPercent(PSData))
                             Case FFmpeg
-                                PSData = PS.StandardOutput.ReadLine
+                                PSData = PS.StandardError.ReadLine
                                 BW.ReportProgress(GetProcessPercent(PSData))
                         End Select
                     Catch ex As Exception
@@ -497,7 +498,8 @@ Partial Public Class ConverterControl
                 If Trim(PSData) <> "" Then
                     _ProcessResult &= PSData & vbNewLine
                 End If
-            Loop Until PS.HasExited = True
+            ' After the exit the lines still buffered are read too (ReadLine gives Nothing at the end).
+            Loop Until PS.HasExited = True AndAlso PSData = ""
 
             ' A nonzero exit code is reported as a cancelled run, so the completion handler treats
             ' an encoder failure the same as a user cancel.

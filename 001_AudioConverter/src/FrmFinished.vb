@@ -24,12 +24,14 @@ Public Class FrmFinished
             ' A missing or Nothing path throws here, so the error is logged and the dialog still
             ' closes.
             If (File.GetAttributes(ShowPath) And FileAttributes.Directory) = FileAttributes.Directory Then
-                Call Process.Start("explorer", ShowPath)
+                Call Process.Start("xdg-open", ShowPath)
             Else
-                If Not Path.GetExtension(ShowPath) = ".txt" Then
+                ' A text file (a log) opens in the text editor; any other file (a merged output)
+                ' with the desktop's program for it.
+                If Path.GetExtension(ShowPath) = ".txt" Then
                     Call Process.Start("notepad.exe", "" & ShowPath)
                 Else
-                    Call Process.Start(ShowPath)
+                    Call Process.Start("xdg-open", ShowPath)
                 End If
             End If
             Call Me.Close()

@@ -50,10 +50,10 @@ Public Class FrmFormatSetting
                     TextBox_OutputPath.Text = My.Settings.History_SaveMusicFolder
                 End If
 
-                ' Later code expects the folder text to end with a backslash. The browse button
-                ' keeps the same rule.
-                If Microsoft.VisualBasic.Right(TextBox_OutputPath.Text, 1) <> "\" Then
-                    TextBox_OutputPath.Text = TextBox_OutputPath.Text & "\"
+                ' Later code expects the folder text to end with a path separator. The browse
+                ' button keeps the same rule.
+                If Microsoft.VisualBasic.Right(TextBox_OutputPath.Text, 1) <> Path.DirectorySeparatorChar Then
+                    TextBox_OutputPath.Text = TextBox_OutputPath.Text & Path.DirectorySeparatorChar
                 End If
 
                 ' Activated runs after Load, so this audio wording replaces the video wording set
@@ -483,7 +483,7 @@ Public Class FrmFormatSetting
             Select Case sender.Name
 
                 Case "Button_OpenOutput"
-                    Process.Start("explorer.exe", TextBox_OutputPath.Text)
+                    Process.Start("xdg-open", TextBox_OutputPath.Text)
 
 
                 Case "Button_OutputBrowse"
@@ -499,10 +499,10 @@ Public Class FrmFormatSetting
 
                         If foldlg.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                            If Microsoft.VisualBasic.Right(foldlg.SelectedPath, 1) = "\" Then
+                            If Microsoft.VisualBasic.Right(foldlg.SelectedPath, 1) = Path.DirectorySeparatorChar Then
                                 TextBox_OutputPath.Text = foldlg.SelectedPath
                             Else
-                                TextBox_OutputPath.Text = foldlg.SelectedPath & "\"
+                                TextBox_OutputPath.Text = foldlg.SelectedPath & Path.DirectorySeparatorChar
                             End If
                         End If
 

@@ -129,8 +129,8 @@ CheckCancelled:
                             ShutdownProcess.StartInfo.CreateNoWindow = True
                             ShutdownProcess.StartInfo.RedirectStandardOutput = True
                             ShutdownProcess.StartInfo.RedirectStandardError = True
-                            ShutdownProcess.StartInfo.FileName = ""
-                            ShutdownProcess.StartInfo.Arguments = ""
+                            ShutdownProcess.StartInfo.FileName = "shutdown"
+                            ShutdownProcess.StartInfo.Arguments = "-h now"
                             ShutdownProcess.Start()
                         End If
 

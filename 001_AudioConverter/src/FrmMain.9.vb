@@ -150,9 +150,7 @@ Partial Public Class FrmMain
                     End If
                 End If
 
-                ' The folder and title are joined directly, so the saved folder must end with a
-                ' path separator.
-                .Output_FileName = My.Settings.History_SaveMusicFolder & FileList.GetTitle(Converter_FileIndex)
+                .Output_FileName = IO.Path.Combine(My.Settings.History_SaveMusicFolder, FileList.GetTitle(Converter_FileIndex))
                 If MergeOutputFiles Then
                     FileList.GetFileData(0)
                 End If

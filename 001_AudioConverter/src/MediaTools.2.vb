@@ -419,6 +419,9 @@ Partial Module MediaTools
                 .Add(".wpg", ".pdf")
                 .Add(".wpt", ".wav")
                 .Add(".wpw", ".wav")
+                .Add(".mp3", ".wav")
+                .Add(".wav", ".mp3")
+                .Add(".wma", ".mp3")
             End With
         Catch ex As Exception
             ' Same handling as the language table: the message is logged, the user hears a beep,

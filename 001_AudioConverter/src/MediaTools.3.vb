@@ -40,10 +40,10 @@ Partial Module MediaTools
 
             Dim file_ext As String = ""
 
-            ' Keys must be uppercase extensions without the dot. An unlisted extension leaves
-            ' file_ext empty, and the result stays unknown. If the dictionary is unset, the error
-            ' is logged and unknown is returned.
-            Dictionary_Input_Format.TryGetValue(UCaseTxt(Replace(Path.GetExtension(filePath), ".", "", 1, -1, CompareMethod.Text)), file_ext)
+            ' Keys are lower-case extensions with the dot. An unlisted extension leaves file_ext
+            ' empty, and the result stays unknown; a listed one is a video when the media
+            ' information holds a picture stream, else an audio file.
+            If Dictionary_Input_Format.TryGetValue(LCaseTxt(Path.GetExtension(filePath)), file_ext) Then file_ext = If(GetMediaInfo(DataInfo, MediaInfoType.VIDEO_FORMAT, "") = Language.M127, "Audio", "Video")
 
             '=================== Check If Its Video File ==============================
             If file_ext = "Video" Then

@@ -18,7 +18,7 @@ Partial Module MediaTools
                 ' An error reading one folder skips only that folder. Scanning continues with the
                 ' rest of the stack.
                 Try
-                    For Each pattern As String In Split(FilePattern, "", -1, CompareMethod.Text)
+                    For Each pattern As String In Split(FilePattern, "|", -1, CompareMethod.Text)
                         foundFiles.AddRange(Directory.GetFiles(currentFolder, pattern))
                         ' The limit is checked only after a whole folder's matches are added, so
                         ' the result can exceed MaxFileNumber. With a limit of 100, 90 found and
@@ -72,15 +72,15 @@ Partial Module MediaTools
             ' Val gives 0 for missing or non-numeric text, which leaves the field blank. 44100
             ' becomes 44 through integer division.
             If Val(sampleRate) <> 0 Then
-                sampleRate = CLng(Val(sampleRate)) \ 1000 & ""
+                sampleRate = CLng(Val(sampleRate)) \ 1000 & " kHz "
             Else
                 sampleRate = ""
             End If
             If Val(channels) = 0 Then
                 channels = ""
-            ElseIf channels = "" Then
+            ElseIf channels = "1" Then
                 channels = My.Resources.GlobalString.frmDVDFormatSetting_GetTotalDVDSize_Mono
-            ElseIf channels = "" Then
+            ElseIf channels = "2" Then
                 channels = My.Resources.GlobalString.frmDVDFormatSetting_GetTotalDVDSize_Stereo
             Else
                 channels = ""
@@ -88,7 +88,7 @@ Partial Module MediaTools
             If Val(bitRate) = 0 Then
                 bitRate = ""
             ElseIf Len(bitRate) > 3 Then
-                bitRate = CLng(Val(bitRate)) \ 1000 & ""
+                bitRate = CLng(Val(bitRate)) \ 1000 & " kbps "
             End If
             result = sampleRate & bitRate & channels
         Catch ex As Exception
@@ -125,16 +125,12 @@ Partial Module MediaTools
                 Try
                     Dim formatName As String = ""
                     Dictionary_Input_Format.TryGetValue(LCase(Replace(Path.GetExtension(filePath), "", "", 1, -1, CompareMethod.Text)), formatName)
+                    ' A listed extension is taken as audio until the media information below shows a
+                    ' picture stream (GetMediaType).
                     If formatName = "" Then
-                        inputType = ConverterControl.InputTypeName.IsVideo
-                    ElseIf formatName = "" Then
-                        inputType = ConverterControl.InputTypeName.IsAudio
-                    ElseIf formatName = "" Then
-                        ' Return ends the whole call, so any remaining paths are not processed.
-                        AddDVD(Path.GetDirectoryName(filePath))
-                        Return
-                    Else
                         inputType = ConverterControl.InputTypeName.Undefined
+                    Else
+                        inputType = ConverterControl.InputTypeName.IsAudio
                     End If
 
                     If inputType = ConverterControl.InputTypeName.Undefined Then
@@ -156,7 +152,7 @@ Partial Module MediaTools
                     ElseIf fileCount = 1 Then
                         WaitForm_Update(filePath, "", fileIndex)
                     Else
-                        WaitForm_Update(filePath, fileIndex.ToString() & "" & fileCount.ToString() & My.Resources.GlobalString.AddFile_FilesCount, fileIndex)
+                        WaitForm_Update(filePath, fileIndex.ToString() & "/" & fileCount.ToString() & My.Resources.GlobalString.AddFile_FilesCount, fileIndex)
                     End If
                     If WaitForm_PushedCancel Then
                         WaitForm_Hide()
@@ -167,6 +163,7 @@ Partial Module MediaTools
                     If rawInfo = "" Then
                         Return
                     End If
+                    If GetMediaType(rawInfo) = m_MediaType.MediaType_VIDEO Then inputType = ConverterControl.InputTypeName.IsVideo
                     sourceInfo = New FileInfo(filePath)
                     duration = Val(GetMediaInfo(rawInfo, MediaInfoType.LENGTH, fileIndex.ToString()))
                     If inputType = ConverterControl.InputTypeName.IsVideo Then
@@ -185,10 +182,10 @@ Partial Module MediaTools
                         If lengthText = "" Then
                             lengthText = ""
                         End If
-                        info = lengthText & "" & GetAudioFileInfo(rawInfo) & "" & RoundObjectSize(BytesConvert(CStr(sourceInfo.Length)))
+                        info = lengthText & " | " & GetAudioFileInfo(rawInfo) & " | " & RoundObjectSize(BytesConvert(CStr(sourceInfo.Length)))
                         MainModule.FileList.Add(Path.GetFileName(filePath), info, "", "", audioNames, audioId, GetThumbnail(CType(inputType, m_MediaType), videoImage, MainModule.FileList.ImageWidth, MainModule.FileList.ImageHeight, ImageSizeStyle.AutoCropping), rawInfo)
                     ElseIf inputType = ConverterControl.InputTypeName.IsAudio Then
-                        info = GetMediaInfo(rawInfo, MediaInfoType.LENGTH_TIME_FORMAT, "") & "" & GetAudioFileInfo(rawInfo) & "" & RoundObjectSize(BytesConvert(CStr(sourceInfo.Length)))
+                        info = GetMediaInfo(rawInfo, MediaInfoType.LENGTH_TIME_FORMAT, "") & " | " & GetAudioFileInfo(rawInfo) & " | " & RoundObjectSize(BytesConvert(CStr(sourceInfo.Length)))
                         audioImage = converter.GetScreenShot(ConverterControl.InputTypeName.IsAudio, filePath, 1, 0, 0)
                         ' Audio artwork uses a fixed 250x250 resize, while video frames are
                         ' cropped to the list's image size.
@@ -201,7 +198,7 @@ Partial Module MediaTools
                     MainModule.LogsForm_Add(ex.Message & "" & filePath & "", MainModule.LogsSection.ErrorMsg)
                 Catch ex As Exception
                     WaitForm_Hide()
-                    MessageBox.Show(My.Resources.GlobalString.AddFile_CannotReadTheFile & filePath.Substring(filePath.LastIndexOf("\"c)) & "" & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                    MessageBox.Show(My.Resources.GlobalString.AddFile_CannotReadTheFile & " " & Path.GetFileName(filePath) & " " & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                     MainModule.LogsForm_Add(ex.Message & "" & filePath & "", MainModule.LogsSection.ErrorMsg)
                 End Try
             End If
