@@ -44,6 +44,8 @@ Public Class ConverterTests
     ' Sets the converter up for one input as FrmMain.StartConversion does, with the preset's values.
     Private Shared Function Prepare(Input As String, PresetID As String, OutFolder As String) As ConverterControl
         Dim Row As DataRow = Preset(PresetID)
+        ' The workers report to this thread's window messages, as in the program (not to xunit's busy threads).
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Dim Converter As New ConverterControl()
         Dim Data As String = Converter.GetMediaInfo_RAW(InputTypeName.IsAudio, Input, "")
         With Converter
