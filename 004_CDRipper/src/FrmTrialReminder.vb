@@ -1,9 +1,9 @@
 Public Class FrmTrialReminder
 
     Private Sub FrmTrialReminder_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        ' Only a user close forces Cancel; other close reasons keep whatever DialogResult was
-        ' already set.
-        If e.CloseReason = CloseReason.UserClosing Then
+        ' Only a user close with no result chosen forces Cancel; a result a button already set is
+        ' kept (Mono reports the close that follows a set DialogResult as UserClosing too).
+        If e.CloseReason = CloseReason.UserClosing And Me.DialogResult = Windows.Forms.DialogResult.None Then
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Dispose()
         End If
