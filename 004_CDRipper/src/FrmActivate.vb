@@ -72,13 +72,13 @@ Public Class FrmActivate
         End If
     End Sub
 
-    Private Sub TextBox_Code_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TextBox_Code_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox_Code.KeyDown
         If e.KeyCode = Keys.Enter Then
             ActivateApp()
         End If
     End Sub
 
-    Private Sub TextBox_Code_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TextBox_Code_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox_Code.KeyPress
         If e.KeyChar = Chr(Keys.Space) Then
             e.Handled = True
         End If

@@ -28,7 +28,7 @@ Public Class CDRipperTests
     ' Starts the ripper as the program does: its form shown and activated, its drive the folder DriveFolder.
     Private Shared Function Start(DriveFolder As String, Optional Output As String = "") As CDRipper.FrmCDRipper
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-        CDRipper.My.MySettings.Default.CdDriveFolder = DriveFolder
+        CDRipper.My.MySettings.Default("CdDriveFolder") = DriveFolder
         CDRipper.My.MySettings.Default.History_SaveMusicFolder = Output
         Dim Form As New CDRipper.FrmCDRipper()
         Form.Show()

@@ -279,16 +279,13 @@ Namespace My
             End Set
         End Property
         
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _
-        Public Property CdDriveFolder() As String
+        Public ReadOnly Property CdDriveFolder() As String
             Get
                 Return CType(Me("CdDriveFolder"),String)
             End Get
-            Set
-                Me("CdDriveFolder") = value
-            End Set
         End Property
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
