@@ -50,8 +50,8 @@ Partial Public Class FrmCDRipper
 
             ElseIf sender Is Button_OpenFolder Or sender Is Button_OpenOutput Then
 
-                ' Quoting keeps a path with spaces as one argument.
-                Process.Start("explorer.exe", """" & TextBox_OutputPath.Text & """")
+                ' Quoting keeps a path with spaces as one argument; the folder opens through xdg-open.
+                Process.Start("xdg-open", """" & TextBox_OutputPath.Text.TrimEnd("\"c) & """")
 
             ElseIf sender Is Button_Stop Then
 

@@ -179,9 +179,9 @@ Namespace AudioSoundRecorder
             Return ""
         End Function
 
-        ' Raises an event on the thread that started the work (the form's), or here when there is none.
-        Private Sub RaiseOn(Context As SynchronizationContext, Action As Action)
-            If Context Is Nothing Then Action() Else Context.Post(Sub(state) Action(), Nothing)
+        ' Raises an event on the thread of the control's window (the form's), or here when it has none.
+        Private Sub RaiseOnWindow(Action As Action)
+            If IsHandleCreated Then BeginInvoke(Action) Else Action()
         End Sub
 
 #Region "Drives and disc"
@@ -327,36 +327,33 @@ Namespace AudioSoundRecorder
         Public Function CdRippingStart(nCdDriveIndex As Short, nTrack As Short, strOutputPathname As String) As enumErrorCodes
             Dim Item As CdTrack = If(CdGetStatus(nCdDriveIndex) = enumCdStatus.cdsStopped, Track(nCdDriveIndex, nTrack), Nothing)
             If Item Is Nothing OrElse RipProcess IsNot Nothing Then Return enumErrorCodes.ERR_CD_NOT_READY
-            Dim Context As SynchronizationContext = SynchronizationContext.Current
             RipOutput = LocalPath(strOutputPathname)
             RipCancelled = False
             Dim Arguments As String = "-y -nostdin -v error -i " & Quote(Item.File) & " -vn -ar 44100 -ac 2 -map_metadata " & If(UseCddbInfo, "0", "-1") & " " &
                 EncodeFormats.FfmpegArguments(EncodeFormats.ForCdRipping) & " -progress pipe:1 " & Quote(RipOutput)
-            Dim Program As New Process With {.StartInfo = New ProcessStartInfo("ffmpeg", Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .CreateNoWindow = True}, .EnableRaisingEvents = True}
+            Dim Program As Process = Process.Start(New ProcessStartInfo("ffmpeg", Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .CreateNoWindow = True})
+            RipProcess = Program
+            RaiseEvent CdRippingStarted(Me, New CdRippingEventArgs With {.nCdDriveIndex = nCdDriveIndex})
             Dim Length As Double = Math.Max(Item.Seconds, 1) * 1000000.0
-            AddHandler Program.OutputDataReceived,
-                Sub(sender, e)
-                    If e.Data IsNot Nothing AndAlso e.Data.StartsWith("out_time_ms=") Then
+            ' ffmpeg's progress lines are read until it ends; then the stopped event follows.
+            Dim Reader As New Thread(
+                Sub()
+                    Dim Line As String = Program.StandardOutput.ReadLine()
+                    While Line IsNot Nothing
                         Dim Done As Double
-                        If Double.TryParse(e.Data.Substring(12), Done) Then
+                        If Line.StartsWith("out_time_ms=") AndAlso Double.TryParse(Line.Substring(12), Done) Then
                             Dim Args As New CdRippingPercEventArgs With {.nCdDriveIndex = nCdDriveIndex, .nCdRippingPercentage = CInt(Math.Min(100, Math.Max(0, Done * 100 / Length)))}
-                            RaiseOn(Context, Sub() RaiseEvent CdRippingPercentage(Me, Args))
+                            RaiseOnWindow(Sub() RaiseEvent CdRippingPercentage(Me, Args))
                         End If
-                    End If
-                End Sub
-            AddHandler Program.Exited,
-                Sub(sender, e)
+                        Line = Program.StandardOutput.ReadLine()
+                    End While
                     Program.WaitForExit()
-                    Dim Failed As Boolean = RipCancelled OrElse Program.ExitCode <> 0
-                    If Failed AndAlso File.Exists(RipOutput) Then File.Delete(RipOutput)
+                    If (RipCancelled OrElse Program.ExitCode <> 0) AndAlso File.Exists(RipOutput) Then File.Delete(RipOutput)
                     Program.Dispose()
                     RipProcess = Nothing
-                    RaiseOn(Context, Sub() RaiseEvent CdRippingStopped(Me, New CdRippingEventArgs With {.nCdDriveIndex = nCdDriveIndex}))
-                End Sub
-            RaiseEvent CdRippingStarted(Me, New CdRippingEventArgs With {.nCdDriveIndex = nCdDriveIndex})
-            RipProcess = Program
-            Program.Start()
-            Program.BeginOutputReadLine()
+                    RaiseOnWindow(Sub() RaiseEvent CdRippingStopped(Me, New CdRippingEventArgs With {.nCdDriveIndex = nCdDriveIndex}))
+                End Sub) With {.IsBackground = True}
+            Reader.Start()
             Return enumErrorCodes.Success
         End Function
 

@@ -2,6 +2,12 @@ Imports System.IO
 Imports System.Reflection
 Imports Xunit
 
+' Runs alone: Mono's drawing is not safe for forms of two tests drawn on two threads at once.
+<CollectionDefinition("CDRipper", DisableParallelization:=True)>
+Public Class CDRipperCollection
+End Class
+
+<Collection("CDRipper")>
 Public Class CDRipperTests
     Private Shared ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "CDRipperTests")
 
@@ -25,9 +31,9 @@ Public Class CDRipperTests
         End While
     End Sub
 
-    ' Starts the ripper as the program does: its form shown and activated, its drive the folder DriveFolder.
+    ' Starts the ripper as the program does: its form shown, then activated (the window manager's part), its drive
+    ' the folder DriveFolder.
     Private Shared Function Start(DriveFolder As String, Optional Output As String = "") As CDRipper.FrmCDRipper
-        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         CDRipper.My.MySettings.Default("CdDriveFolder") = DriveFolder
         CDRipper.My.MySettings.Default.History_SaveMusicFolder = Output
         Dim Form As New CDRipper.FrmCDRipper()
