@@ -172,6 +172,9 @@ Partial Public Class FrmMain
         Catch ex As Exception
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             LogsForm_Add(ex.Message & " " & FileData, LogsSection.ErrorMsg)
+            ' As on the other stops above: files can be added and converted again.
+            AllowToAddFile = True
+            Form_ElementsStatus()
         End Try
     End Sub
 

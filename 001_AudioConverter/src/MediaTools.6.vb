@@ -18,7 +18,7 @@ Partial Module MediaTools
                 ' An error reading one folder skips only that folder. Scanning continues with the
                 ' rest of the stack.
                 Try
-                    For Each pattern As String In Split(FilePattern, "|", -1, CompareMethod.Text)
+                    For Each pattern As String In FilePattern.Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
                         foundFiles.AddRange(Directory.GetFiles(currentFolder, pattern))
                         ' The limit is checked only after a whole folder's matches are added, so
                         ' the result can exceed MaxFileNumber. With a limit of 100, 90 found and

@@ -203,6 +203,27 @@ Public Class ConverterTests
     End Sub
 
     <Fact>
+    Public Sub AddingAFolderAddsItsAudioFilesWithTheirInformation()
+        Dim Dropped As String = NewFolder("dropped")
+        Directory.CreateDirectory(Path.Combine(Dropped, "sub"))
+        File.Copy(Wav, Path.Combine(Dropped, "sub", "deep.wav"))
+        File.Copy(Mp3, Path.Combine(Dropped, "top.mp3"))
+        File.WriteAllText(Path.Combine(Dropped, "notes.xyz"), "")
+        ' the pattern FrmMain_DragDrop builds from the extension table
+        Dim Found = MediaTools.AddFolder(Dropped, 500, String.Concat(MediaTools.Dictionary_Input_Format.Keys.Select(Function(K) "*" & K & "|")))
+        Assert.Equal(2, Found.Count)
+        MediaTools.AddFile(Found.ToArray(), False)
+        Try
+            Assert.Equal(2, MainModule.FileList.Count())
+            Assert.Equal("top.mp3", MainModule.FileList.GetTitle(0))
+            Assert.StartsWith("12.0", MediaTools.GetMediaInfo(MainModule.FileList.GetFileData(0), MediaTools.MediaInfoType.LENGTH))
+            Assert.Equal(MediaTools.m_MediaType.MediaType_AUDIO, MediaTools.GetMediaType(MainModule.FileList.GetFileData(1)))
+        Finally
+            MainModule.FileList.RemoveAll()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheFfmpegCommandOfAPresetPutsTheInputFirstAndTheSettingsAfterIt()
         Dim Converter As ConverterControl = Prepare(Wav, "mp3_1", Folder)
         Converter.Edit_Audio_Volume = 50
