@@ -19,6 +19,10 @@ Public Class ConverterTests
         Tool("ffmpeg", "-y -f lavfi -i sine=f=220:d=1200 -ac 1 -ar 22050 -b:a 16k """ & LongMp3 & """")
         MediaTools.Setup_DataDictionary()
         MainModule.FileList = New FileListControl(New Panel)
+        ' The servers the main window calls on closing point at a closed port of this machine.
+        For Each Name As String In {"URL_Home", "SendEmailSettingLink"}
+            AudioConverter.My.Settings(Name) = "http://127.0.0.1:9/"
+        Next
     End Sub
 
     Private Shared Function Tool(Name As String, Arguments As String) As String
@@ -203,23 +207,27 @@ Public Class ConverterTests
     End Sub
 
     <Fact>
-    Public Sub AddingAFolderAddsItsAudioFilesWithTheirInformation()
+    Public Sub DroppingAFolderOnTheMainWindowAddsItsAudioFilesWithTheirInformation()
         Dim Dropped As String = NewFolder("dropped")
         Directory.CreateDirectory(Path.Combine(Dropped, "sub"))
         File.Copy(Wav, Path.Combine(Dropped, "sub", "deep.wav"))
         File.Copy(Mp3, Path.Combine(Dropped, "top.mp3"))
         File.WriteAllText(Path.Combine(Dropped, "notes.xyz"), "")
-        ' the pattern FrmMain_DragDrop builds from the extension table
-        Dim Found = MediaTools.AddFolder(Dropped, 500, String.Concat(MediaTools.Dictionary_Input_Format.Keys.Select(Function(K) "*" & K & "|")))
-        Assert.Equal(2, Found.Count)
-        MediaTools.AddFile(Found.ToArray(), False)
+        ' dropped on the main window, through its own drop handler
+        Dim Kept As FileListControl = MainModule.FileList
+        MainModule.AppTypeMode = MainModule.AppType.AppConverter
+        AudioConverter.My.MyProject.Forms.FrmMain = Nothing
+        Dim Main As FrmMain = AudioConverter.My.MyProject.Forms.FrmMain
+        Main.Show()
         Try
+            GetType(FrmMain).GetMethod("FrmMain_DragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {Main, New DragEventArgs(New DataObject(DataFormats.FileDrop, {Dropped}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
             Assert.Equal(2, MainModule.FileList.Count())
             Assert.Equal("top.mp3", MainModule.FileList.GetTitle(0))
             Assert.StartsWith("12.0", MediaTools.GetMediaInfo(MainModule.FileList.GetFileData(0), MediaTools.MediaInfoType.LENGTH))
             Assert.Equal(MediaTools.m_MediaType.MediaType_AUDIO, MediaTools.GetMediaType(MainModule.FileList.GetFileData(1)))
         Finally
-            MainModule.FileList.RemoveAll()
+            Main.Close()
+            MainModule.FileList = Kept
         End Try
     End Sub
 
