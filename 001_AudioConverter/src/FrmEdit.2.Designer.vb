@@ -376,6 +376,7 @@ Partial Public Class FrmEdit
         Me.Button_Forward.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Forward.Location = New System.Drawing.Point(76, 0)
         Me.Button_Forward.Name = "Button_Forward"
+        Me.Button_Forward.Tag = "Forward"
         Me.Button_Forward.Size = New System.Drawing.Size(38, 29)
         Me.Button_Forward.TabIndex = 54
         Me.Button_Forward.UseVisualStyleBackColor = True
@@ -389,6 +390,7 @@ Partial Public Class FrmEdit
         Me.Button_PlayPause.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_PlayPause.Location = New System.Drawing.Point(38, 0)
         Me.Button_PlayPause.Name = "Button_PlayPause"
+        Me.Button_PlayPause.Tag = "Play"
         Me.Button_PlayPause.Size = New System.Drawing.Size(38, 29)
         Me.Button_PlayPause.TabIndex = 53
         Me.Button_PlayPause.UseVisualStyleBackColor = True
@@ -402,6 +404,7 @@ Partial Public Class FrmEdit
         Me.Button_Backward.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Backward.Location = New System.Drawing.Point(0, 0)
         Me.Button_Backward.Name = "Button_Backward"
+        Me.Button_Backward.Tag = "Backward"
         Me.Button_Backward.Size = New System.Drawing.Size(38, 29)
         Me.Button_Backward.TabIndex = 55
         Me.Button_Backward.UseVisualStyleBackColor = True
@@ -434,6 +437,7 @@ Partial Public Class FrmEdit
         Me.Button_Cancel.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Cancel.Location = New System.Drawing.Point(850, 9)
         Me.Button_Cancel.Name = "Button_Cancel"
+        Me.Button_Cancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Button_Cancel.Size = New System.Drawing.Size(134, 31)
         Me.Button_Cancel.TabIndex = 51
         Me.Button_Cancel.Text = ""
@@ -448,6 +452,7 @@ Partial Public Class FrmEdit
         Me.Button_Apply.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Apply.Location = New System.Drawing.Point(709, 9)
         Me.Button_Apply.Name = "Button_Apply"
+        Me.Button_Apply.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Button_Apply.Size = New System.Drawing.Size(134, 31)
         Me.Button_Apply.TabIndex = 52
         Me.Button_Apply.Text = "Apply"
@@ -494,6 +499,7 @@ Partial Public Class FrmEdit
         Me.Button_TabTrim.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_TabTrim.Location = New System.Drawing.Point(3, 3)
         Me.Button_TabTrim.Name = "Button_TabTrim"
+        Me.Button_TabTrim.Tag = "Trim"
         Me.Button_TabTrim.Size = New System.Drawing.Size(69, 63)
         Me.Button_TabTrim.TabIndex = 1
         Me.Button_TabTrim.Text = "Trim"
@@ -510,6 +516,7 @@ Partial Public Class FrmEdit
         Me.Button_TabAudio.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_TabAudio.Location = New System.Drawing.Point(78, 3)
         Me.Button_TabAudio.Name = "Button_TabAudio"
+        Me.Button_TabAudio.Tag = "Audio"
         Me.Button_TabAudio.Size = New System.Drawing.Size(69, 63)
         Me.Button_TabAudio.TabIndex = 3
         Me.Button_TabAudio.Text = ""
@@ -1006,6 +1013,7 @@ Partial Public Class FrmEdit
         Me.TrackBar_EQ_0.MaxValue = 100
         Me.TrackBar_EQ_0.MinValue = -100
         Me.TrackBar_EQ_0.Name = "TrackBar_EQ_0"
+        Me.TrackBar_EQ_0.Tag = "Volume"
         Me.TrackBar_EQ_0.Orientation = System.Windows.Forms.Orientation.Vertical
         Me.TrackBar_EQ_0.ShowFocus = False
         Me.TrackBar_EQ_0.Size = New System.Drawing.Size(22, 156)
@@ -1496,6 +1504,7 @@ Partial Public Class FrmEdit
         Me.Button_Audio_Karaoke.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Audio_Karaoke.Location = New System.Drawing.Point(186, 320)
         Me.Button_Audio_Karaoke.Name = "Button_Audio_Karaoke"
+        Me.Button_Audio_Karaoke.Tag = "Karaoke"
         Me.Button_Audio_Karaoke.Size = New System.Drawing.Size(81, 67)
         Me.Button_Audio_Karaoke.TabIndex = 42
         Me.Button_Audio_Karaoke.Text = ""
@@ -1514,6 +1523,7 @@ Partial Public Class FrmEdit
         Me.Button_Audio_Mono.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Audio_Mono.Location = New System.Drawing.Point(101, 320)
         Me.Button_Audio_Mono.Name = "Button_Audio_Mono"
+        Me.Button_Audio_Mono.Tag = "Mono"
         Me.Button_Audio_Mono.Size = New System.Drawing.Size(81, 67)
         Me.Button_Audio_Mono.TabIndex = 41
         Me.Button_Audio_Mono.Text = ""
@@ -1532,6 +1542,7 @@ Partial Public Class FrmEdit
         Me.Button_Audio_Stereo.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Audio_Stereo.Location = New System.Drawing.Point(16, 320)
         Me.Button_Audio_Stereo.Name = "Button_Audio_Stereo"
+        Me.Button_Audio_Stereo.Tag = "Stereo"
         Me.Button_Audio_Stereo.Size = New System.Drawing.Size(81, 67)
         Me.Button_Audio_Stereo.TabIndex = 40
         Me.Button_Audio_Stereo.Text = ""
@@ -1550,6 +1561,7 @@ Partial Public Class FrmEdit
         Me.Button_Audio_ExtraStereo.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Audio_ExtraStereo.Location = New System.Drawing.Point(272, 320)
         Me.Button_Audio_ExtraStereo.Name = "Button_Audio_ExtraStereo"
+        Me.Button_Audio_ExtraStereo.Tag = "ExtraStereo"
         Me.Button_Audio_ExtraStereo.Size = New System.Drawing.Size(81, 67)
         Me.Button_Audio_ExtraStereo.TabIndex = 43
         Me.Button_Audio_ExtraStereo.Text = ""
@@ -1568,6 +1580,7 @@ Partial Public Class FrmEdit
         Me.Button_AudioReset.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_AudioReset.Location = New System.Drawing.Point(219, 429)
         Me.Button_AudioReset.Name = "Button_AudioReset"
+        Me.Button_AudioReset.Tag = "Reset"
         Me.Button_AudioReset.Padding = New System.Windows.Forms.Padding(5, 0, 0, 0)
         Me.Button_AudioReset.Size = New System.Drawing.Size(136, 32)
         Me.Button_AudioReset.TabIndex = 44
@@ -1586,6 +1599,7 @@ Partial Public Class FrmEdit
         Me.Button_AudioApplyToAll.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_AudioApplyToAll.Location = New System.Drawing.Point(77, 429)
         Me.Button_AudioApplyToAll.Name = "Button_AudioApplyToAll"
+        Me.Button_AudioApplyToAll.Tag = "EditCmd"
         Me.Button_AudioApplyToAll.Size = New System.Drawing.Size(136, 32)
         Me.Button_AudioApplyToAll.TabIndex = 45
         Me.Button_AudioApplyToAll.Text = ""

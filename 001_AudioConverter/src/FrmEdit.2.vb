@@ -5,7 +5,7 @@ Partial Public Class FrmEdit
 
 #Region "Player"
 
-    Private Sub TimerGetPos_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerGetPos_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerGetPos.Tick
         Try
             Dim Play_Pos As Double = Player.GetCurrentPos
             ' A zero position skips the display update; the position is read again, and playback
@@ -29,7 +29,7 @@ Partial Public Class FrmEdit
         End Try
     End Sub
 
-    Private Sub Timer_CmdReadLine_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_CmdReadLine_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_CmdReadLine.Tick
         ' Errors are swallowed, so the next tick tries again.
         Try
             Player.GetProcessOutputLine()
@@ -62,7 +62,7 @@ Partial Public Class FrmEdit
         End Try
     End Sub
 
-    Private Sub Timer_SetPos_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_SetPos_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_SetPos.Tick
         ' Seeks to whole seconds, on every tick until this timer stops.
         Player.Seek(CInt(Play_TempPos))
     End Sub

@@ -8,7 +8,7 @@ Partial Public Class FrmEdit
 #Region "Preview"
 
 
-    Private Sub Button_PlayPause_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button_PlayPause_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_PlayPause.Click, Button_Backward.Click, Button_Forward.Click
         Try
             ' A stopped player has its trimmed playback and helper timers turned off before the
             ' button's tag is acted on.
@@ -43,7 +43,7 @@ Partial Public Class FrmEdit
         Catch ex As Exception : LogsForm_Add(ex.Message & " : " & sender.Name, LogsSection.ErrorMsg) : End Try
     End Sub
 
-    Private Sub TrackBar_Play_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub TrackBar_Play_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TrackBar_Play.MouseDown
         Try
             With Player
                 ' Seeking works only while playing or paused. On a stopped player the drag is
@@ -61,7 +61,7 @@ Partial Public Class FrmEdit
             End With
         Catch ex As Exception : LogsForm_Add(ex.Message & " (TrackBar_Play_MouseDown)", LogsSection.ErrorMsg) : End Try
     End Sub
-    Private Sub TrackBar_Play_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub TrackBar_Play_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TrackBar_Play.MouseUp
         Try
             If Button_Mute.Tag = "True" Then Player.Mute = False
             Timer_SetPos.Stop()
@@ -73,7 +73,7 @@ Partial Public Class FrmEdit
         Play_TempPos = TrackBar_Play.Value
     End Sub
 
-    Private Sub TrackBar_Volume_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs)
+    Private Sub TrackBar_Volume_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles TrackBar_Volume.Scroll
         Try
             If Player.Status <> PlayerControl.PlayStatus.Stopped Then
                 If Player.Status = PlayerControl.PlayStatus.Paused Then PlayButtonAction()
@@ -88,7 +88,7 @@ Partial Public Class FrmEdit
 
         Catch ex As Exception : LogsForm_Add(ex.Message & " (TrackBar_Volume_Scroll)", LogsSection.ErrorMsg) : End Try
     End Sub
-    Private Sub Button_Mute_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button_Mute_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Mute.Click
         If Player.Status <> PlayerControl.PlayStatus.Stopped Then
             If Player.Status = PlayerControl.PlayStatus.Paused Then PlayButtonAction()
             ' Button_Mute.Tag holds the mute state as the string "True" or "False".
@@ -110,15 +110,14 @@ Partial Public Class FrmEdit
 
 #End Region
 
-    Private Sub Button_TabAdjust_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button_TabAdjust_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_TabTrim.Click, Button_TabAudio.Click
         Try
-            ' A button tagged "Audio" selects Trim, and one tagged "Trim" selects Audio, so each
-            ' click switches to the other tab.
+            ' Each tab button's Tag names its tab.
             Select Case sender.Tag
                 Case "Audio"
-                    Tab_Select("Trim")
-                Case "Trim"
                     Tab_Select("Audio")
+                Case "Trim"
+                    Tab_Select("Trim")
             End Select
         Catch ex As Exception : End Try
     End Sub
@@ -158,7 +157,7 @@ Partial Public Class FrmEdit
 
 #Region "FrmClosed"
 
-    Private Sub FrmEditVideo_Activated(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub FrmEditVideo_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Activated
         ' Activated fires every time the window gains focus, so these flags make the load run
         ' once. If loading throws, FormIsLoading stays True and later activations never retry it.
         If FormIsLoaded = False And FormIsLoading = False Then
@@ -177,8 +176,8 @@ Partial Public Class FrmEdit
 
                     ' The preset list is bound only when OpenPreset reports success. Otherwise the
                     ' combo box is left as it was.
-                    If OpenPreset(DataSet, "Default.xml", Eq_Preset, Eq_Preset_User) Then
-                        ComboBox_EQ_Preset.DataSource = DataSet.Tables("PresetName") : ComboBox_EQ_Preset.DisplayMember = "PresetName"
+                    If OpenPreset(DataSet, "AudioEQ", Eq_Preset, Eq_Preset_User) Then
+                        ComboBox_EQ_Preset.DataSource = DataSet.Tables("AudioEQ") : ComboBox_EQ_Preset.DisplayMember = "MyPrimaryKey"
                     End If
                 End With
 
@@ -197,11 +196,11 @@ Partial Public Class FrmEdit
         End If
     End Sub
 
-    Private Sub FrmEditVideo_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+    Private Sub FrmEditVideo_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
         RestoreMainForm()
     End Sub
 
-    Private Sub FrmEditVideo_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub FrmEditVideo_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             ' Only a close by the user prompts to save and stops playback and timers. Other close
             ' reasons skip this block.

@@ -1,10 +1,10 @@
 Partial Public Class FrmEdit
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button_Apply_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_Apply_Click(sender As System.Object, e As System.EventArgs) Handles Button_Apply.Click, Button_Cancel.Click
 
-        ' Only Button_OK saves. Any other sender still stops playback and all timers.
-        If sender.Name = "Button_OK" Then
+        ' Only Button_Apply saves. Any other sender still stops playback and all timers.
+        If sender.Name = "Button_Apply" Then
 
             SaveFileInfo(MediaFileIndex)
 
@@ -252,7 +252,7 @@ Partial Public Class FrmEdit
         TrackPosIsDown = False
     End Sub
 
-    Private Sub UpDown_TrimEnd_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub UpDown_TrimEnd_ValueChanged(sender As System.Object, e As System.EventArgs) Handles UpDown_TrimStart.ValueChanged, UpDown_TrimEnd.ValueChanged
         Try
 
             Select Case sender.Name
@@ -303,7 +303,7 @@ Partial Public Class FrmEdit
         End Try
     End Sub
 
-    Private Sub Button_ResetTrim_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_ResetTrim_Click(sender As System.Object, e As System.EventArgs) Handles Button_ResetTrim.Click
         Try
             SomethingIsChanges = True
             PlayTrimmed(False)
@@ -323,7 +323,7 @@ Partial Public Class FrmEdit
         End Try
     End Sub
 
-    Private Sub Button_PlayTrimmed_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_PlayTrimmed_Click(sender As System.Object, e As System.EventArgs) Handles Button_PlayTrimmed.Click
         ' Toggling trimmed playback is ignored while stopped. A paused player is resumed first.
         If Player.Status <> PlayerControl.PlayStatus.Stopped Then
 
@@ -336,7 +336,7 @@ Partial Public Class FrmEdit
         End If
     End Sub
 
-    Private Sub Timer_TrimPlay_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer_TrimPlay_Tick(sender As System.Object, e As System.EventArgs) Handles Timer_TrimPlay.Tick
         ' Outside trimmed mode, a player that has stopped is started again through the Stopped
         ' branch of PlayButtonAction. This replays the whole file.
         If PlayOnlyTrimmed = False Then

@@ -36,7 +36,7 @@ Partial Public Class FrmEdit
     ''' <summary>
     ''' When Any TrackBar Values Changed
     ''' </summary>
-    Private Sub TrackBar_EQ_ValueChanged(sender As Object, e As EventArgs) Handles TrackBar_EQ_10.ValueChanged, TrackBar_EQ_9.ValueChanged, TrackBar_EQ_5.ValueChanged, TrackBar_EQ_0.ValueChanged
+    Private Sub TrackBar_EQ_ValueChanged(sender As Object, e As EventArgs) Handles TrackBar_EQ_10.ValueChanged, TrackBar_EQ_9.ValueChanged, TrackBar_EQ_8.ValueChanged, TrackBar_EQ_7.ValueChanged, TrackBar_EQ_6.ValueChanged, TrackBar_EQ_5.ValueChanged, TrackBar_EQ_4.ValueChanged, TrackBar_EQ_3.ValueChanged, TrackBar_EQ_2.ValueChanged, TrackBar_EQ_1.ValueChanged, TrackBar_EQ_0.ValueChanged
         ' Changes are applied only while a track is loaded. A stopped player ignores them, and the
         ' bar keeps its new position without affecting playback.
         If Player.Status <> PlayerControl.PlayStatus.Stopped Then
@@ -75,7 +75,7 @@ Partial Public Class FrmEdit
         End If
     End Sub
 
-    Private Sub Button_AudioReset_Click(sender As Object, e As EventArgs)
+    Private Sub Button_AudioReset_Click(sender As Object, e As EventArgs) Handles Button_AudioReset.Click, Button_AudioApplyToAll.Click
         If Player.Status <> PlayerControl.PlayStatus.Stopped Then
             If Player.Status = PlayerControl.PlayStatus.Paused Then
                 PlayButtonAction()
@@ -125,7 +125,7 @@ Partial Public Class FrmEdit
         End If
     End Sub
 
-    Private Sub Button_Audio_Stereo_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Audio_Stereo_Click(sender As Object, e As EventArgs) Handles Button_Audio_Stereo.Click, Button_Audio_Mono.Click, Button_Audio_Karaoke.Click, Button_Audio_ExtraStereo.Click
         If Player.Status <> PlayerControl.PlayStatus.Stopped Then
             If Player.Status = PlayerControl.PlayStatus.Paused Then
                 PlayButtonAction()
@@ -162,13 +162,13 @@ Partial Public Class FrmEdit
     ''' <summary>
     ''' Update EQ Bars Status When Presets Changed
     ''' </summary>
-    Private Sub ComboBox_EQ_Preset_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox_EQ_Preset_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox_EQ_Preset.SelectedIndexChanged
         UpdateEQ_Volumes(ComboBox_EQ_Preset.SelectedIndex)
 
         Try
             ' The combo index is used directly as the row index, so the combo items must follow
-            ' the table row order. Built_in is compared with the text "True".
-            If Me.DataSet.Tables("AudioEQPresets").Rows(ComboBox_EQ_Preset.SelectedIndex)("Built_in") = "True" Then
+            ' the table row order. Built-in presets have the Type "ReadOnly".
+            If Me.DataSet.Tables("AudioEQ").Rows(ComboBox_EQ_Preset.SelectedIndex)("Type") = "ReadOnly" Then
                 ' Built-in presets cannot be removed, so the remove button is disabled for them.
                 Button_RemoveEQPreset.Enabled = False
                 Button_RemoveEQPreset.BackColor = SkinColors.Color_ButtonDisable

@@ -4,7 +4,7 @@ Partial Public Class FrmEdit
     ''' <summary>
     ''' Both buttons share this handler, so the branch is picked by the sender's control name.
     ''' </summary>
-    Private Sub Button_RemoveEQPreset_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button_RemoveEQPreset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_RemoveEQPreset.Click, Button_AddEQPreset.Click
         Try
             Dim My_TestPreset_FileName As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\" & My.Application.Info.CompanyName & "\" & My.Application.Info.ProductName & "\" & My.Settings.Preset_Folder_Name & "\" & My.Settings.Equalizer_User_Preset_Name
             Select Case sender.Name
@@ -16,10 +16,10 @@ Partial Public Class FrmEdit
                     DataSet.Tables("AudioEQ").Rows(ComboBox_EQ_Preset.SelectedIndex).Delete()
                     ' The row is found by the combo box index, so combo items must stay in the
                     ' same order as the AudioEQ rows.
-                    SavePreset(DataSet, "AudioEQ", "remove", My_TestPreset_FileName)
+                    SavePreset(DataSet, "AudioEQ", "Type = 'Custom'", My_TestPreset_FileName)
 
                     UpdateEQ_Volumes(ComboBox_EQ_Preset.SelectedIndex, "Equalizer_Remove")
-                Case "Button_SaveEQPreset"
+                Case "Button_AddEQPreset"
                     Dim F As New FrmNewPreset
                     If F.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
 
@@ -71,7 +71,7 @@ Partial Public Class FrmEdit
                     row(0) = "Custom"
                     DataSet.AudioEQ.AddAudioEQRow(CType(row, AudioConverter.DataSet.AudioEQRow))
 
-                    SavePreset(DataSet, "AudioEQ", "Custom", My_TestPreset_FileName)
+                    SavePreset(DataSet, "AudioEQ", "Type = 'Custom'", My_TestPreset_FileName)
 
                     ' The new row is always appended, so the last item is the preset just saved.
                     ComboBox_EQ_Preset.SelectedIndex = ComboBox_EQ_Preset.Items.Count - 1

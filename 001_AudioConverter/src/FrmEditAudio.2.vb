@@ -67,7 +67,7 @@ Partial Public Class FrmEdit
             UpDown_TrimStart.Minimum = 0
 
             'Read the trim start
-            If GetMediaInfo(MediaData, MediaInfoType.EDIT_TRIM_START, "") <> "No" Then
+            If GetMediaInfo(MediaData, MediaInfoType.EDIT_TRIM_START, "") <> "-1" Then
                 MediaTrim_Start = MediaTools.GetMediaInfo(MediaData, MediaTools.MediaInfoType.EDIT_TRIM_START, "")
             Else
                 Select Case MediaType
@@ -85,7 +85,7 @@ Partial Public Class FrmEdit
             End If
 
             'Read the trim duration
-            If GetMediaInfo(MediaData, MediaInfoType.EDIT_TRIM_DURATION, "") = My.Resources.GlobalString.ClickPlayThenTrimAndApply Then
+            If GetMediaInfo(MediaData, MediaInfoType.EDIT_TRIM_DURATION, "") = "-1" Then
                 Select Case MediaType
                     Case MediaTools.m_MediaType.MediaType_VIDEO,
                          MediaTools.m_MediaType.MediaType_AUDIO
@@ -130,8 +130,8 @@ Partial Public Class FrmEdit
             End If
 
             ' The table row is picked by the combo index, so rows must stay in the same order as
-            ' the preset items. Remove is enabled only when that row's value is non-empty.
-            If DataSet.Tables("").Rows(ComboBox_EQ_Preset.SelectedIndex)("") = "" Then
+            ' the preset items. Remove is enabled only for a preset that is not built in.
+            If DataSet.Tables("AudioEQ").Rows(ComboBox_EQ_Preset.SelectedIndex)("Type") = "ReadOnly" Then
                 Button_RemoveEQPreset.Enabled = False
                 Button_RemoveEQPreset.BackColor = SkinColors.Color_ButtonDisable
             Else
@@ -152,10 +152,10 @@ Partial Public Class FrmEdit
 
             'Set the audio channels mode
             Select Case Channels
-                Case "2" : Button_Audio_Stereo.BackColor = SkinColors.Color_ButtonSelected
-                Case "4" : Button_Audio_ExtraStereo.BackColor = SkinColors.Color_ButtonSelected
-                Case "5" : Button_Audio_Karaoke.BackColor = SkinColors.Color_ButtonSelected
-                Case "6" : Button_Audio_Mono.BackColor = SkinColors.Color_ButtonSelected
+                Case AudioChannels_Type.Stereo : Button_Audio_Stereo.BackColor = SkinColors.Color_ButtonSelected
+                Case AudioChannels_Type.ExtraStereo : Button_Audio_ExtraStereo.BackColor = SkinColors.Color_ButtonSelected
+                Case AudioChannels_Type.Karaoke : Button_Audio_Karaoke.BackColor = SkinColors.Color_ButtonSelected
+                Case AudioChannels_Type.Mono : Button_Audio_Mono.BackColor = SkinColors.Color_ButtonSelected
             End Select
 
             Player.SelectAudio = FileList.SelectedAudio(FileIndex)
@@ -183,16 +183,16 @@ Partial Public Class FrmEdit
                 Case MediaTools.m_MediaType.MediaType_VIDEO,
                      MediaTools.m_MediaType.MediaType_AUDIO
                     ' A start at or before the source start time counts as untrimmed and is saved
-                    ' as "No". ReadFileInfo then restores it as the source start time.
+                    ' as -1 (the converter's "no trim"). ReadFileInfo then restores it as the source start time.
                     If CDec(UpDown_TrimStart.Value) <= Val(GetMediaInfo(MediaData, MediaInfoType.START_TIME, "")) Then
-                        FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_START, "No")
+                        FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_START, "-1")
                     Else
                         FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_START, UpDown_TrimStart.Value.ToString)
                     End If
                 Case MediaTools.m_MediaType.MediaType_DVD,
                      MediaTools.m_MediaType.MediaType_BD
                     If UpDown_TrimStart.Value = 0 Then
-                        FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_START, "No")
+                        FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_START, "-1")
                     Else
                         FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_START, UpDown_TrimStart.Value.ToString)
                     End If
@@ -202,10 +202,10 @@ Partial Public Class FrmEdit
             Select Case MediaType
                 Case MediaTools.m_MediaType.MediaType_VIDEO,
                      MediaTools.m_MediaType.MediaType_AUDIO
-                    ' An end at or past the full length is saved as the untrimmed marker.
+                    ' An end at or past the full length is saved as -1 (no trim).
                     ' Otherwise the saved value is the duration, e.g. end 40 and start 10 save 30.
                     If CInt(UpDown_TrimEnd.Value) >= Val(GetMediaInfo(MediaData, MediaInfoType.LENGTH, "")) Then
-                        FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_DURATION, My.Resources.GlobalString.ClickPlayThenTrimAndApply)
+                        FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_DURATION, "-1")
                     Else
                         FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_DURATION, (UpDown_TrimEnd.Value - UpDown_TrimStart.Value).ToString)
                     End If
@@ -215,11 +215,11 @@ Partial Public Class FrmEdit
                     If CInt(UpDown_TrimEnd.Value) < Val(GetMediaInfo(MediaData, MediaInfoType.DVD_TITLE_LENGTH, GetMediaInfo(MediaData, MediaInfoType.DVD_CURRENT_TITLE, ""))) Then
                         FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_DURATION, (UpDown_TrimEnd.Value - UpDown_TrimStart.Value).ToString)
                     Else
-                        FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_DURATION, My.Resources.GlobalString.ClickPlayThenTrimAndApply)
+                        FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_DURATION, "-1")
                     End If
                 Case MediaTools.m_MediaType.MediaType_BD
                     If CInt(UpDown_TrimEnd.Value) >= Val(GetMediaInfo(MediaData, MediaInfoType.BLURAY_TITLE_LENGTH, GetMediaInfo(MediaData, MediaInfoType.BLURAY_CURRENT_TITLE, ""))) Then
-                        FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_DURATION, My.Resources.GlobalString.ClickPlayThenTrimAndApply)
+                        FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_DURATION, "-1")
                     Else
                         FileData = SetMediaInfo(FileData, MediaInfoType.EDIT_TRIM_DURATION, (UpDown_TrimEnd.Value - UpDown_TrimStart.Value).ToString)
                     End If

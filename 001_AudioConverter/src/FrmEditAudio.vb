@@ -2,7 +2,7 @@ Partial Public Class FrmEdit
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub FrmEdit_Load(sender As Object, e As EventArgs)
+    Private Sub FrmEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Both flags are cleared at the start of Load; SizeChanged does nothing while FormIsLoaded
         ' is False.
         FormIsLoaded = False
@@ -96,7 +96,7 @@ Partial Public Class FrmEdit
 
             ' The mute button keeps its current state as a string in Tag, starting at "play".
             Button_Mute.Tag = "play"
-            Tab_Select("MyTabControl1")
+            Tab_Select("Trim")
 
             ' Slider sizes scale with the form's DPI factor. At a scale of 1.5 the slider widths
             ' become 12 and the slider size 27 by 27; at 1.0 they stay 8 and 18 by 18.
@@ -147,7 +147,7 @@ Partial Public Class FrmEdit
 
     End Sub
 
-    Private Sub FrmEditVideo_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub FrmEditVideo_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
         Try
             ' Trim is created in Load, so resize handling waits for FormIsLoaded; a size change
             ' raised before Load runs would otherwise hit a Nothing Trim.

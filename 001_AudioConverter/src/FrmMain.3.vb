@@ -154,7 +154,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub FileList_Edit_Click(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub FileList_Edit_Click(ByVal sender As Object, ByVal e As EventArgs)
         FileList_SelectedItemIndex = sender.Tag                    'Get selected row index
         ' Outside admin mode the edit window is modal; with Show the call returns at once and this
         ' form stays usable.

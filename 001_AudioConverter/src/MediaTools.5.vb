@@ -18,9 +18,9 @@ Partial Module MediaTools
     ''' <remarks></remarks>
     Public Function SetMediaInfo(ByVal DataStr As String, ByVal InfType As MediaInfoType, ByVal NewValue As String) As String
         Try
-            ' Items are "%"-separated, so NewValue must not contain "%" or the stored text would
-            ' split into extra items on the next read.
-            Dim InfoDataArr() As String = Split(DataStr, "%")
+            ' Items are lines (as GetMediaInfo reads them), so NewValue must not hold a line break
+            ' or the stored text would split into extra items on the next read.
+            Dim InfoDataArr() As String = Split(DataStr, vbCrLf)
             Dim i As Integer = 0
 
             ' Every item whose text starts with the key's prefix is replaced, not only the first.
@@ -98,8 +98,8 @@ Partial Module MediaTools
                         End If
 
                     Case MediaInfoType.EDIT_AUDIO_EQ_PRESET
-                        If InfoDataItem.StartsWith(Lang_EditMod_AudioEqualizer) Then
-                            InfoDataArr(i) = Lang_EditMod_AudioEqualizer + NewValue
+                        If InfoDataItem.StartsWith(MediaLabel.AppAudioEQPresetLABEL) Then
+                            InfoDataArr(i) = MediaLabel.AppAudioEQPresetLABEL + NewValue
                         End If
 
                     Case MediaInfoType.EDIT_AUDIO_EQ_VALUE
@@ -154,9 +154,9 @@ Partial Module MediaTools
                 i = i + 1
             Next
 
-            ' For example, "A=1%VIDEO_FPS=25%B=2" with VIDEO_FPS set to "30" gives
-            ' "A=1%VIDEO_FPS=30%B=2".
-            Return Join(InfoDataArr, "%")
+            ' For example, the lines "A=1", "VIDEO_FPS=25", "B=2" with VIDEO_FPS set to "30" give
+            ' "A=1", "VIDEO_FPS=30", "B=2".
+            Return Join(InfoDataArr, vbCrLf)
         Catch ex As Exception
             ' Any failure, such as a prefix that is Nothing, leaves the caller's data untouched.
             Return DataStr
