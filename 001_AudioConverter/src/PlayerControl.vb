@@ -9,6 +9,7 @@ Public Class PlayerControl
     ''' first.
     ''' </summary>
     Dim ps As Process = Nothing
+    Private LastOutputLine As String = ""
     Dim PlayCanvas As PictureBox
     Private MediaInfo_Data As String = ""
     Private MediaInfo_Type As MediaTools.m_MediaType = MediaTools.m_MediaType.MediaType_Unkown
@@ -100,9 +101,8 @@ Public Class PlayerControl
     ''' <remarks></remarks>
     Public Function GetProcessOutputLine() As String
         Try
-            ' StreamReader.ReadLine blocks the caller until the player writes a line or its output
-            ' closes.
-            Return ps.StandardOutput.ReadLine
+            ' The player's output is read as it comes (Play), so this returns its last line at once.
+            Return LastOutputLine
         Catch ex As Exception
             LogsForm_Add(ex.Message & " - PlayerControl[Protected Function GetOutput]", LogsSection.ErrorMsg)
             Return ""
@@ -193,6 +193,7 @@ Public Class PlayerControl
             ps.StartInfo.RedirectStandardInput = True
             ps.StartInfo.RedirectStandardOutput = True
             ps.StartInfo.CreateNoWindow = True
+            AddHandler ps.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then LastOutputLine = e.Data
 
             MediaInfo_Data = FileData
 
@@ -402,7 +403,7 @@ Public Class PlayerControl
             CmdArguments = ""
             Select Case MediaInfo_Type
                 Case MediaTools.m_MediaType.MediaType_VIDEO, MediaTools.m_MediaType.MediaType_AUDIO
-                    CmdArguments = " -framedrop -identify -autosync 0 -quiet -subfont-text-scale 100 " & PRM & AudioDriver & AudioPreDriverParameters & CanvasWnd & PreCmd & PreAudioFilter & " """ & MediaFile & """"
+                    CmdArguments = " -framedrop -identify -autosync 0 -subfont-text-scale 100 " & PRM & AudioDriver & AudioPreDriverParameters & CanvasWnd & PreCmd & PreAudioFilter & " """ & MediaFile & """"
                 Case MediaTools.m_MediaType.MediaType_DVD
                     CmdArguments = """dvdnav://" & Replace(MediaTools.GetMediaInfo(MediaInfo_Data, MediaTools.MediaInfoType.SOURCE_MEDIA_PATH), "\", "/", 1, -1, CompareMethod.Text) & """ " & MediaFile & " " & PRM & AudioDriver & AudioPreDriverParameters & CanvasWnd & PreCmd & PreAudioFilter
                 Case MediaTools.m_MediaType.MediaType_BD
@@ -415,6 +416,7 @@ Public Class PlayerControl
             ' Status becomes Playing only after Start succeeds. If Start throws, Status stays as
             ' it was.
             ps.Start()
+            ps.BeginOutputReadLine()
             Status = PlayerControl.PlayStatus.Playing
 
             ' These setters run only after Status is Playing, because SendCommand drops every
@@ -594,10 +596,10 @@ Public Class PlayerControl
             Return _VolumeFilter
         End Get
         Set(ByVal value As Integer)
-            SendCommand("af_clr")
-            ' The value is divided by 10, so 25 sends "af_add volnorm=2.5:0.25". af_clr runs first
-            ' and removes every filter added at runtime.
-            SendCommand("af_add volnorm=" & (value / 10).ToString & ":0.25")
+            SendCommand("af_del volnorm")
+            ' The value is divided by 10, so 25 sends "af_add volnorm=2.5:0.25". The previous
+            ' volnorm is removed first; the equalizer and the channel mode stay.
+            SendCommand("af_add volnorm=" & (value / 10).ToString(Globalization.CultureInfo.InvariantCulture) & ":0.25")
             _VolumeFilter = value
         End Set
     End Property
@@ -653,11 +655,13 @@ Public Class PlayerControl
             Return _AudioEqualizer
         End Get
         Set(ByVal value As String)
-            ' An empty value clears every runtime audio filter, not only the equalizer.
+            ' An empty value clears every runtime audio filter, not only the equalizer. MPlayer takes
+            ' one equalizer at a time, its ten gains separated by colons ("b1,...,b10" is stored).
             If value = "" Then
                 SendCommand("af_clr")
             Else
-                SendCommand("af_add equalizer=" & value.ToString)
+                SendCommand("af_del equalizer")
+                SendCommand("af_add equalizer=" & Replace(value.ToString, ",", ":"))
             End If
             _AudioEqualizer = value
         End Set
@@ -683,14 +687,13 @@ Public Class PlayerControl
             Return _Channels
         End Get
         Set(ByVal value As ChannelsType)
-            ' af_clr runs before the channel mode is sent, removing runtime filters such as the
-            ' equalizer.
-            SendCommand("af_clr")
+            ' The filter of the previous channel mode is removed first (Stereo adds none); the
+            ' equalizer stays.
+            SendCommand("af_del pan,karaoke,extrastereo")
             Select Case value
-                Case PlayerControl.ChannelsType.Stereo : SendCommand("channels stereo")
-                Case PlayerControl.ChannelsType.Mono : SendCommand("channels mono")
-                Case PlayerControl.ChannelsType.Karaoke : SendCommand("channels karaoke")
-                Case PlayerControl.ChannelsType.ExtraStereo : SendCommand("channels extrastereo")
+                Case PlayerControl.ChannelsType.Mono : SendCommand("af_add pan=2:0.5:0.5:0.5:0.5")
+                Case PlayerControl.ChannelsType.Karaoke : SendCommand("af_add karaoke")
+                Case PlayerControl.ChannelsType.ExtraStereo : SendCommand("af_add extrastereo")
             End Select
             _Channels = value
         End Set
