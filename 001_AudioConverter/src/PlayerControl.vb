@@ -193,7 +193,6 @@ Public Class PlayerControl
             ps.StartInfo.RedirectStandardInput = True
             ps.StartInfo.RedirectStandardOutput = True
             ps.StartInfo.CreateNoWindow = True
-            AddHandler ps.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then LastOutputLine = e.Data
 
             MediaInfo_Data = FileData
 
@@ -416,7 +415,15 @@ Public Class PlayerControl
             ' Status becomes Playing only after Start succeeds. If Start throws, Status stays as
             ' it was.
             ps.Start()
-            ps.BeginOutputReadLine()
+            ' The output is read on a thread of its own as it comes, so reading never holds the window.
+            Dim Output As IO.StreamReader = ps.StandardOutput
+            Threading.Tasks.Task.Run(Sub()
+                                         Dim Line As String = Output.ReadLine()
+                                         Do While Line IsNot Nothing
+                                             LastOutputLine = Line
+                                             Line = Output.ReadLine()
+                                         Loop
+                                     End Sub)
             Status = PlayerControl.PlayStatus.Playing
 
             ' These setters run only after Status is Playing, because SendCommand drops every
