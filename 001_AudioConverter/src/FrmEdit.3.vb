@@ -198,6 +198,8 @@ Partial Public Class FrmEdit
 
     Private Sub FrmEditVideo_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
         RestoreMainForm()
+        ' A closed dialog is disposed (with its player), so the next opening loads the row chosen then.
+        Me.Dispose()
     End Sub
 
     Private Sub FrmEditVideo_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing

@@ -3,12 +3,14 @@ Partial Public Class FrmEdit
 
     Private Sub Button_Apply_Click(sender As System.Object, e As System.EventArgs) Handles Button_Apply.Click, Button_Cancel.Click
 
-        ' Only Button_Apply saves. Any other sender still stops playback and all timers.
+        ' Only Button_Apply saves. Any other sender still stops playback and all timers. Either
+        ' way nothing is left to ask about when the dialog closes.
         If sender.Name = "Button_Apply" Then
 
             SaveFileInfo(MediaFileIndex)
 
         End If
+        SomethingIsChanges = False
 
         PlayCanvas.Enabled = False
         Timer_TrimPlay.Stop()
