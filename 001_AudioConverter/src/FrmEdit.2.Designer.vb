@@ -437,7 +437,6 @@ Partial Public Class FrmEdit
         Me.Button_Cancel.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Cancel.Location = New System.Drawing.Point(850, 9)
         Me.Button_Cancel.Name = "Button_Cancel"
-        Me.Button_Cancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Button_Cancel.Size = New System.Drawing.Size(134, 31)
         Me.Button_Cancel.TabIndex = 51
         Me.Button_Cancel.Text = ""
@@ -452,7 +451,6 @@ Partial Public Class FrmEdit
         Me.Button_Apply.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Button_Apply.Location = New System.Drawing.Point(709, 9)
         Me.Button_Apply.Name = "Button_Apply"
-        Me.Button_Apply.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Button_Apply.Size = New System.Drawing.Size(134, 31)
         Me.Button_Apply.TabIndex = 52
         Me.Button_Apply.Text = "Apply"

@@ -4,7 +4,7 @@ Partial Public Class FrmEdit
     Private Sub Button_Apply_Click(sender As System.Object, e As System.EventArgs) Handles Button_Apply.Click, Button_Cancel.Click
 
         ' Only Button_Apply saves. Any other sender still stops playback and all timers. Either
-        ' way nothing is left to ask about when the dialog closes.
+        ' way the dialog closes with nothing left to ask about.
         If sender.Name = "Button_Apply" Then
 
             SaveFileInfo(MediaFileIndex)
@@ -21,6 +21,7 @@ Partial Public Class FrmEdit
         TimerGetPos.Enabled = False
 
         Application.DoEvents()
+        Me.Close()
 
     End Sub
 
