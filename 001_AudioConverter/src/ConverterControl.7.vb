@@ -141,6 +141,12 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
             FFMpeg_Audio_Codec = ""
             FFMpeg_Audio_Channels = ""
             FFMpeg_AudioFilters = ""
+            ' The channel mode the editor stored; Stereo keeps the sound as it is.
+            Select Case _Edit_Audio_Channels
+                Case AudioChannels_Type.Mono : FFMpeg_AudioFilters = "aformat=channel_layouts=mono"
+                Case AudioChannels_Type.Karaoke : FFMpeg_AudioFilters = "stereotools=mlev=0.015625"
+                Case AudioChannels_Type.ExtraStereo : FFMpeg_AudioFilters = "extrastereo"
+            End Select
             FFMpeg_Video_Format = ""
             FFMpeg_Video_FPS = ""
             FFMpeg_Other_Args = ""
@@ -150,13 +156,13 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
 
             'Filters for the audio transformation
             If _Edit_AudioEqualizer <> "" AndAlso _Edit_AudioEqualizer.IndexOf("-auto") = -1 Then
-                ' Needs at least 10 comma-separated values or the indexing throws; extra values
-                ' are ignored. Values 0-8 give three full bands, value 9 only a frequency.
+                ' The ten gains (dB) the editor stores, "b1,...,b10", for MPlayer's ten octave bands
+                ' from 31.25 Hz to 16 kHz, each an octave wide; fewer than 10 values throw.
                 AudioEffects = Split(_Edit_AudioEqualizer, ",", -1, CompareMethod.Text)
-                FFMpeg_AudioEQ = String.Concat("equalizer=f=", AudioEffects(0), ":t=o:w=", AudioEffects(1), ":g=", AudioEffects(2) _
-                , ",equalizer=f=", AudioEffects(3), ":t=o:w=", AudioEffects(4), ":g=", AudioEffects(5) _
-                , ",equalizer=f=", AudioEffects(6), ":t=o:w=", AudioEffects(7), ":g=", AudioEffects(8) _
-                , ",equalizer=f=", AudioEffects(9))
+                FFMpeg_AudioEQ = ""
+                For Band As Integer = 0 To 9
+                    FFMpeg_AudioEQ = String.Concat(FFMpeg_AudioEQ, If(Band = 0, "", ","), "equalizer=f=", (31.25 * 2 ^ Band).ToString(Globalization.CultureInfo.InvariantCulture), ":t=o:w=1:g=", AudioEffects(Band))
+                Next
                 If FFMpeg_AudioEQ Is Nothing Then FFMpeg_AudioEQ = ""
             End If
 

@@ -72,7 +72,7 @@ Partial Public Class ConverterControl
                     Next
                     Lines.Add(MediaLabel.ClipInfoTotalLABEL & Tags.Count)
                     ' The row's edits, none yet (FrmEdit sets them with SetMediaInfo).
-                    Lines.AddRange({MediaLabel.AppTrimStartLABEL & "-1", MediaLabel.AppTrimDurationLABEL & "-1", MediaLabel.AppAudioVolumeLABEL & "0", MediaLabel.AppAudioEQValueLABEL & "-auto"})
+                    Lines.AddRange({MediaLabel.AppTrimStartLABEL & "-1", MediaLabel.AppTrimDurationLABEL & "-1", MediaLabel.AppAudioVolumeLABEL & "0", MediaLabel.AppAudioEQValueLABEL & "-auto", MediaLabel.AppAudioEQPresetLABEL, MediaLabel.AppAudioChannelsLABEL & MediaTools.AudioChannels_Type.Stereo})
             End Select
             If Lines.Count = 0 Then Return ""
             Lines.AddRange({MediaLabel.SourceMediaPathLABEL & FilePath, MediaLabel.OriginalMediaPathLABEL & FilePath})

@@ -70,11 +70,12 @@ Partial Module MediaTools
         Try
             Dim IsEdit As Boolean = False
             Dim File As String = FileList.GetFileData(RowIndex)
-            ' Every check runs, and any single non-empty edit value marks the row as edited.
-            If Not GetMediaInfo(File, MediaInfoType.EDIT_TRIM_DURATION, "") = "" Then
+            ' Every check runs, and any single edit value other than the probe's unset one (no trim -1,
+            ' volume 0, Stereo, equalizer -auto) marks the row as edited.
+            If Not GetMediaInfo(File, MediaInfoType.EDIT_TRIM_DURATION, "") = "-1" Then
                 IsEdit = True
             End If
-            If Not GetMediaInfo(File, MediaInfoType.EDIT_TRIM_START, "") = "" Then
+            If Not GetMediaInfo(File, MediaInfoType.EDIT_TRIM_START, "") = "-1" Then
                 IsEdit = True
             End If
             ' This counts only when the selected audio is "-1" and an audio format value is also
@@ -82,16 +83,16 @@ Partial Module MediaTools
             If FileList.SelectedAudio(RowIndex) = "-1" And Not GetMediaInfo(File, MediaInfoType.AUDIO_FORMAT, "") = "" Then
                 IsEdit = True
             End If
-            If Not GetMediaInfo(File, MediaInfoType.EDIT_AUDIO_VOLUME, "") = "" Then
+            If Not GetMediaInfo(File, MediaInfoType.EDIT_AUDIO_VOLUME, "") = "0" Then
                 IsEdit = True
             End If
-            If Not GetMediaInfo(File, MediaInfoType.EDIT_AUDIO_CHANNELS, "") = "" Then
+            If Not GetMediaInfo(File, MediaInfoType.EDIT_AUDIO_CHANNELS, "") = AudioChannels_Type.Stereo Then
                 IsEdit = True
             End If
             If Not FileList.SelectedAudio(RowIndex) = "" Then
                 IsEdit = True
             End If
-            If Not GetMediaInfo(File, MediaInfoType.EDIT_AUDIO_EQ_VALUE, "") = "" Then
+            If Not GetMediaInfo(File, MediaInfoType.EDIT_AUDIO_EQ_VALUE, "") = "-auto" Then
                 IsEdit = True
             End If
             Return IsEdit
