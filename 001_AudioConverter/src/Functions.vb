@@ -60,8 +60,9 @@ Module Functions
         Return Trim(Value) = "1"
     End Function
 
-    ''' <summary>Brings the main window back to the front when the editor closes.</summary>
+    ''' <summary>Brings the main window back to the front when the editor closes (if there is one).</summary>
     Public Sub RestoreMainForm()
+        If My.Forms.m_FrmMain Is Nothing Then Return
         If My.Forms.FrmMain.WindowState = FormWindowState.Minimized Then My.Forms.FrmMain.WindowState = FormWindowState.Normal
         My.Forms.FrmMain.Activate()
     End Sub
