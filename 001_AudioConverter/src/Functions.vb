@@ -62,7 +62,7 @@ Module Functions
 
     ''' <summary>Brings the main window back to the front when the editor closes (if there is one).</summary>
     Public Sub RestoreMainForm()
-        If My.Forms.m_FrmMain Is Nothing Then Return
+        If My.Forms.m_FrmMain Is Nothing OrElse My.Forms.m_FrmMain.IsDisposed Then Return
         If My.Forms.FrmMain.WindowState = FormWindowState.Minimized Then My.Forms.FrmMain.WindowState = FormWindowState.Normal
         My.Forms.FrmMain.Activate()
     End Sub
