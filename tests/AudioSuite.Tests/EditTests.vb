@@ -7,6 +7,7 @@ Imports Xunit
 ' 001_AudioConverter's edit dialog (FrmEdit) opened on rows of the file list as FrmMain opens it, its preview
 ' in mplayer, its equalizer presets, and the ffmpeg options the converter makes of the edits it stores.
 Public Class EditTests
+    Implements IDisposable
     Private Shared ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "EditTests_" & Process.GetCurrentProcess().Id)
     Private Shared ReadOnly Tone As String = Path.Combine(Folder, "tone.mp3")
     Private Shared ReadOnly UserPresets As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), AudioConverter.My.MyProject.Application.Info.CompanyName, AudioConverter.My.MyProject.Application.Info.ProductName, "Preset", "eq_user_preset.xml")
@@ -17,12 +18,19 @@ Public Class EditTests
         MediaTools.Setup_DataDictionary()
     End Sub
 
-    ' A list of two rows of the tone, with the media information the probe gives when a file is added.
+    Private ReadOnly OtherList As FileListControl = MainModule.FileList
+
+    ' A list of two rows of the tone, with the media information the probe gives when a file is added
+    ' (the other tests' list comes back afterwards).
     Public Sub New()
         MainModule.FileList = New FileListControl(New Panel)
         For Row As Integer = 0 To 1
             MainModule.FileList.Add("tone.mp3", "", "", "", "", "", Nothing, New ConverterControl().GetMediaInfo_RAW(ConverterControl.InputTypeName.IsAudio, Tone, ""))
         Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        MainModule.FileList = OtherList
     End Sub
 
     ' Opens the editor on a row as the row's Trim button does, and lets it start the preview.
