@@ -14,6 +14,8 @@ Partial Public Class FrmEdit
 
                     'Save
                     DataSet.Tables("AudioEQ").Rows(ComboBox_EQ_Preset.SelectedIndex).Delete()
+                    ' The deleted row leaves the table at once, so its rows stay in the list's order.
+                    DataSet.AcceptChanges()
                     ' The row is found by the combo box index, so combo items must stay in the
                     ' same order as the AudioEQ rows.
                     SavePreset(DataSet, "AudioEQ", "Type = 'Custom'", My_TestPreset_FileName)
