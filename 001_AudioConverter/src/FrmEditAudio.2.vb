@@ -108,6 +108,7 @@ Partial Public Class FrmEdit
                 UpDown_TrimEnd.Value = Player.Length
             End If
             UpDown_TrimStart.Value = Val(MediaTrim_Start)
+            TextBox_TrimStart.Text = MediaTools.Convert_TimeSecToHHMMSS(CDbl(UpDown_TrimStart.Value), False)
             Trim.SelectPoint(CInt(UpDown_TrimStart.Value), CInt(UpDown_TrimEnd.Value - UpDown_TrimStart.Value))
 
             ' A zero length leaves both maxima at 0 and nothing to edit, so the user is told and
