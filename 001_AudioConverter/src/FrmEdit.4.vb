@@ -188,6 +188,8 @@ Partial Public Class FrmEdit
     End Sub
 
     Private Sub Trim_Left_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+        ' The move events come before the handle moves, so the boxes take its last place here.
+        Trim_Left_MouseMove(sender, e)
 
         If Button_Mute.Text = "M" Then
             Player.Mute = False
@@ -246,6 +248,8 @@ Partial Public Class FrmEdit
     End Sub
 
     Private Sub Trim_Right_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+        ' The move events come before the handle moves, so the boxes take its last place here.
+        Trim_Right_MouseMove(sender, e)
 
         If Button_Mute.Text = "M" Then
             Player.Mute = False
