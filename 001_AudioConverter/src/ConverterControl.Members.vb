@@ -71,10 +71,10 @@ Partial Public Class ConverterControl
                         Lines.Add(MediaLabel.ClipInfoValueLABEL & i & MediaLabel.ClipInfoSuffixLABEL & Info(Tags(i)))
                     Next
                     Lines.Add(MediaLabel.ClipInfoTotalLABEL & Tags.Count)
-                    ' The row's edits, none yet (FrmEdit sets them with SetMediaInfo).
-                    Lines.AddRange({MediaLabel.AppTrimStartLABEL & "-1", MediaLabel.AppTrimDurationLABEL & "-1", MediaLabel.AppAudioVolumeLABEL & "0", MediaLabel.AppAudioEQValueLABEL & "-auto", MediaLabel.AppAudioEQPresetLABEL, MediaLabel.AppAudioChannelsLABEL & MediaTools.AudioChannels_Type.Stereo})
             End Select
             If Lines.Count = 0 Then Return ""
+            ' The row's edits, none yet (FrmEdit sets them with SetMediaInfo), for files and disc titles alike.
+            Lines.AddRange({MediaLabel.AppTrimStartLABEL & "-1", MediaLabel.AppTrimDurationLABEL & "-1", MediaLabel.AppAudioVolumeLABEL & "0", MediaLabel.AppAudioEQValueLABEL & "-auto", MediaLabel.AppAudioEQPresetLABEL, MediaLabel.AppAudioChannelsLABEL & MediaTools.AudioChannels_Type.Stereo})
             Lines.AddRange({MediaLabel.SourceMediaPathLABEL & FilePath, MediaLabel.OriginalMediaPathLABEL & FilePath})
             Return String.Join(vbNewLine, Lines)
         Catch ex As Exception
