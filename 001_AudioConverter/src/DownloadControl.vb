@@ -201,6 +201,7 @@ Public Class DownloadControl
                 .RedirectStandardInput = True
                 .RedirectStandardOutput = True
                 .CreateNoWindow = True
+                .WorkingDirectory = My.Application.Info.DirectoryPath ' where ".\cookies.txt" goes
             End With
         Catch ex As Exception
             MainModule.LogsForm_Add(ex.Message & " => New", MainModule.LogsSection.ErrorMsg)
