@@ -35,26 +35,29 @@ Public Class DownloaderTests
         Listener.Prefixes.Add(Prefix)
         If Reachable Then Listener.Start()
         Task.Run(Sub()
-                           Do While Listener.IsListening
-                               Try
-                                   Dim Context = Listener.GetContext()
-                                   SyncLock Requests : Requests.Add(Context.Request.Url.AbsolutePath) : End SyncLock
-                                   Dim FilePath = Path.Combine(Media, Context.Request.Url.AbsolutePath.Substring(1))
-                                   If File.Exists(FilePath) Then
-                                       Dim Bytes = File.ReadAllBytes(FilePath)
-                                       Context.Response.ContentLength64 = Bytes.Length
-                                       For Offset = 0 To Bytes.Length - 1 Step 4096
-                                           Context.Response.OutputStream.Write(Bytes, Offset, Math.Min(4096, Bytes.Length - Offset))
-                                           If Slow Then Threading.Thread.Sleep(100)
-                                       Next
-                                   ElseIf Context.Request.Url.AbsolutePath <> "/" Then
-                                       Context.Response.StatusCode = 404
-                                   End If
-                                   Context.Response.Close()
-                               Catch
-                               End Try
-                           Loop
-                       End Sub)
+                     Try
+                         Do
+                             Dim Context = Listener.GetContext()
+                             Try
+                                 SyncLock Requests : Requests.Add(Context.Request.Url.AbsolutePath) : End SyncLock
+                                 Dim FilePath = Path.Combine(Media, Context.Request.Url.AbsolutePath.Substring(1))
+                                 If File.Exists(FilePath) Then
+                                     Dim Bytes = File.ReadAllBytes(FilePath)
+                                     Context.Response.ContentLength64 = Bytes.Length
+                                     For Offset = 0 To Bytes.Length - 1 Step 4096
+                                         Context.Response.OutputStream.Write(Bytes, Offset, Math.Min(4096, Bytes.Length - Offset))
+                                         If Slow Then Threading.Thread.Sleep(100)
+                                     Next
+                                 ElseIf Context.Request.Url.AbsolutePath <> "/" Then
+                                     Context.Response.StatusCode = 404
+                                 End If
+                                 Context.Response.Close()
+                             Catch ' the client went away
+                             End Try
+                         Loop
+                     Catch ' the listener was closed
+                     End Try
+                 End Sub)
         Return Listener
     End Function
 
@@ -102,6 +105,30 @@ Public Class DownloaderTests
             Return Play(Sub() Call New FrmDownload().ShowDialog(), New Queue(Of String)({CStr(AudioConverter.My.MySettings.Default.URL_Home) & URL}), Refuse, Slow)
         End Using
     End Function
+
+    <Fact>
+    Public Sub TwoURLsInARowBecomeRowsWithTheirMediaInfo()
+        Dim Count = Val(AudioConverter.My.MySettings.Default.DownloadTime)
+        MainModule.AppTypeMode = MainModule.AppType.AppDownloader
+        AudioConverter.My.MyProject.Forms.FrmMain = Nothing
+        Dim Main As FrmMain = AudioConverter.My.MyProject.Forms.FrmMain
+        Main.Show()
+        Main.GetType().GetMethod("OnActivated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Main, {EventArgs.Empty})
+        Using Server = Serve()
+            Dim URL = CStr(AudioConverter.My.MySettings.Default.URL_Home)
+            Assert.Equal({"reminder", "reminder"}, Play(Sub()
+                                                            Main.Button_AddURL.PerformClick()
+                                                            Main.Button_AddURL.PerformClick()
+                                                        End Sub, New Queue(Of String)({URL & "dl_clip.mp4", URL & "dl_song.webm"})))
+        End Using
+        Assert.Equal(2, MainModule.FileList.Count())
+        For Each Row In {0, 1}
+            Assert.Equal({"dl_clip.mp4", "dl_song.webm"}(Row), MainModule.FileList.GetTitle(Row))
+            Assert.Contains("ID_LENGTH=2.0", MainModule.FileList.GetFileData(Row))
+        Next
+        Assert.Equal(Count + 2, Val(AudioConverter.My.MySettings.Default.DownloadTime))
+        Main.Close()
+    End Sub
 
     <Fact>
     Public Sub CancelStopsTheDownload()
