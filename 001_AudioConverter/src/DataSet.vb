@@ -2,7 +2,8 @@
 ''' The typed DataSet of the presets (read and written as XML by DataMod): the format presets
 ''' (table Preset, columns named by the Gdata.Preset_*_Value constants), the equalizer presets
 ''' (table AudioEQ: type, bands EQ1 to EQ10, MyPrimaryKey = the preset name) and the output
-''' devices that FrmSearch finds (table DirOutput).
+''' devices that FrmSearch finds (table DirOutput: a device or format, its output and image, and
+''' the maker, device type, format and title of its preset, handed on as FrmFormatSetting's start).
 ''' </summary>
 <System.ComponentModel.DesignerCategory("code")>
 Partial Public Class DataSet
@@ -18,7 +19,7 @@ Partial Public Class DataSet
         TablePreset = New PresetDataTable
         TableAudioEQ = New AudioEQDataTable
         TableDirOutput = New DataTable("DirOutput")
-        For Each Column As String In {"DeviceName", "DirOutput", "Icon", "Setting"}
+        For Each Column As String In {"DeviceName", "DirOutput", "Device_Image", Gdata.Preset_Maker_Value, Gdata.Preset_Device_Type_Value, Gdata.Preset_FormatName_Value, Gdata.Preset_Tooltips_Value}
             TableDirOutput.Columns.Add(Column, GetType(String))
         Next
         Tables.Add(TablePreset)

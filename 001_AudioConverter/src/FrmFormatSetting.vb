@@ -293,11 +293,12 @@ Public Class FrmFormatSetting
                 IconName = foundRows(e.Index)(Gdata.Preset_Icon_Name_Value)
 
                 ' This matches how icon resources are named: a leading digit gets a "_" prefix and
-                ' commas become "__".
+                ' commas become "__". An empty name stays "" (Replace would give Nothing) and is a
+                ' missing icon.
                 If IsNumeric(Microsoft.VisualBasic.Left(IconName, 1)) Then
                     IconName = "_" & IconName
                 End If
-                IconName = Replace(IconName, ",", "__")
+                IconName = IconName.Replace(",", "__")
 
                 PresetIcon = CType(My.Resources.ResourceManager.GetObject(IconName), Image)
                 ' A missing icon becomes a blank 10x10 bitmap so the text is still drawn.
@@ -768,18 +769,18 @@ Public Class FrmFormatSetting
 
             Selected_Maker = UCase(BrandName)
             ' The combo is unbound while the view filter changes, and rebound only when a button
-            ' matches. If no Tag matches, it stays unbound.
+            ' matches. If no Tag matches, it stays unbound, and a preset added later is listed
+            ' through the same filter.
             ComboBox_Preset.DataSource = Nothing
+            ' The filter is built from the same Gdata pieces used in DrawItem, SelectPreset and
+            ' GetCurrentPresetFormatSettingData. Change all four together.
+            Me.DataSet.Tables(Gdata.SettingTableName).DefaultView.RowFilter = Gdata.Filter_Maker & Selected_Maker & Gdata.Filter_Device_Type & Selected_Device_Type & Gdata.Filter_End
 
             Dim ButtonsTotal As Integer = FlowLayoutPanel_PresetName.Controls.Count - 1
 
             For TagPosition As Integer = 0 To ButtonsTotal
 
                 If UCase(FlowLayoutPanel_PresetName.Controls(TagPosition).Tag) = UCase(BrandName) Then
-                    ' The filter is built from the same Gdata pieces used in DrawItem,
-                    ' SelectPreset and GetCurrentPresetFormatSettingData. Change all four
-                    ' together.
-                    Me.DataSet.Tables(Gdata.SettingTableName).DefaultView.RowFilter = Gdata.Filter_Maker & Selected_Maker & Gdata.Filter_Device_Type & Selected_Device_Type & Gdata.Filter_End
                     FlowLayoutPanel_PresetName.Controls(TagPosition).BackColor = SkinColors.Color_ButtonSelected
                     FlowLayoutPanel_PresetName.Controls(TagPosition).Select()
                     ComboBox_Preset.DataSource = Me.DataSet.Tables(Gdata.SettingTableName)

@@ -180,13 +180,15 @@ Public Class FrmNewFormatSetting
                     ChannelsName_tmp = "auto"
             End Select
 
-            ' Only a Channels change refills the sample rate, channels and bit size lists for the
-            ' current codec, keeping the current choices by prefix match.
-            If sender.name = "ComboBox_Channels" Then
+            ' Only a Codec change refills the sample rate, channels and bit size lists for the
+            ' current codec, keeping the current choices by prefix match. Each refill raises this
+            ' handler again, and the last one has found the bitrates of the new lists.
+            If sender.name = "ComboBox_AudioCodec" Then
                 ' Available sampling frequency, channels and bit sizes
                 FillComboData(ComboBox_Samplerate, GetFormatInfo(Formatxml, "CODEC_SAMPLERATES_" & ComboBox_AudioCodec.Text), 0, "", ComboBox_Samplerate.Text)
                 FillComboData(ComboBox_Channels, GetFormatInfo(Formatxml, "CODEC_CHANNELS_" & ComboBox_AudioCodec.Text), 0, "", ChannelsName_tmp)
                 FillComboData(ComboBox_AudioBitSize, GetFormatInfo(Formatxml, "CODEC_BITSIZES_" & ComboBox_AudioCodec.Text), 0, "", ComboBox_AudioBitSize.Text)
+                Exit Sub
             End If
 
             ' Find bitrate node
