@@ -15,9 +15,9 @@ Partial Public Class FrmMain
 
             If AllowToAddFile = True Then
 
-                ' Drops are only accepted while this is the only open form and no conversion is
-                ' running.
-                If My.Application.OpenForms.Count = 1 And Not Converter.IsBusy() Then
+                ' Drops are only accepted while this is the only form shown (the wait form stays open
+                ' while hidden) and no conversion is running.
+                If My.Application.OpenForms.Cast(Of Form).Count(Function(f) f.Visible) = 1 And Not Converter.IsBusy() Then
 
                     ' Only the first dropped item decides the path. If it is a file, every dropped
                     ' path is queued; if it is a folder, only that folder is scanned.

@@ -128,7 +128,6 @@ Public Class DownloaderTests
         Next
         Assert.Equal(Count + 2, Val(AudioConverter.My.MySettings.Default.DownloadTime))
         Main.Close()
-        AudioConverter.My.MyProject.Forms.FrmWait = Nothing ' the adding's hidden wait window would refuse later drops
     End Sub
 
     <Fact>
