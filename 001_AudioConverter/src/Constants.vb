@@ -28,7 +28,7 @@ Friend Class MediaLabel
     Public Const AudioBitRateLABEL As String = "ID_AUDIO_BITRATE="
     Public Const AudioCodecLABEL As String = "ID_AUDIO_CODEC="
     Public Const AudioFormatLABEL As String = "ID_AUDIO_FORMAT="
-    Public Const AudioLanguageLabel As String = "|"
+    Public Const AudioLanguageLabel As String = ", "
     Public Const AudioNChLABEL As String = "ID_AUDIO_NCH="
     Public Const AudioRateLABEL As String = "ID_AUDIO_RATE="
     Public Const AudioTrackIDDefault As String = "0"
@@ -168,10 +168,11 @@ Friend Class Gdata
 End Class
 
 ''' <summary>
-''' Texts of the media search: the value GetMediaInfo gives when a label is not found.
+''' Texts of the media search: the value GetMediaInfo gives when a label is not found (M127), and the
+''' empty start of a track ID list, whose first ID is taken as it is.
 ''' </summary>
 Friend Class Language
-    Public Const MediaSearchErrorLABEL As String = "N/A"
+    Public Const MediaSearchErrorLABEL As String = ""
     Public Const M127 As String = "N/A"
 End Class
 

@@ -330,6 +330,8 @@ Partial Public Class ConverterControl
                 Else
                     ProcessFileName = FFmpeg
                     PS.StartInfo.RedirectStandardError = True
+                    ' Later passes read what pass 1 wrote.
+                    _Input_FileName = _ConvertPass1_FileName
                     Return Get_FFMpegParameter()
                 End If
 
@@ -341,6 +343,8 @@ Partial Public Class ConverterControl
                 Else
                     ProcessFileName = FFmpeg
                     PS.StartInfo.RedirectStandardError = True
+                    ' Later passes read what pass 1 wrote.
+                    _Input_FileName = _ConvertPass1_FileName
                     Return Get_FFMpegParameter()
                 End If
 

@@ -110,14 +110,14 @@ Partial Public Class ConverterControl
 
             Input_NamePath = PathStr
             If Left(Input_NamePath, 1) = "" Then Input_NamePath = Right(Input_NamePath, Len(Input_NamePath) - 1)
-            Input_NamePath = "" & Input_NamePath & ""
+            Input_NamePath = """" & Input_NamePath & """"
 
             Input_Type = InputType
 
             Select Case Input_Type
                 Case InputTypeName.IsVideo
                     Tmp_OutputVideoFileName = Path.Combine(TempFolder, MediaTools.MakeRandomeName(10) & ".jpg")
-                    Run_PS2(FFmpeg, " -y -i " & PathStr & " -ss " & MediaTools.Convert_TimeSecToHHMMSS(FrameSecond, False) & " -vframes " & TotalFrame.ToString & " -f image2 -qscale:v 1 " & Tmp_OutputVideoFileName & " ", ProcessReadLineMethod.ReadLine, False, True)
+                    Run_PS2(FFmpeg, " -y -i """ & PathStr & """ -ss " & MediaTools.Convert_TimeSecToHHMMSS(FrameSecond, False) & " -vframes " & TotalFrame.ToString & " -f image2 -qscale:v 1 " & Tmp_OutputVideoFileName & " ", ProcessReadLineMethod.ReadLine, False, True)
                 Case InputTypeName.IsAudio
                     Tmp_OutputVideoFileName = Path.Combine(TempFolder, MediaTools.MakeRandomeName(10) & ".jpg")
                     ' The cover picture of the audio file, if it has one.
@@ -125,11 +125,11 @@ Partial Public Class ConverterControl
                 Case InputTypeName.IsDVD
                     ' The player writes numbered frames into the out folder. The file whose name
                     ' is built from TotalFrame is the one loaded below.
-                    Run_PS2(MPlayer, " -ss 1500 " & Input_NamePath & " dvd://" & TitleNo.ToString & " -frames " & TotalFrame.ToString & " -sstep " & FrameSecond.ToString & " -vo jpeg -jpeg outdir=" & Tmp_OutputFolder, ProcessReadLineMethod.ReadLine, False, True)
-                    Tmp_OutputVideoFileName = Path.Combine(TempFolder, String.Format("", TotalFrame) & ".jpg")
+                    Run_PS2(MPlayer, " -ss 1500 -dvd-device " & Input_NamePath & " dvd://" & TitleNo.ToString & " -frames " & TotalFrame.ToString & " -sstep " & FrameSecond.ToString & " -vo jpeg:outdir=" & Tmp_OutputFolder, ProcessReadLineMethod.ReadLine, False, True)
+                    Tmp_OutputVideoFileName = Path.Combine(TempFolder, String.Format("{0:00000000}", TotalFrame) & ".jpg")
                 Case InputTypeName.IsBluray
-                    Run_PS2(MPlayerBD, " -ss 1500 " & Input_NamePath & " bluray://" & TitleNo.ToString & " -frames " & TotalFrame.ToString & " -framedrop -sstep " & FrameSecond.ToString & " -vo jpeg -jpeg outdir=" & Tmp_OutputFolder, ProcessReadLineMethod.ReadLine, False, True)
-                    Tmp_OutputVideoFileName = Path.Combine(TempFolder, String.Format("", TotalFrame) & ".jpg")
+                    Run_PS2(MPlayerBD, " -ss 1500 -bluray-device " & Input_NamePath & " bluray://" & TitleNo.ToString & " -frames " & TotalFrame.ToString & " -framedrop -sstep " & FrameSecond.ToString & " -vo jpeg:outdir=" & Tmp_OutputFolder, ProcessReadLineMethod.ReadLine, False, True)
+                    Tmp_OutputVideoFileName = Path.Combine(TempFolder, String.Format("{0:00000000}", TotalFrame) & ".jpg")
                 Case Else
                     GetScreenShot = Nothing
                     Exit Function
@@ -148,8 +148,8 @@ Partial Public Class ConverterControl
                     ' Removes every numbered frame from 1 to TotalFrame that the player wrote, not
                     ' only the one that was loaded.
                     For i = 1 To TotalFrame
-                        If My.Computer.FileSystem.FileExists(Path.Combine(TempFolder, String.Format("", i) & ".jpg")) Then
-                            My.Computer.FileSystem.DeleteFile(Path.Combine(TempFolder, String.Format("", i) & ".jpg"))
+                        If My.Computer.FileSystem.FileExists(Path.Combine(TempFolder, String.Format("{0:00000000}", i) & ".jpg")) Then
+                            My.Computer.FileSystem.DeleteFile(Path.Combine(TempFolder, String.Format("{0:00000000}", i) & ".jpg"))
                         End If
                     Next
                 Else

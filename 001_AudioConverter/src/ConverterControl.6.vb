@@ -18,7 +18,7 @@ Partial Public Class ConverterControl
                 Case InputTypeName.IsDVD
                     cOutput = cOutput & " -dvd-device " & Chr(34) & _Input_FileName & Chr(34) & " dvd://" & _Input_DiscTitle.ToString
                 Case InputTypeName.IsBluray
-                    cOutput = cOutput & "" & _Input_FileName & "" & _Input_DiscTitle.ToString
+                    cOutput = cOutput & " -bluray-device " & Chr(34) & _Input_FileName & Chr(34) & " br://" & _Input_DiscTitle.ToString
             End Select
             'Get Edit
             Dim xTrimStart As String = ""
@@ -43,7 +43,7 @@ Partial Public Class ConverterControl
                         ' seconds: 100.7 s is rounded to 101 and then divided to 33.
                         _Edit_Trim_Duration = CLng(_Edit_Trim_Duration) \ 3
                     End If
-                    xTrimDuration = " -t " & MediaTools.Convert_TimeSecToHHMMSS(_Edit_Trim_Duration, False)
+                    xTrimDuration = " -endpos " & MediaTools.Convert_TimeSecToHHMMSS(_Edit_Trim_Duration, False)
                 Else
                     xTrimDuration = ""
                 End If
@@ -58,7 +58,7 @@ Partial Public Class ConverterControl
                     Else
                         _Edit_Trim_Duration = CLng(_Input_Length) \ 3
                     End If
-                    xTrimDuration = " -t " & MediaTools.Convert_TimeSecToHHMMSS(_Edit_Trim_Duration, False)
+                    xTrimDuration = " -endpos " & MediaTools.Convert_TimeSecToHHMMSS(_Edit_Trim_Duration, False)
                 End If
             End If
             Dim cAudio As String = ""
@@ -68,14 +68,14 @@ Partial Public Class ConverterControl
                 Case -30
                     cAudio = " -oac mp3lame -audiofile " & Chr(34) & _Edit_Audio_Add & Chr(34)
                 Case Else
-                    cAudio = "" & _Edit_Audio_Selected.ToString
+                    cAudio = " -aid " & _Edit_Audio_Selected.ToString
             End Select
-            cOutput = cOutput & "" & cAudio & xTrimStart & xTrimDuration
+            cOutput = cOutput & " -ovc copy -oac copy -of lavf" & cAudio & xTrimStart & xTrimDuration
             ' The output gets a fresh random 10-character lowercase name in the temp subfolder,
             ' and the first pass writes to that same file.
-            _Output_FileName = IO.Path.Combine(IO.Path.GetTempPath, My.Settings.TempFolder & "\" & LCase(MediaTools.MakeRandomeName(10)) & ".mkv")
+            _Output_FileName = IO.Path.Combine(IO.Path.GetTempPath, My.Settings.TempFolder, LCase(MediaTools.MakeRandomeName(10)) & ".mkv")
             _ConvertPass1_FileName = _Output_FileName
-            cOutput = cOutput & " -o " & Output_FileName & Chr(34)
+            cOutput = cOutput & " -o " & Chr(34) & Output_FileName & Chr(34)
             Return cOutput
         Catch ex As Exception
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Hand)

@@ -44,6 +44,8 @@ Partial Public Class ConverterControl
                     For Each Line As String In Split(ReadProgramOutput(MPlayer, "-identify -frames 0 -vo null -ao null -nolirc -noconfig all " & Target), vbLf)
                         If Line.StartsWith("ID_") AndAlso Not Line.StartsWith("ID_EXIT") Then Lines.Add(Line.TrimEnd(vbCr))
                     Next
+                    ' A disc is known by its VIDEO_TS.IFO / INDEX.BDMV (MediaTools.GetMediaType).
+                    If Lines.Count > 0 Then Lines.Add(MediaLabel.FilenameIDLabel & IO.Path.Combine(FilePath, If(InputType = InputTypeName.IsDVD, "VIDEO_TS.IFO", "INDEX.BDMV")))
                 Case Else
                     ' ffprobe's flat report: streams_stream_0_codec_type="audio", format_tags_title="..."
                     Dim Info As New Dictionary(Of String, String)

@@ -472,15 +472,15 @@ Partial Public Class ConverterControl
                 ' until the process exits.
                 If _ConverterPaused = False Then
                     Try
-                        ' MEncoder and FFmpeg write their progress to standard error. Any other
-                        ' program name reads nothing, so the loop only polls HasExited until the
-                        ' process ends.
+                        ' MEncoder writes its progress to standard output and FFmpeg to standard
+                        ' error. Any other program name reads nothing, so the loop only polls
+                        ' HasExited until the process ends.
                         Select Case ProcessFileName
                             Case MEncoder, MEncoderBD
                                 ' ReadLine blocks until the encoder writes a line, so a cancel
                                 ' request or a Paused change is seen only after the next line
                                 ' arrives.
-                                PSData = PS.StandardError.ReadLine
+                                PSData = PS.StandardOutput.ReadLine
                                 BW.ReportProgress(GetProcessPercent(PSData))
                             Case FFmpeg
                                 PSData = PS.StandardError.ReadLine

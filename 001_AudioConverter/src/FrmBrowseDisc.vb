@@ -22,6 +22,8 @@ Public Class FrmBrowseDisc
 
     Private Sub FrmBrowseDisc_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
+            ' The caller hands the window's title on in Tag.
+            Me.Text = CStr(Me.Tag)
             ' KeyPreview is set, so Escape reaches the form even while a drive button has focus.
             ' The result is Cancel, and SelectedPath stays empty.
             Dim AllDrive As IEnumerable(Of DriveInfo) = From drive In DriveInfo.GetDrives() Where drive.DriveType = DriveType.CDRom Select drive
@@ -83,13 +85,13 @@ Public Class FrmBrowseDisc
                 ' DriveInfo.VolumeLabel throws on a drive that is not ready, so an empty drive
                 ' shows a fixed text instead of its label.
                 If AllDrive(Count).IsReady Then
-                    ' Name "D:\" gives "D:", so the label reads "(D:) " followed by the volume
-                    ' label. The button's tag is the root "D:\", which Case Else returns as
-                    ' SelectedPath.
-                    DriveName = "(" & AllDrive(Count).Name.Substring(0, 2) & ") " & AllDrive(Count).VolumeLabel
+                    ' Name "D:\" gives "D:" (a mount point such as "/media/cdrom" under Linux), so
+                    ' the label reads "(D:) " followed by the volume label. The button's tag is
+                    ' the root "D:\", which Case Else returns as SelectedPath.
+                    DriveName = "(" & AllDrive(Count).Name.TrimEnd(Path.DirectorySeparatorChar) & ") " & AllDrive(Count).VolumeLabel
                     AddItem(MediaTools.ReplaceImageColor(My.Resources.form_disc, Color.Black, SkinColors.Color_ButtonIcon, 50), DriveName, AllDrive(Count).Name, Color.Transparent)
                 Else
-                    DriveName = "(" & AllDrive(Count).Name.Substring(0, 2) & ") " & My.Resources.GlobalString.FrmBrowseDisc_MakeDriveList_NoDisc
+                    DriveName = "(" & AllDrive(Count).Name.TrimEnd(Path.DirectorySeparatorChar) & ") " & My.Resources.GlobalString.FrmBrowseDisc_MakeDriveList_NoDisc
                     ' This tag can never be a drive root. Clicks on it fall into the empty case
                     ' and leave the dialog open.
                     AddItem(MediaTools.ReplaceImageColor(My.Resources.form_disc_nodisc, Color.Black, Color.DarkGray, 50), DriveName, "AudioConverter_NoDisc", Color.Transparent)

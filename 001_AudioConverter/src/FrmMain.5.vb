@@ -119,7 +119,8 @@ Partial Public Class FrmMain
                     ' A blank or whitespace-only path is ignored.
                     If Trim(S.SelectedPath) <> "" Then
 
-                        MediaTools.AddDVD(S.SelectedPath)
+                        ' A Blu-ray folder holds BDMV; anything else is read as a DVD.
+                        If IO.Directory.Exists(IO.Path.Combine(S.SelectedPath, "BDMV")) Then MediaTools.AddBD(S.SelectedPath) Else MediaTools.AddDVD(S.SelectedPath)
 
                     End If
 

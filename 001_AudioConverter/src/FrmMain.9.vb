@@ -58,7 +58,7 @@ Partial Public Class FrmMain
                 ' DirectoryExists.
                 Select Case .Input_FormatType
                     Case ConverterControl.InputTypeName.IsDVD, ConverterControl.InputTypeName.IsBluray
-                        If UCase(Strings.Right(InputFileName, 3)) = "" Then
+                        If UCase(Strings.Right(InputFileName, 3)) = "ISO" Then
                             If Not My.Computer.FileSystem.FileExists(InputFileName) Then
                                 MessageBox.Show(InputFileName & " " & My.Resources.GlobalString.FrmMain_StartConversion_ThePathOfFileSpecifiedIsNotValid, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 LogsForm_Add("File not found: " & InputFileName, LogsSection.ErrorMsg)

@@ -56,9 +56,9 @@ Partial Module MediaTools
             WaitForm_Show(FrmMain, HasTitleNum, True)
 
             DiscTitle = GetMediaInfo(DiscInfo, MediaTools.MediaInfoType.DVD_VOLUME_ID, "")
-            ' A volume ID of "ALL" is treated as having no usable disc name.
-            If DiscTitle <> "ALL" Then
-                DiscTitle = DiscTitle & ""
+            ' A disc without a volume ID (a folder) has no usable disc name.
+            If DiscTitle <> Language.M127 Then
+                DiscTitle = DiscTitle & " "
             Else
                 DiscTitle = ""
             End If
