@@ -115,8 +115,11 @@ Public Class ExtractorTests
     <Fact>
     Public Sub DroppedVideoFilesGetRowsWithInfoAndThumbnails()
         Dim Main As FrmMain = MainWindow()
-        Dim Drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, Videos), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-        GetType(FrmMain).GetMethod("FrmMain_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Main, Drop})
+        ' One drop after the other (the wait window of the first stays hidden among the open forms).
+        For Each Video As String In Videos
+            Dim Drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, {Video}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+            GetType(FrmMain).GetMethod("FrmMain_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Main, Drop})
+        Next
         Assert.Equal(2, FileList.Count())
         For i As Integer = 0 To 1
             Assert.Equal(Path.GetFileName(Videos(i)), FileList.GetTitle(i))
