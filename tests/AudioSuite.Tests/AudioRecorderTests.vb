@@ -12,6 +12,13 @@ Public Class AudioRecorderTests
 
     Public Sub New()
         Directory.CreateDirectory(Folder)
+        ' Takes go to a folder of the tests' own (other programs empty the shared one when they close).
+        MainModule.TempFolder = Folder
+        AddHandler Answers.Tick, Sub()
+                                     For Each Dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToArray()
+                                         Act(Dialog)
+                                     Next
+                                 End Sub
         Form.Show()
         Raise(Form, "OnActivated", EventArgs.Empty)
         WaitFor(Function() Form.Button_Rec.Text = "Record")
@@ -61,13 +68,10 @@ Public Class AudioRecorderTests
         End Get
     End Property
 
-    ' Each tick hands every modal dialog that is open to Act.
+    ' Each tick hands every modal dialog that is open to the last Act given.
+    Private Act As Action(Of Form)
     Private Sub OnDialogs(Act As Action(Of Form))
-        AddHandler Answers.Tick, Sub()
-                                     For Each Dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToArray()
-                                         Act(Dialog)
-                                     Next
-                                 End Sub
+        Me.Act = Act
         Answers.Start()
     End Sub
 
@@ -206,8 +210,11 @@ Public Class AudioRecorderTests
     End Sub
 
     <Fact>
-    Public Sub PlaybackRunsThroughTheSelection()
-        Load("sine=d=2")
+    Public Sub PlaybackRunsThroughTheSelectionOfTheTake()
+        StartRecording()
+        Pump(1200)
+        Button_Stop.PerformClick()
+        WaitFor(Function() Form.Button_Save.Enabled)
         Wave.DisplayWaveformAnalyzer.SetSelection(True, 500, 1000)
         Dim Started As Date = Date.Now
         Form.Button_Play.PerformClick()
@@ -239,17 +246,22 @@ Public Class AudioRecorderTests
 
     <Fact>
     Public Sub ReminderActivateOpensTheActivationThatTheServerRefuses()
+        Dim Port As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Port.Start()
+        Dim Address As String = "http://127.0.0.1:" & CType(Port.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        Port.Stop()
+        ' The licence server's stand-in refuses every key.
         Dim Server As New Net.HttpListener
-        Server.Prefixes.Add("http://127.0.0.1:8932/")
+        Server.Prefixes.Add(Address)
         Server.Start()
         Dim Asked As String = Nothing
         Server.BeginGetContext(Sub(Result)
                                    Dim Context As Net.HttpListenerContext = Server.EndGetContext(Result)
                                    Asked = Context.Request.Url.Query
-                                   Context.Response.OutputStream.Write(Text.Encoding.ASCII.GetBytes("INVALID"), 0, 7)
+                                   Context.Response.OutputStream.Write(Text.Encoding.ASCII.GetBytes("REFUSED"), 0, 7)
                                    Context.Response.Close()
                                End Sub, Nothing)
-        Global.AudioRecorder.My.MySettings.Default("URL_Activation") = "http://127.0.0.1:8932/activate"
+        Global.AudioRecorder.My.MySettings.Default("URL_Activation") = Address & "activate"
         Dim Typed As Boolean, Message As String = Nothing
         OnDialogs(Sub(Dialog)
                       If TypeOf Dialog Is FrmNewWave Then
@@ -257,26 +269,31 @@ Public Class AudioRecorderTests
                       ElseIf TypeOf Dialog Is FrmTrialReminder Then
                           CType(Dialog, FrmTrialReminder).Button_Activate.PerformClick()
                       ElseIf TypeOf Dialog Is FrmActivate Then
+                          If Message IsNot Nothing Then Dialog.Close()
                           If Typed Then Exit Sub
                           Typed = True
-                          CType(Dialog, FrmActivate).TextBox_Code.Text = "ABCD-1234"
-                          Raise(CType(Dialog, FrmActivate).TextBox_Code, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-                          Dialog.Close()
+                          Dim Code As TextBox = CType(Dialog, FrmActivate).TextBox_Code
+                          Code.Text = "ABCD-1234"
+                          ' Posted, so that the message box it opens comes after this tick.
+                          Dialog.BeginInvoke(New Action(Sub() Raise(Code, "OnKeyDown", New KeyEventArgs(Keys.Enter))))
                       Else
                           Message = Dialog.Text
                           Dialog.Close()
                       End If
                   End Sub)
         Form.Button_Rec.PerformClick()
-        Server.Close()
+        Answers.Stop()
+        Server.Stop()
         Assert.Contains("key=ABCD-1234", Asked)
         Assert.Equal("Attention", Message)
-        Assert.Equal(Activate.LicenseReportType.Trial, Activate.App_IsActivated)
+        Assert.Equal(Activate.LicenseReportType.Trial, Activate.IsAppActivated())
+        Assert.Equal("Record Audio (Not activated)", Form.Text)
         Button_Stop.PerformClick()
     End Sub
 
     <Fact>
     Public Sub ClosingAsksToSaveThenEmptiesTheTempFolder()
+        MainModule.TempFolder = ""
         StartRecording()
         Pump(500)
         Button_Stop.PerformClick()
