@@ -194,7 +194,7 @@ Partial Public Class FileListControl
     End Function
     Public Function GetScreenShot(ByVal RowIndex As Integer) As Image
         Try
-            Return FilePanelScreenShot(RowIndex).Image
+            Return FilePanelScreenShot(RowIndex).BackgroundImage
         Catch ex As Exception
             LogsForm_Add(ex.Message & "Error at Get Screen shoot picbox for Index:" & RowIndex.ToString & "Count:" & Count().ToString & " item : ", LogsSection.ErrorMsg)
             Return Nothing

@@ -246,8 +246,9 @@ Partial Public Class FrmMain
         Dim sender_ButtonName As Object
         Dim strOriginalMediaPath As String
         Try           'Get index of the selected file
-            ' The Tag of the control the menu was opened on holds the row index.
-            strFileName_Full = CType(CType(sender, ToolStripMenuItem).Owner, ContextMenuStrip).SourceControl.Tag
+            ' The row index the right click stored before it opened the menu (Mono's menu keeps no
+            ' SourceControl when shown by Show).
+            strFileName_Full = FileList_SelectedItemIndex
 
             FileList_SelectedItemIndex = strFileName_Full             'Get selected file Index
             sender_ButtonName = sender.Name

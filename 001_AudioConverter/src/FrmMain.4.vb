@@ -73,7 +73,7 @@ Partial Public Class FrmMain
                         ' Every file is renamed inside the one Try. An exception on one file stops
                         ' the loop, files already retitled keep their new names, and the rest are
                         ' left as they were.
-                        FileList.SetTitle(FileId, CStr(MediaTools.GetMediaInfo(FileList.GetFileData(FileId), MediaTools.MediaInfoType.FILENAME_ID, "")))
+                        FileList.SetTitle(FileId, IO.Path.GetFileName(CStr(MediaTools.GetMediaInfo(FileList.GetFileData(FileId), MediaTools.MediaInfoType.FILENAME_ID, ""))))
                     Next
 
             End Select
