@@ -332,7 +332,7 @@ Public Class PlayerControl
             PRM = ""
             Select Case VideoOutputDriver
                 Case PlayerControl.VideoDrivers.Null : PRM = "null"
-                Case PlayerControl.VideoDrivers.OpenGL : PRM = "gl,xv,x11" '高質播放
+                Case PlayerControl.VideoDrivers.OpenGL : PRM = "xv,x11" '高質播放
                 Case PlayerControl.VideoDrivers.DirectX : PRM = "xv" '一般直接輸出
                 Case PlayerControl.VideoDrivers.Direct3D : PRM = "direct3d" '高速播放
                 Case PlayerControl.VideoDrivers.PNG_File : PRM = "PNG"
