@@ -768,13 +768,15 @@ Public Class FrmFormatSetting
             Next
 
             Selected_Maker = UCase(BrandName)
-            ' The combo is unbound while the view filter changes, and rebound only when a button
-            ' matches. If no Tag matches, it stays unbound, and a preset added later is listed
-            ' through the same filter.
+            ' The combo is unbound while the view filter changes, then rebound, also when no
+            ' button matches (as adding a preset rebinds it): the list always holds the rows that
+            ' DrawItem and SelectPreset index.
             ComboBox_Preset.DataSource = Nothing
             ' The filter is built from the same Gdata pieces used in DrawItem, SelectPreset and
             ' GetCurrentPresetFormatSettingData. Change all four together.
             Me.DataSet.Tables(Gdata.SettingTableName).DefaultView.RowFilter = Gdata.Filter_Maker & Selected_Maker & Gdata.Filter_Device_Type & Selected_Device_Type & Gdata.Filter_End
+            ComboBox_Preset.DataSource = Me.DataSet.Tables(Gdata.SettingTableName)
+            ComboBox_Preset.DisplayMember = Gdata.Preset_Tooltips_Value
 
             Dim ButtonsTotal As Integer = FlowLayoutPanel_PresetName.Controls.Count - 1
 
@@ -783,8 +785,6 @@ Public Class FrmFormatSetting
                 If UCase(FlowLayoutPanel_PresetName.Controls(TagPosition).Tag) = UCase(BrandName) Then
                     FlowLayoutPanel_PresetName.Controls(TagPosition).BackColor = SkinColors.Color_ButtonSelected
                     FlowLayoutPanel_PresetName.Controls(TagPosition).Select()
-                    ComboBox_Preset.DataSource = Me.DataSet.Tables(Gdata.SettingTableName)
-                    ComboBox_Preset.DisplayMember = Gdata.Preset_Tooltips_Value
                     Exit For
                 End If
             Next 'TagPosition

@@ -65,6 +65,7 @@ Public Class PresetTests
 
         Presets = OpenPresets()
         Assert.Equal(1, UserRows(Presets))
+        Assert.Equal(1, Presets.ComboBox_Preset.Items.Count)
         Presets.Close()
     End Sub
 
@@ -79,7 +80,7 @@ Public Class PresetTests
         Assert.Equal(0, UserRows(Presets))
         Presets.Close()
         Presets = OpenPresets()
-        Assert.Equal(0, UserRows(Presets))
+        Assert.Equal(0, Presets.ComboBox_Preset.Items.Count)
 
         ' the MP3 maker, as the dialog's start sets it up for an MP3 preset
         Dim Setting As Type = GetType(FrmFormatSetting)
