@@ -132,6 +132,9 @@ Public Class AudioRecorderTests
     <Fact>
     Public Sub TakeRecordedWithAPauseLandsInTheEditor()
         Assert.Equal("Record Audio (Not activated)", Form.Text)
+        Dim Volume As TrackBar = CType(Form.Panel_Top.Controls("TrackBar_Volume"), TrackBar)
+        Volume.Value = 50
+        Raise(Volume, "OnScroll", EventArgs.Empty)
         StartRecording()
         Pump(1000)
         Form.Button_Rec.PerformClick()
@@ -142,6 +145,7 @@ Public Class AudioRecorderTests
         WaitFor(Function() Form.Button_Save.Enabled)
         Assert.InRange(Wave.TotalTime, 1800, 2600)
         Assert.Equal({37800, 2, 16}, {Wave.GetSoundInfo(0), Wave.GetSoundInfo(1), Wave.GetSoundInfo(2)})
+        Assert.InRange(Peak(Directory.GetFiles(Folder, "*.wav").Single()), 0.24, 0.26)
         Assert.Equal("ready", Form.Button_Rec.Tag)
     End Sub
 
