@@ -8,7 +8,9 @@ dotnet build tests/AudioSuite.Tests/AudioSuite.Tests.vbproj -nologo -v q -clp:Er
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: *//')
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 mkdir -p tests/out
-xvfb-run -a mono "$runner" tests/AudioSuite.Tests/bin/Debug/AudioSuite.Tests.dll -noshadow -parallel none -xml tests/out/results.xml "$@"
+rm -f tests/out/results.xml
+# a test left waiting on a dialog ends the run instead of holding it
+timeout 1800 xvfb-run -a mono "$runner" tests/AudioSuite.Tests/bin/Debug/AudioSuite.Tests.dll -noshadow -parallel none -xml tests/out/results.xml "$@"
 code=$?
 python3 - <<'PY'
 import xml.etree.ElementTree as ET
