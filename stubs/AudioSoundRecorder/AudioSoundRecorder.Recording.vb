@@ -348,7 +348,8 @@ Namespace AudioSoundRecorder
 
         Public Function Pause() As enumErrorCodes
             If State <> enumRecorderStates.Recording Then Return enumErrorCodes.ERR_GENERIC
-            RecordTimer_Tick(Nothing, Nothing)
+            WriteDue()
+            If State <> enumRecorderStates.Recording Then Return enumErrorCodes.ERR_GENERIC
             RecordClock.Stop()
             State = enumRecorderStates.Paused
             RaiseEvent RecordingPaused(Me, EventArgs.Empty)
@@ -365,9 +366,11 @@ Namespace AudioSoundRecorder
 
         Private Sub OnStopping()
             If State = enumRecorderStates.Stopped Then Return
-            If State = enumRecorderStates.Recording Then RecordTimer_Tick(Nothing, Nothing)
-            RecordTimer.Stop()
+            ' Stopped first, so that a Stop from a handler of the last events finds nothing to stop.
+            Dim WasRecording As Boolean = State = enumRecorderStates.Recording
             State = enumRecorderStates.Stopped
+            RecordTimer.Stop()
+            If WasRecording Then WriteDue()
             Dim Result As Boolean = True
             Try
                 WriteHeader()
@@ -386,9 +389,12 @@ Namespace AudioSoundRecorder
             RaiseEvent RecordingStopped(Me, New RecordingStoppedEventArgs With {.bResult = Result})
         End Sub
 
-        ' Writes the tone samples due since the last tick, then the meters' values.
         Private Sub RecordTimer_Tick(sender As Object, e As EventArgs)
-            If State <> enumRecorderStates.Recording Then Return
+            If State = enumRecorderStates.Recording Then WriteDue()
+        End Sub
+
+        ' Writes the tone samples due since the last write, then the meters' values.
+        Private Sub WriteDue()
             Dim Due As Long = Math.Max(0, RecordClock.ElapsedMilliseconds - DelayTime) * TakeRate \ 1000 - FramesWritten
             If Due <= 0 Then Return
             Dim Block(CInt(Due) - 1) As Single, Peak As Single = 0
