@@ -20,6 +20,7 @@ Public Class AudioRecorderTests
                                      Next
                                  End Sub
         Form.Show()
+        ' Activated (which sets the recorder up) comes from a window manager; xvfb-run has none.
         Raise(Form, "OnActivated", EventArgs.Empty)
         WaitFor(Function() Form.Button_Rec.Text = "Record")
     End Sub
