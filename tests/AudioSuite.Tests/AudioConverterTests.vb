@@ -16,36 +16,6 @@ Public Class AudioConverterTests
         Next
     End Sub
 
-    ' Runs Answer on the first open form of type T (a message box when T is Form and the name
-    ' matches) as soon as it shows, while the caller's modal loop runs.
-    Private Shared Function Answer(TypeName As String, Action As Action(Of Form)) As Timer
-        Dim Tick As New Timer With {.Interval = 100}
-        AddHandler Tick.Tick, Sub()
-                                  For Each Open As Form In Application.OpenForms
-                                      If Open.GetType.Name = TypeName AndAlso Open.Visible Then
-                                          Tick.Stop()
-                                          Action(Open)
-                                          Exit For
-                                      End If
-                                  Next
-                              End Sub
-        Tick.Start()
-        Return Tick
-    End Function
-
-    ' Raises a control's event as the window system would (OnActivated, OnKeyDown, ...).
-    Private Shared Sub Raise(Target As Control, Method As String, Args As EventArgs)
-        Target.GetType.GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {Args.GetType}, Nothing).Invoke(Target, {Args})
-    End Sub
-
-    Private Shared Sub Wait(Milliseconds As Integer)
-        Dim Until As Date = Now.AddMilliseconds(Milliseconds)
-        While Now < Until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-    End Sub
-
     <Theory>
     <InlineData("-ex", "AppExtractor")>
     <InlineData("-dl", "AppDownloader")>

@@ -251,22 +251,8 @@ Public Class AudioRecorderTests
 
     <Fact>
     Public Sub ReminderActivateOpensTheActivationThatTheServerRefuses()
-        Dim Port As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Port.Start()
-        Dim Address As String = "http://127.0.0.1:" & CType(Port.LocalEndpoint, Net.IPEndPoint).Port & "/"
-        Port.Stop()
-        ' The licence server's stand-in refuses every key.
-        Dim Server As New Net.HttpListener
-        Server.Prefixes.Add(Address)
-        Server.Start()
-        Dim Asked As String = Nothing
-        Server.BeginGetContext(Sub(Result)
-                                   Dim Context As Net.HttpListenerContext = Server.EndGetContext(Result)
-                                   Asked = Context.Request.Url.Query
-                                   Context.Response.OutputStream.Write(Text.Encoding.ASCII.GetBytes("REFUSED"), 0, 7)
-                                   Context.Response.Close()
-                               End Sub, Nothing)
-        Global.AudioRecorder.My.MySettings.Default("URL_Activation") = Address & "activate"
+        Dim Server As New RefusingLicenceServer
+        Global.AudioRecorder.My.MySettings.Default("URL_Activation") = Server.Address & "activate"
         Dim Typed As Boolean, Message As String = Nothing
         OnDialogs(Sub(Dialog)
                       If TypeOf Dialog Is FrmNewWave Then
@@ -289,7 +275,7 @@ Public Class AudioRecorderTests
         Form.Button_Rec.PerformClick()
         Answers.Stop()
         Server.Stop()
-        Assert.Contains("key=ABCD-1234", Asked)
+        Assert.Contains("key=ABCD-1234", Server.Asked)
         Assert.Equal("Attention", Message)
         Assert.Equal(Activate.LicenseReportType.Trial, Activate.IsAppActivated())
         Assert.Equal("Record Audio (Not activated)", Form.Text)

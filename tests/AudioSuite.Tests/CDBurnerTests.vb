@@ -145,22 +145,8 @@ Public Class CDBurnerTests
 
     <Fact>
     Public Sub ReminderActivateOpensTheActivationThatTheServerRefuses()
-        Dim Port As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Port.Start()
-        Dim Address As String = "http://127.0.0.1:" & CType(Port.LocalEndpoint, Net.IPEndPoint).Port & "/"
-        Port.Stop()
-        ' The licence server's stand-in refuses every key.
-        Dim Server As New Net.HttpListener
-        Server.Prefixes.Add(Address)
-        Server.Start()
-        Dim Asked As String = Nothing
-        Server.BeginGetContext(Sub(Result)
-                                   Dim Context As Net.HttpListenerContext = Server.EndGetContext(Result)
-                                   Asked = Context.Request.Url.Query
-                                   Context.Response.OutputStream.Write(Text.Encoding.ASCII.GetBytes("REFUSED"), 0, 7)
-                                   Context.Response.Close()
-                               End Sub, Nothing)
-        CDBurner.My.MySettings.Default("URL_Activation") = Address & "activate"
+        Dim Server As New RefusingLicenceServer
+        CDBurner.My.MySettings.Default("URL_Activation") = Server.Address & "activate"
         Form.AddFiles({MakeAudio("a.wav", 1)})
         Dim Typed As String = Nothing, Message As String = Nothing
         OnDialogs(Sub(Dialog)
@@ -185,7 +171,7 @@ Public Class CDBurnerTests
         WaitFor(Function() Form.Button_Back.Visible)
         Server.Stop()
         Assert.Equal("True", Typed)
-        Assert.Contains("key=ABCD", Asked)
+        Assert.Contains("key=ABCD", Server.Asked)
         Assert.Equal("Attention", Message)
         Assert.Equal(CDBurner.Activate.LicenseReportType.Trial, CDBurner.Activate.IsAppActivated())
         Assert.True(Form.Button_Back.Visible)

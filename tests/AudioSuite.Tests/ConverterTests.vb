@@ -25,14 +25,6 @@ Public Class ConverterTests
         Next
     End Sub
 
-    Private Shared Function Tool(Name As String, Arguments As String) As String
-        Using P As Process = Process.Start(New ProcessStartInfo(Name, Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-            P.StandardError.ReadToEndAsync()
-            Dim Output As String = P.StandardOutput.ReadToEnd()
-            P.WaitForExit()
-            Return Output
-        End Using
-    End Function
 
     ' codec, sample rate, channels and duration of a file's first audio stream, as ffprobe reads them
     Private Shared Function Probe(File As String) As String

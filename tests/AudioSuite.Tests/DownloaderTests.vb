@@ -26,10 +26,7 @@ Public Class DownloaderTests
     ' Serves Media on a free port of 127.0.0.1 (404 for a missing file; Slow: 4 KiB every 100 ms) and points the
     ' connection check there, or (Reachable False) at that port closed.
     Private Function Serve(Optional Slow As Boolean = False, Optional Reachable As Boolean = True) As HttpListener
-        Dim Port As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        Port.Start()
-        Dim Prefix = "http://127.0.0.1:" & CType(Port.LocalEndpoint, IPEndPoint).Port & "/"
-        Port.Stop()
+        Dim Prefix = FreeAddress()
         AudioConverter.My.MySettings.Default("URL_Home") = Prefix
         Dim Listener As New HttpListener()
         Listener.Prefixes.Add(Prefix)

@@ -43,14 +43,6 @@ Public Class EditTests
         Return Edit
     End Function
 
-    Private Shared Sub Wait(Milliseconds As Integer)
-        Dim Until As Date = Now.AddMilliseconds(Milliseconds)
-        While Now < Until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-    End Sub
-
     Private Shared Function Player(Edit As FrmEdit) As PlayerControl
         Return CType(GetType(FrmEdit).GetField("Player", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Edit), PlayerControl)
     End Function

@@ -29,16 +29,6 @@ Public Class ExtractorTests
         If MainModule.FileList Is Nothing Then MainModule.FileList = New FileListControl(New Panel)
     End Sub
 
-    Private Shared Function Tool(Name As String, Arguments As String) As String
-        Dim Start As New ProcessStartInfo(Name, Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
-        Start.EnvironmentVariables("VIDEO_FORMAT") = "PAL"
-        Using P As Process = Process.Start(Start)
-            P.StandardError.ReadToEndAsync()
-            Dim Output As String = P.StandardOutput.ReadToEnd()
-            P.WaitForExit()
-            Return Output
-        End Using
-    End Function
 
     ' The codecs of a file's streams and its duration, as ffprobe reads them ("mp3/10.031000").
     Private Shared Function Probe(File As String) As String

@@ -40,14 +40,6 @@ Public Class FileListTests
         MediaTools.AddFile(Files)
     End Sub
 
-    Private Shared Sub Wait(Milliseconds As Integer)
-        Dim Until As Date = Now.AddMilliseconds(Milliseconds)
-        While Now < Until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-    End Sub
-
     ' Control Index of the row collection Name (FilePanelRow, FilePanelRemove, ...).
     Private Shared Function Row(Name As String, Index As Integer) As Control
         Return CType(CType(GetType(FileListControl).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(FileList), IList)(Index), Control)
@@ -65,21 +57,6 @@ Public Class FileListTests
     Private Shared Function Playing() As String
         Return String.Join(" ", Process.GetProcessesByName("mplayer").Select(Function(P) File.ReadAllText("/proc/" & P.Id & "/cmdline")).Where(Function(C) C.Contains(Files(2))))
     End Function
-
-    ' Runs Action on the first visible open form of type TypeName as soon as it shows, during a modal loop.
-    Private Shared Sub Answer(TypeName As String, Action As Action(Of Form))
-        Dim Tick As New Timer With {.Interval = 300}
-        AddHandler Tick.Tick, Sub()
-                                  For Each Open As Form In Application.OpenForms
-                                      If Open.GetType.Name = TypeName AndAlso Open.Visible Then
-                                          Tick.Stop()
-                                          Action(Open)
-                                          Exit Sub
-                                      End If
-                                  Next
-                              End Sub
-        Tick.Start()
-    End Sub
 
     <Fact>
     Public Sub RowsAreSelectedMovedAndRemoved()

@@ -23,25 +23,6 @@ Public Class PresetTests
         If Directory.Exists(Config) Then Directory.Delete(Config, True)
     End Sub
 
-    Private Shared Sub Raise(Target As Control, Method As String, Args As EventArgs)
-        Target.GetType.GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {Args.GetType}, Nothing).Invoke(Target, {Args})
-    End Sub
-
-    ' Runs Action on the first visible form of that type name as soon as it shows, while a modal loop runs.
-    Private Shared Sub Answer(TypeName As String, Action As Action(Of Form))
-        Dim Tick As New Timer With {.Interval = 100}
-        AddHandler Tick.Tick, Sub()
-                                  For Each Open As Form In Application.OpenForms
-                                      If Open.GetType.Name = TypeName AndAlso Open.Visible Then
-                                          Tick.Stop()
-                                          Action(Open)
-                                          Exit For
-                                      End If
-                                  Next
-                              End Sub
-        Tick.Start()
-    End Sub
-
     Private Shared Function OpenPresets() As FrmFormatSetting
         Dim Presets As New FrmFormatSetting
         Presets.Show()

@@ -7,15 +7,8 @@ Imports Microsoft.Win32
 Imports Xunit
 
 Public Class StartPanelTests
-    Private Shared ReadOnly Server As String = "http://127.0.0.1:" & FreePort() & "/"
+    Private Shared ReadOnly Server As String = FreeAddress()
     Private Shared ReadOnly Requests As New List(Of String)
-
-    Private Shared Function FreePort() As Integer
-        Dim Probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        Probe.Start()
-        FreePort = CType(Probe.LocalEndpoint, IPEndPoint).Port
-        Probe.Stop()
-    End Function
 
     ' The addresses of the settings point at a listener on this machine that answers every request with Answer.
     Private Shared Function Serve(Answer As String) As HttpListener
