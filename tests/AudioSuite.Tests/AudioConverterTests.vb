@@ -99,6 +99,11 @@ Public Class AudioConverterTests
 
     <Fact>
     Public Sub ClosingSavesTheSettingsAndWipesTheTempFolder()
+        ' A new user: the test host's user.config goes, so every setting holds its default, untouched.
+        For Each Config As String In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories)
+            If Config.Contains("AudioSuite.Tests") Then IO.File.Delete(Config)
+        Next
+        AudioConverter.My.Settings.Reload()
         MainModule.TempFolder = ""
         Dim Temp As String = MainModule.Create_TempFolder()
         IO.File.WriteAllText(IO.Path.Combine(Temp, "part.wav"), "")
@@ -111,6 +116,9 @@ Public Class AudioConverterTests
         Assert.False(IO.Directory.Exists(Temp))
         AudioConverter.My.Settings.Reload()
         Assert.Equal(Temp, AudioConverter.My.Settings.History_OpenFolder)
+        Assert.Equal("AutoRename", AudioConverter.My.Settings.Setting_OutputFileNameAction)
+        Assert.Equal("True", AudioConverter.My.Settings.Setting_AutomaticallyCheckUpdate)
+        Assert.Equal("True", AudioConverter.My.Settings.SendReport)
     End Sub
 
 End Class
