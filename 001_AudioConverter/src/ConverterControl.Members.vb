@@ -55,21 +55,24 @@ Partial Public Class ConverterControl
                     If Not Info.ContainsKey("format_duration") Then Return ""
                     Lines.AddRange({MediaLabel.FilenameIDLabel & FilePath, MediaLabel.DemuxerIDLabel & Info("format_format_name"), MediaLabel.LengthLABEL & Info("format_duration"), MediaLabel.SeekableLABEL & "1", MediaLabel.DVDCurrentTitleLABEL & "0"})
                     Dim AudioID As Integer = 0
+                    Dim TagPrefix As String = "format_tags_"
                     For Each Key As String In Info.Keys.Where(Function(K) K.EndsWith("_codec_type")).ToList()
                         Dim S As String = Key.Replace("codec_type", "")
                         If Info(Key) = "audio" Then
                             Lines.AddRange({MediaLabel.AudioTrackIDLabel & AudioID, MediaLabel.AudioCodecLABEL & Info(S & "codec_name"), MediaLabel.AudioFormatLABEL & Info(S & "codec_tag_string"),
                                             MediaLabel.AudioBitRateLABEL & Val(If(IsNumeric(Info(S & "bit_rate")), Info(S & "bit_rate"), Info("format_bit_rate"))),
                                             MediaLabel.AudioRateLABEL & Info(S & "sample_rate"), MediaLabel.AudioNChLABEL & Info(S & "channels")})
+                            ' Ogg keeps its tags (Vorbis comments) in the audio stream, not in the format.
+                            If AudioID = 0 AndAlso Not Info.Keys.Any(Function(K) K.StartsWith("format_tags_")) Then TagPrefix = S & "tags_"
                             AudioID += 1
                         ElseIf Info(Key) = "video" AndAlso Info(S & "disposition_attached_pic") <> "1" Then
                             Lines.AddRange({MediaLabel.VideoFormatLABEL & Info(S & "codec_name"), MediaLabel.VideoCodecLABEL & Info(S & "codec_name"), MediaLabel.VideoWidthLABEL & Info(S & "width"),
                                             MediaLabel.VideoHeightLABEL & Info(S & "height"), MediaLabel.VideoFPSLABEL & Val(Info(S & "avg_frame_rate")), MediaLabel.VideoCodecASPECT & Info(S & "display_aspect_ratio")})
                         End If
                     Next
-                    Dim Tags As List(Of String) = Info.Keys.Where(Function(K) K.StartsWith("format_tags_")).ToList()
+                    Dim Tags As List(Of String) = Info.Keys.Where(Function(K) K.StartsWith(TagPrefix)).ToList()
                     For i As Integer = 0 To Tags.Count - 1
-                        Lines.Add(MediaLabel.ClipInfoNameLabel & i & MediaLabel.ClipInfoSuffixLABEL & Tags(i).Substring(12))
+                        Lines.Add(MediaLabel.ClipInfoNameLabel & i & MediaLabel.ClipInfoSuffixLABEL & Tags(i).Substring(TagPrefix.Length))
                         Lines.Add(MediaLabel.ClipInfoValueLABEL & i & MediaLabel.ClipInfoSuffixLABEL & Info(Tags(i)))
                     Next
                     Lines.Add(MediaLabel.ClipInfoTotalLABEL & Tags.Count)

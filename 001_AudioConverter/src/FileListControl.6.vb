@@ -27,6 +27,8 @@ Partial Public Class FileListControl
             Try
                 SelectRow(CInt(sender.Tag), MultiSelect)
                 MultiSelect = False
+                ' The list keeps the focus, so the form's KeyPreview sees the arrow keys after a click.
+                HostPanelName.Focus()
                 RaiseEvent FileRow_Click(sender, e)
             Catch ex As Exception
                 LogsForm_Add(ex.Message & " Error when set FileRow_Click in: " & sender.Tag & " Count: " & Count().ToString() & " item : ", LogsSection.ErrorMsg)

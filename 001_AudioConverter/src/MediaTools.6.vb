@@ -161,7 +161,7 @@ Partial Module MediaTools
 
                     rawInfo = converter.GetMediaInfo_RAW(inputType, filePath, "")
                     If rawInfo = "" Then
-                        Return
+                        Exit For
                     End If
                     If GetMediaType(rawInfo) = m_MediaType.MediaType_VIDEO Then inputType = ConverterControl.InputTypeName.IsVideo
                     sourceInfo = New FileInfo(filePath)

@@ -64,6 +64,8 @@ Public Class FileListTests
         Assert.Equal("a_song.mp3,b_track.wav,c_clip.mp4", Titles())
         Click(Row("FilePanelRow", 1))
         Assert.True(FileList.Selected(1))
+        ' The list holds the focus, so the window's KeyPreview sees the keys that follow the click.
+        Assert.True(Main.Panel_FileListMain.Focused)
         Assert.Equal(1, CInt(FileList_SelectedItemIndex))
         FileList.WhenKeyPressed(New KeyEventArgs(Keys.End))
         Assert.True(FileList.Selected(2) And Not FileList.Selected(1))
@@ -185,6 +187,19 @@ Public Class FileListTests
         Main.ContextMenu_FileList.Close()
         Main.StripMenu_Remove.PerformClick()
         Assert.Equal("b_track.wav,c_clip.mp4,c_clip.mp4", Titles())
+    End Sub
+
+    <Fact>
+    Public Sub AnOggFilesTagsReachItsRowAndAnUnreadableFileEndsTheAdd()
+        Emptied()
+        Dim Ogg As String = Path.Combine(Folder, "tagged.ogg")
+        Process.Start(New ProcessStartInfo("ffmpeg", "-v error -y -f lavfi -i sine=d=2 -metadata title=""Ogg Title"" """ & Ogg & """") With {.UseShellExecute = False}).WaitForExit()
+        File.WriteAllText(Path.Combine(Folder, "unreadable.mp3"), "not audio")
+        MediaTools.AddFile({Ogg, Path.Combine(Folder, "unreadable.mp3")})
+        Assert.Equal("tagged.ogg", Titles())
+        Assert.Contains("Ogg Title", FileList.GetFileData(0))
+        Assert.False(AudioConverter.My.MyProject.Forms.FrmWait.Visible)
+        Assert.True(MediaTools.WaitForm_ShowedForm.Enabled)
     End Sub
 
     <Fact>
