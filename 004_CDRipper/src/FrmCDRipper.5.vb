@@ -29,9 +29,10 @@ Partial Public Class FrmCDRipper
                     Me.m_bCddbInfoAvailable = True
 
                 Else
-                    ' A failed lookup keeps the track list filled by FillTracksList and only
-                    ' changes the disc display.
+                    ' A failed lookup keeps the track list filled by FillTracksList, changes the
+                    ' disc display and forgets an earlier disc's info.
                     ShowDiscInfo(DiscInfoType.Disc_ReadyNoCDDB)
+                    Me.m_bCddbInfoAvailable = False
                 End If
             Else
                 Me.m_bCddbInfoAvailable = False

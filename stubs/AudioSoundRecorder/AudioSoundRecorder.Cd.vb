@@ -13,9 +13,9 @@ Namespace AudioSoundRecorder
 
     Public Enum enumCdStatus
         nomedia = 0
-        cdsEmpty = 1
-        cdsStopped = 2
-        cdsPaused = 3
+        cdsStopped = 1
+        cdsPaused = 2
+        cdsEmpty = 3
         cdsPlaying = 4
     End Enum
 
@@ -129,7 +129,8 @@ Namespace AudioSoundRecorder
                 Dim Tracks As New List(Of CdTrack)
                 For Each FileName As String In Files
                     Dim Track As New CdTrack With {.File = FileName}
-                    For Each Line As String In RunProgram("ffprobe", "-v error -show_entries format=duration:format_tags -of default=nw=1 " & Quote(FileName)).Split(New Char() {ChrW(10), ChrW(13)}, StringSplitOptions.RemoveEmptyEntries)
+                    ' Ogg keeps its tags in the audio stream; ffprobe prints them before the format's, which win.
+                    For Each Line As String In RunProgram("ffprobe", "-v error -select_streams a:0 -show_entries format=duration:format_tags:stream_tags -of default=nw=1 " & Quote(FileName)).Split(New Char() {ChrW(10), ChrW(13)}, StringSplitOptions.RemoveEmptyEntries)
                         Dim Pair As String() = Line.Split(New Char() {"="c}, 2)
                         If Pair.Length < 2 Then Continue For
                         If Pair(0) = "duration" Then
@@ -236,8 +237,7 @@ Namespace AudioSoundRecorder
         End Function
 
         Public Function CdGetStatus(nCdDriveIndex As Short) As enumCdStatus
-            If TrayOpen Then Return enumCdStatus.nomedia
-            If ReadDisc().Count = 0 Then Return enumCdStatus.cdsEmpty
+            If TrayOpen OrElse ReadDisc().Count = 0 Then Return enumCdStatus.cdsEmpty
             Return enumCdStatus.cdsStopped
         End Function
 

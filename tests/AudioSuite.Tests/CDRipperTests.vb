@@ -88,6 +88,54 @@ Public Class CDRipperTests
     End Sub
 
     <Fact>
+    Public Sub EjectEmptiesTheListAndASecondEjectReadsTheDiscAgain()
+        Using Form = Start(Disc)
+            WaitFor(Function() Form.Label_AuthorValue.Text <> "" And Tracks(Form).Items.Count = 3)
+            Form.Button_Eject.PerformClick()
+            WaitFor(Function() Tracks(Form).Items.Count = 0)
+            Assert.Equal(0, Tracks(Form).Items.Count)
+            Assert.False(Form.Button_Next1.Enabled)
+            Form.Button_Eject.PerformClick()
+            WaitFor(Function() Tracks(Form).Items.Count = 3 And Form.Button_Next1.Enabled)
+            Assert.Equal("Album", Form.Label_AlbumValue.Text)
+        End Using
+    End Sub
+
+    ' An Ogg disc keeps its tags in the audio streams; a disc without tags put in after it is not found, so its
+    ' tracks are ripped under their numbers.
+    <Fact>
+    Public Sub AnOggDiscIsFoundAndADiscNotFoundAfterItRipsUnderTheTrackNumber()
+        Dim Drive = Path.Combine(Root, "ogg")
+        Dim Output = Path.Combine(Root, "out-ogg")
+        For Each Folder In {Drive, Output}
+            If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+            Directory.CreateDirectory(Folder)
+        Next
+        Process.Start(New ProcessStartInfo("ffmpeg", "-y -v error -f lavfi -i sine=duration=2 -metadata artist=Singer -metadata title=Song ""01.ogg""") With {.UseShellExecute = False, .WorkingDirectory = Drive}).WaitForExit()
+        Using Form = Start(Drive, Output), Continuer As New Timer With {.Interval = 100}
+            AddHandler Continuer.Tick, Sub()
+                                           For Each Reminder In Application.OpenForms.OfType(Of CDRipper.FrmTrialReminder)().ToList()
+                                               Reminder.Button_Continue.PerformClick()
+                                           Next
+                                       End Sub
+            Continuer.Start()
+            WaitFor(Function() Form.Label_AuthorValue.Text <> "" And Tracks(Form).Items.Count = 1)
+            Assert.Equal("Singer", Form.Label_AuthorValue.Text)
+            Assert.Equal("Song", Tracks(Form).Items(0).SubItems(2).Text)
+            ' The disc is changed for one whose file carries no tags.
+            File.Delete(Path.Combine(Drive, "01.ogg"))
+            File.Copy(Path.Combine(Disc, "03 c.wav"), Path.Combine(Drive, "01.wav"))
+            WaitFor(Function() Tracks(Form).Items.Count = 1 AndAlso Tracks(Form).Items(0).SubItems(2).Text <> "Song")
+            Form.Button_Next1.PerformClick()
+            Form.Button_Next2.PerformClick()
+            Form.ComboBox_OutputFormat.SelectedItem = "WAV"
+            Form.Button_Convert.PerformClick()
+            WaitFor(Function() Form.Panel_Finished.Visible)
+            Assert.Equal({"Audio Track 1.wav"}, Directory.GetFiles(Output).Select(Function(F) Path.GetFileName(F)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NoDriveAndNoDiscLeaveNothingToRip()
         Using Form = Start("")
             WaitFor(Function() Not Form.TableLayoutPanel_Drive.Visible)
