@@ -239,7 +239,7 @@ Partial Class FrmMain
         '
         'Button_Help
         '
-        Me.Button_Help.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.Button_Help.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Button_Help.BackColor = System.Drawing.Color.LimeGreen
         Me.Button_Help.Cursor = System.Windows.Forms.Cursors.Default
         Me.Button_Help.FlatAppearance.BorderSize = 0
@@ -256,7 +256,7 @@ Partial Class FrmMain
         '
         'Button_Setting
         '
-        Me.Button_Setting.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.Button_Setting.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Button_Setting.BackColor = System.Drawing.Color.LimeGreen
         Me.Button_Setting.Cursor = System.Windows.Forms.Cursors.Default
         Me.Button_Setting.FlatAppearance.BorderSize = 0
@@ -337,7 +337,7 @@ Partial Class FrmMain
         '
         'Button_Activate
         '
-        Me.Button_Activate.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.Button_Activate.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Button_Activate.BackColor = System.Drawing.Color.LimeGreen
         Me.Button_Activate.Cursor = System.Windows.Forms.Cursors.Default
         Me.Button_Activate.FlatAppearance.BorderSize = 0

@@ -72,10 +72,14 @@ Public Class StartPanelTests
 
         Using Launcher As Form = Activator.CreateInstance(Assembly.LoadFile(Path.Combine(Folder, "StartPanel.exe")).GetType("StartPanel.FrmMain"))
             Launcher.Show()
+            Dim Gear = Launcher.Controls.Find("Button_Setting", True)(0)
+            Dim Top = Gear.Top
             For Each Tile In {"Button_App1", "Button_App2", "Button_App3", "Button_App4", "Button_App5", "Button_App6"}
                 CType(Launcher.Controls.Find(Tile, True)(0), Button).PerformClick()
                 Assert.True(Launcher.Visible)
             Next
+            ' The buttons at the top right keep their place while the launcher hides and shows again.
+            Assert.Equal(Top, Gear.Top)
         End Using
 
         Dim Started = File.ReadAllLines(Path.Combine(Folder, "started.txt"))
