@@ -70,7 +70,6 @@ Partial Public Class FrmAudioRecorder
 
     Private Sub Label_Time_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_SelectionStart.MouseLeave, Label_SelectionEnd.MouseLeave
         sender.ForeColor = SkinColors.Color_ButtonText
-        sender.ForeColor = SkinColors.Color_FileList_BackColor
     End Sub
 
 #End Region
@@ -78,10 +77,11 @@ Partial Public Class FrmAudioRecorder
 #Region "Edits"
 
     ''' <summary>
-    ''' Both labels are shown again, not only the one that was replaced by this edit box.
+    ''' The edit box hides and both labels are shown again, not only the one that was replaced by this edit box.
     ''' </summary>
     Private Sub Edit_Time_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Edit_SelectionStart.LostFocus, Edit_SelectionEnd.LostFocus
         sender.ReadOnly = False
+        sender.Visible = False
 
         'Show the labels again
         Label_SelectionStart.Visible = True

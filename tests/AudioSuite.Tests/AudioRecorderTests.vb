@@ -205,6 +205,12 @@ Public Class AudioRecorderTests
         Raise(Form, "Label_Time_Click", Form.Label_SelectionStart, EventArgs.Empty)
         Form.Edit_SelectionStart.Text = "00:01.250"
         Raise(Form.Edit_SelectionStart, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        ' Leaving the box shows the label again, readable, with the selection's start.
+        Raise(Form.Edit_SelectionStart, "OnLostFocus", EventArgs.Empty)
+        Raise(Form.Label_SelectionStart, "OnMouseLeave", EventArgs.Empty)
+        Assert.False(Form.Edit_SelectionStart.Visible)
+        Assert.Equal("00:01.250", Form.Label_SelectionStart.Text)
+        Assert.Equal(SkinColors.Color_ButtonText, Form.Label_SelectionStart.ForeColor)
         Raise(Form, "Label_Time_Click", Form.Label_SelectionEnd, EventArgs.Empty)
         Form.Edit_SelectionEnd.Text = "00:02.500"
         Raise(Form.Edit_SelectionEnd, "OnKeyDown", New KeyEventArgs(Keys.Enter))
