@@ -12,6 +12,7 @@ Public Class DownloadControl
 
     Private BW As BackgroundWorker
     Private PS As Process
+    Private ErrorsRead As New Threading.ManualResetEvent(False)
 
     Private _ProcessPriority As ProcessPriorityClass
     Private _ProcessResult As String
@@ -59,7 +60,7 @@ Public Class DownloadControl
                     If Trim(RemainingLine) <> "" Then _ProcessResult &= RemainingLine & vbCrLf
                     RemainingLine = PS.StandardOutput.ReadLine()
                 End While
-                PS.WaitForExit() 'and for the last stderr lines
+                ErrorsRead.WaitOne() 'and for the last stderr lines (a second WaitForExit would race Cancel's)
             End If
 
             ' A non-zero exit code is reported to RunWorkerCompleted as a cancellation.
@@ -304,7 +305,8 @@ Public Class DownloadControl
         PS = New Process With {.StartInfo = Info}
         ' youtube-dl writes its warnings and errors to stderr; it is read as it comes, so its pipe never fills.
         _ProcessErrors = ""
-        AddHandler PS.ErrorDataReceived, Sub(sender, e) If Trim(e.Data) <> "" Then _ProcessErrors &= e.Data & vbCrLf
+        ErrorsRead.Reset()
+        AddHandler PS.ErrorDataReceived, Sub(sender, e) If e.Data Is Nothing Then ErrorsRead.Set() Else If Trim(e.Data) <> "" Then _ProcessErrors &= e.Data & vbCrLf
         PS.Start()
         PS.BeginErrorReadLine()
         Try
