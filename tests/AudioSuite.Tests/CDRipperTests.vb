@@ -112,13 +112,8 @@ Public Class CDRipperTests
             Directory.CreateDirectory(Folder)
         Next
         Process.Start(New ProcessStartInfo("ffmpeg", "-y -v error -f lavfi -i sine=duration=2 -metadata artist=Singer -metadata title=Song ""01.ogg""") With {.UseShellExecute = False, .WorkingDirectory = Drive}).WaitForExit()
-        Using Form = Start(Drive, Output), Continuer As New Timer With {.Interval = 100}
-            AddHandler Continuer.Tick, Sub()
-                                           For Each Reminder In Application.OpenForms.OfType(Of CDRipper.FrmTrialReminder)().ToList()
-                                               Reminder.Button_Continue.PerformClick()
-                                           Next
-                                       End Sub
-            Continuer.Start()
+        Answer("FrmTrialReminder", Sub(Reminder) CType(Reminder, CDRipper.FrmTrialReminder).Button_Continue.PerformClick())
+        Using Form = Start(Drive, Output)
             WaitFor(Function() Form.Label_AuthorValue.Text <> "" And Tracks(Form).Items.Count = 1)
             Assert.Equal("Singer", Form.Label_AuthorValue.Text)
             Assert.Equal("Song", Tracks(Form).Items(0).SubItems(2).Text)

@@ -54,6 +54,38 @@ Friend Module TestSupport
         Port.Stop()
     End Function
 
+    ' A converter set up for one row's media information and a preset's row as FrmMain.StartConversion sets it; the
+    ' caller sets the pass count and the output file name.
+    Function Prepared(Data As String, Row As DataRow) As AudioConverter.ConverterControl
+        Dim Converter As New AudioConverter.ConverterControl()
+        With Converter
+            .ResetAll()
+            .Input_FormatType = AudioConverter.MediaTools.GetMediaType(Data)
+            .Input_FileName = AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.SOURCE_MEDIA_PATH, "")
+            .Input_DiscTitle = CInt(CDbl(AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.DVD_CURRENT_TITLE, "")))
+            .Input_Length = CDbl(AudioConverter.MediaTools.GetMediaInfo(Data, If(.Input_FormatType = AudioConverter.ConverterControl.InputTypeName.IsDVD, AudioConverter.MediaTools.MediaInfoType.DVD_TITLE_LENGTH, AudioConverter.MediaTools.MediaInfoType.LENGTH), .Input_DiscTitle.ToString))
+            .Input_AudioCodec = AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.AUDIO_CODEC, "")
+            .Input_AudioSampleRate = AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.AUDIO_RATE, "")
+            .Input_AudioBitrate = AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.AUDIO_BITRATE, "")
+            .Input_AudioChannels = AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.AUDIO_NCH, "")
+            .Edit_Trim_Start = CDbl(AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.EDIT_TRIM_START, ""))
+            .Edit_Trim_Duration = CDbl(AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.EDIT_TRIM_DURATION, ""))
+            .Edit_AudioEqualizer = AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.EDIT_AUDIO_EQ_VALUE, "")
+            .Edit_Audio_Volume = CInt(CDbl(AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.EDIT_AUDIO_VOLUME, "")))
+            .Edit_Audio_Channels = AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.EDIT_AUDIO_CHANNELS, "")
+            .Edit_Audio_Selected = AudioConverter.MediaTools.GetMediaInfo(Data, AudioConverter.MediaTools.MediaInfoType.AUDIO_ID, "")
+            .Output_FormatType = CStr(Row("FormatSettingType"))
+            .Output_FormatTitle = CStr(Row("FormatName"))
+            .Output_Format = CStr(Row("FormatName"))
+            .Output_AudioCodec = CStr(Row("AudioCodec"))
+            .Output_AudioBitrate = CInt(CDbl(Row("AudioBitRate")))
+            .Output_AudioChannels = CStr(Row("AudioChannels"))
+            .Output_AudioSampleRate = CStr(Row("AudioSampleRate"))
+            .Output_AudioBitSize = CInt(CDbl(Row("AudioBitSize")))
+        End With
+        Return Converter
+    End Function
+
 End Module
 
 ' The licence server's stand-in on a free port of 127.0.0.1: it refuses the first key it is asked about and
