@@ -181,6 +181,9 @@ Partial Public Class ConverterControl
             ' missing, and kept in Output_DestFolder for later passes.
             If Output_DestFolder <> "" Then
                 iProcessPath = CreateOutputFolder(Output_DestFolder, "", True, False)
+                If iProcessPath = "" Then
+                    Return False
+                End If
             Else
                 iProcessPath = CreateOutputFolder(iProcessPath, "", True, False)
                 If iProcessPath = "" Then
