@@ -412,13 +412,13 @@ Partial Public Class ConverterControl
             Dim NewFileIndex As Int64 = 0
             Dim I As Int32 = 0
             While I <= 32768
-                If InStr(_ConvertedFileInfoList, TagInfo & "[" & I.ToString & "]=""") <= 0 Then
+                If InStr(_ConvertedFileInfoList, UCase(TagInfo) & "[" & I.ToString & "]=""") <= 0 Then
                     NewFileIndex = I
                     Exit While
                 End If
                 I += 1
             End While
-            _ConvertedFileInfoList &= TagInfo & "[" & NewFileIndex.ToString & "]=""" & value & """" & vbNewLine
+            _ConvertedFileInfoList &= UCase(TagInfo) & "[" & NewFileIndex.ToString & "]=""" & value & """" & vbNewLine
         End Set
     End Property
 
@@ -507,9 +507,10 @@ Partial Public Class ConverterControl
                 e.Cancel = True
             End If
         Catch ex As Exception
-            ' Errors are sent to the log instead of being rethrown, so the worker still completes
-            ' normally afterwards.
+            ' Errors are sent to the log instead of being rethrown, and the run is reported as
+            ' cancelled, the same as an encoder failure.
             LogsForm_Add(ex.Message & " (An error occured while processing " & ProcessFileName & ")", LogsSection.ErrorMsg)
+            e.Cancel = True
         End Try
     End Sub
 
