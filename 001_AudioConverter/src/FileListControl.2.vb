@@ -32,9 +32,9 @@ Partial Public Class FileListControl
                         FilePanelInfo(I).Text = FilePanelInfo(I + 1).Text
                         FilePanelData(I).Text = FilePanelData(I + 1).Text
                         FilePanelStatus(I).Text = FilePanelStatus(I + 1).Text
-                        ' Shifted rows come up unchecked; rows above RowIndex keep their check
-                        ' state.
-                        FilePanelSelect(I).Checked = False
+                        ' Shifted rows take the moved row's check state; rows above RowIndex keep
+                        ' their check state.
+                        FilePanelSelect(I).Checked = FilePanelSelect(I + 1).Checked
                         ' This must follow the screenshot Tag copy, because EditedTag re-tags the
                         ' marker from FilePanelScreenShot(I).Tag.
                         EditedTag(I, FilePanelEditedTag(I + 1).Visible)

@@ -81,6 +81,10 @@ Public Class FileListTests
         Assert.Equal("b_track.wav,a_song.mp3", Titles())
         Assert.Same(Thumbnail, CType(Row("FilePanelScreenShot", 1), PictureBox).BackgroundImage)
         Assert.StartsWith("2 ", Main.Label_FileListTotal.Text)
+        ' A selected row keeps its selection when a row above it is removed and it moves up.
+        Click(Row("FilePanelRow", 1))
+        Click(Row("FilePanelRemove", 0))
+        Assert.True(FileList.Selected(0))
         Main.Button_FileListRemoveAll.PerformClick()
         Assert.Equal(0, FileList.Count)
     End Sub
