@@ -241,7 +241,7 @@ Partial Public Class FileListControl
                         ' After the Add, Items.Count is one past the new item, so this tests the
                         ' ID of the following entry. An empty ID there makes that following entry
                         ' the preselected one.
-                        If subtitleIDs(FilePanelSubtitle(i).Items.Count).ToString = "" Then subtitleIndex = FilePanelSubtitle(i).Items.Count
+                        If FilePanelSubtitle(i).Items.Count <= UBound(subtitleIDs) AndAlso subtitleIDs(FilePanelSubtitle(i).Items.Count).ToString = "" Then subtitleIndex = FilePanelSubtitle(i).Items.Count
                     Else
                         ' A blank name becomes an empty separator entry only once the list already
                         ' holds more than one item.
