@@ -48,11 +48,11 @@ Partial Public Class FileListControl
             If index <> -1 Then
                 Dim Total As Integer = FilePanelRow.Count
                 Dim I As Integer = 0
-                ' Passes indices 0 through Count. Index Count is one past the last row and is
-                ' dropped by SelectRow's range check. Each row is toggled, so rows that were
-                ' already checked end up unchecked.
+                ' Walks indices 0 through Count. Index Count is one past the last row and is
+                ' skipped. Only unchecked rows are passed to SelectRow, so rows that were
+                ' already checked stay checked.
                 Do While I <= Total
-                    SelectRow(I, True)
+                    If I < Total AndAlso Not FilePanelSelect(I).Checked Then SelectRow(I, True)
                     I += 1
                 Loop
             Else
