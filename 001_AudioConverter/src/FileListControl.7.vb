@@ -49,7 +49,7 @@ Partial Public Class FileListControl
             Dim progressAngle As Single = 3.6 * percentage
 
             Dim percent_image = New Bitmap(PicBox.Width, PicBox.Height)
-            Dim drawing = Graphics.FromImage(percent_image)
+            Using drawing = Graphics.FromImage(percent_image)
 
             Using currentPen = New Pen(CurrentProgressColor, Tickness),
                         remainPen = New Pen(RemainProgressColor, Tickness)
@@ -57,7 +57,9 @@ Partial Public Class FileListControl
                 drawing.SmoothingMode = SmoothingMode.AntiAlias
 
                 ' Gray background
-                drawing.FillRectangle(New SolidBrush(Color.FromArgb(130, 00, 00, 00)), 0, 0, PicBox.Width, PicBox.Height)
+                Using backBrush = New SolidBrush(Color.FromArgb(130, 00, 00, 00))
+                    drawing.FillRectangle(backBrush, 0, 0, PicBox.Width, PicBox.Height)
+                End Using
                 ' Draw remaining progress
 
                 drawing.DrawArc(remainPen, rect, 360, 360)
@@ -77,6 +79,7 @@ Partial Public Class FileListControl
                 Dim coord = New Point(CType((rect.Left + (rect.Width / 2) - (stringSize.Width / 2)), Integer),
                                       CType((rect.Top + (rect.Height / 2) - (stringSize.Height / 2)), Integer))
                 drawing.DrawString(percentText, fontToDraw, FontColor, coord)
+            End Using
             End Using
 
             Dim cur_Pos As New Point With {.X = 10, .Y = 10}
@@ -128,10 +131,10 @@ Partial Public Class FileListControl
             ' The strip is one pixel high, so the gradient runs left to right from Color1 to
             ' Color2.
             Dim PicBitmap As New Bitmap(WidthSize, 1)
-            Dim linGrBrush As New LinearGradientBrush(New PointF(0, 0), New PointF(PicBitmap.Width, PicBitmap.Height), Color1, Color2)
-
-            Dim pGraph As Graphics = Graphics.FromImage(PicBitmap)
-            pGraph.FillRectangle(linGrBrush, New RectangleF(0, 0, PicBitmap.Width, PicBitmap.Height))
+            Using linGrBrush As New LinearGradientBrush(New PointF(0, 0), New PointF(PicBitmap.Width, PicBitmap.Height), Color1, Color2),
+                  pGraph As Graphics = Graphics.FromImage(PicBitmap)
+                pGraph.FillRectangle(linGrBrush, New RectangleF(0, 0, PicBitmap.Width, PicBitmap.Height))
+            End Using
             Return PicBitmap
         Catch ex As Exception
             LogsForm_Add(ex.Message & "-MakePulseColor", LogsSection.ErrorMsg)
