@@ -111,9 +111,9 @@ Partial Public Class FileListControl
                                 Loop
                                 SetTitle(From, Trim(X))
                             Case Rename_All.SentenceCase
-                                ' An empty title makes the length -1, which Strings.Right rejects;
-                                ' the catch then stops all remaining rows.
-                                Title1 = UCase$(Strings.Left(GetTitle(From), 1)) & LCase$(Strings.Right(GetTitle(From), GetTitle(From).Length - 1))
+                                ' Mid from the second character gives "" for an empty or
+                                ' one-letter title.
+                                Title1 = UCase$(Strings.Left(GetTitle(From), 1)) & LCase$(Strings.Mid(GetTitle(From), 2))
                                 SetTitle(From, Title1)
                             Case Rename_All.LowerCase
                                 ' Only the base name changes case, and GetFileNameWithoutExtension
@@ -195,6 +195,7 @@ Partial Public Class FileListControl
                 ' Detach from the host before RemoveAt, since Item needs the list entry to find
                 ' the control.
                 HostForm.Controls.Remove(Item(Count - 1))
+                Item(Count - 1).Dispose()
                 List.RemoveAt(Count - 1)
             End If
         End Sub
@@ -228,6 +229,7 @@ Partial Public Class FileListControl
         Public Sub Remove()
             If Count > 0 Then
                 HostForm.Controls.Remove(Item(Count - 1))
+                Item(Count - 1).Dispose()
                 List.RemoveAt(Count - 1)
             End If
         End Sub
