@@ -42,6 +42,7 @@ Partial Public Class FileListControl
                 ' The control is read through Item before RemoveAt, because once the entry is gone
                 ' it can no longer be found to detach from the host panel.
                 HostForm.Controls.Remove(Item(MyBase.Count - 1))
+                Item(MyBase.Count - 1).Dispose()
                 MyBase.List.RemoveAt(MyBase.Count - 1)
             End If
         End Sub
@@ -76,6 +77,7 @@ Partial Public Class FileListControl
         Public Sub Remove()
             If MyBase.Count > 0 Then
                 HostForm.Controls.Remove(Item(MyBase.Count - 1))
+                Item(MyBase.Count - 1).Dispose()
                 MyBase.List.RemoveAt(MyBase.Count - 1)
             End If
         End Sub
@@ -105,6 +107,7 @@ Partial Public Class FileListControl
         Public Sub Remove()
             If MyBase.Count > 0 Then
                 HostForm.Controls.Remove(Item(MyBase.Count - 1))
+                Item(MyBase.Count - 1).Dispose()
                 MyBase.List.RemoveAt(MyBase.Count - 1)
             End If
         End Sub
@@ -134,6 +137,7 @@ Partial Public Class FileListControl
         Public Sub Remove()
             If MyBase.Count > 0 Then
                 HostForm.Controls.Remove(Item(MyBase.Count - 1))
+                Item(MyBase.Count - 1).Dispose()
                 MyBase.List.RemoveAt(MyBase.Count - 1)
             End If
         End Sub
@@ -163,6 +167,7 @@ Partial Public Class FileListControl
         Public Sub Remove()
             If MyBase.Count > 0 Then
                 HostForm.Controls.Remove(Item(MyBase.Count - 1))
+                Item(MyBase.Count - 1).Dispose()
                 MyBase.List.RemoveAt(MyBase.Count - 1)
             End If
         End Sub
