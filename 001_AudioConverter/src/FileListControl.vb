@@ -89,7 +89,6 @@ Partial Public Class FileListControl
     Public Sub New(CanvasControl As Panel)
         Try
             HostPanelName = CanvasControl
-            CanvasControl.SetAutoScrollMargin(RowRight, RowTop)
 
             FilePanelRow = New ThumbListView_Panel(CanvasControl)
 
@@ -125,6 +124,7 @@ Partial Public Class FileListControl
             RowLeft = 15 * dpivalue
             RowRight = 15 * dpivalue
             RowTop = 15 * dpivalue
+            CanvasControl.SetAutoScrollMargin(RowRight, RowTop)
             RowDistance = 10 * dpivalue
             ' These are public, so callers may resize the thumbnail after construction. With the
             ' defaults, the thumbnail height equals the full row height.
