@@ -209,20 +209,20 @@ Partial Public Class FileListControl
             If Me.RowBorderSize > 0 And Me.HostPanelName.Tag = CanvasStatus.List_Idle Then
                 '### Add Row Border (Not Selected/List Idle)
                 If Not Me.FilePanelSelect(sender.Tag).Checked Then
-                    Using BrushColor = New SolidBrush(Me.RowBorderColor)
+                    Using BrushColor = New SolidBrush(Me.RowBorderColor), BorderPen = New Pen(BrushColor, Me.RowBorderSize)
                         ' The pen stroke is centred on the rectangle's edge, so it is inset by
                         ' half the border and shrunk by the whole border to stay inside the row.
                         ' For a 4-pixel border on a 200-wide row, the rectangle starts at 2 and is
                         ' 196 wide, so the stroke covers 0 to 200.
                         e.Graphics.DrawRectangle(
-                            New Pen(BrushColor, Me.RowBorderSize), Me.RowBorderSize \ 2, Me.RowBorderSize \ 2,
+                            BorderPen, Me.RowBorderSize \ 2, Me.RowBorderSize \ 2,
                             sender.Width - Me.RowBorderSize, sender.Height - Me.RowBorderSize)
                     End Using
                 Else
                     '### Add Row Border (Selected/List Idle)
-                    Using BrushColor = New SolidBrush(Me.RowBackColorSelected)
+                    Using BrushColor = New SolidBrush(Me.RowBackColorSelected), BorderPen = New Pen(BrushColor, Me.RowBorderSize)
                         e.Graphics.DrawRectangle(
-                            New Pen(BrushColor, Me.RowBorderSize), Me.RowBorderSize \ 2, Me.RowBorderSize \ 2,
+                            BorderPen, Me.RowBorderSize \ 2, Me.RowBorderSize \ 2,
                             sender.Width - Me.RowBorderSize, sender.Height - Me.RowBorderSize)
                     End Using
                 End If
