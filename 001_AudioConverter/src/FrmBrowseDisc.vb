@@ -177,7 +177,7 @@ Public Class FrmBrowseDisc
 
                         If opf_Folder.ShowDialog(Me) = DialogResult.OK Then
                             SelectedPath = opf_Folder.SelectedPath
-                            My.Settings.History_OpenDisc = opf_Folder.SelectedPath
+                            My.Settings.History_OpenFolder = opf_Folder.SelectedPath
                         End If
 
                         MainModule.AllowToAddFile = True
