@@ -246,6 +246,9 @@ Public Class FrmDownload
                 LogsForm_Add(ex.Message & " - Check Internet Connectivity", LogsSection.ErrorMsg)
                 FormElementsStatus(FormStatus.Idle)
             End If
+            PlayList = ""
+            PlayListTotal = 0
+            PlayListIndex = 0
         End Try
 
     End Sub
@@ -337,7 +340,7 @@ Public Class FrmDownload
                 ProgressBar_Download.Value = 100
                 Dim allExtension() As String = Split(".avi|.wmv|.mpg|.mpeg|.mp4|.m4v|.mov|.flv|.3gp|.3g2|.webm|.vob|.mts", "|", -1, CompareMethod.Text)
                 For index As Integer = 0 To UBound(allExtension)
-                    Dim nextFile As String = Replace(DownloadFileName, IO.Path.GetExtension(DownloadFileName), allExtension(index))
+                    Dim nextFile As String = IO.Path.ChangeExtension(DownloadFileName, allExtension(index))
                     If My.Computer.FileSystem.FileExists(nextFile) = True Then
                         ' add all files
                         MediaTools.AddFile(Split(nextFile, "|", -1, CompareMethod.Text), True)
