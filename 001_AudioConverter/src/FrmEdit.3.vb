@@ -63,7 +63,7 @@ Partial Public Class FrmEdit
     End Sub
     Private Sub TrackBar_Play_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TrackBar_Play.MouseUp
         Try
-            If Button_Mute.Tag = "True" Then Player.Mute = False
+            If Button_Mute.Tag = "False" Then Player.Mute = False
             Timer_SetPos.Stop()
             TrackPosIsDown = False
         Catch ex As Exception : LogsForm_Add(ex.Message & " (TrackBar_Play_MouseUp)", LogsSection.ErrorMsg) : End Try
