@@ -29,9 +29,9 @@ Partial Public Class FrmEdit
 
                     Dim row As DataRow
                     Dim Index As Integer
-                    ' FindString returns the first item that starts with the name, ignoring case,
+                    ' FindStringExact returns the first item that matches the name, ignoring case,
                     ' or -1 when none does.
-                    Index = ComboBox_EQ_Preset.FindString(My_New_Preset_Name, 0)
+                    Index = ComboBox_EQ_Preset.FindStringExact(My_New_Preset_Name, 0)
                     If Index <> -1 Then
                         ' Column 0 holds the preset type: "ReadOnly" presets cannot be
                         ' overwritten, and user presets are stored as "Custom".
