@@ -121,9 +121,9 @@ Partial Public Class FrmEdit
 
             'Load the equalizer presets
             If GetMediaInfo(MediaData, MediaInfoType.EDIT_AUDIO_EQ_PRESET, "") <> "" Then
-                ' FindString matches the first item that starts with the saved name, ignoring
+                ' FindStringExact matches the first item equal to the saved name, ignoring
                 ' case, and returns -1 when none does.
-                I = ComboBox_EQ_Preset.FindString(GetMediaInfo(MediaData, MediaInfoType.EDIT_AUDIO_EQ_PRESET, ""))
+                I = ComboBox_EQ_Preset.FindStringExact(GetMediaInfo(MediaData, MediaInfoType.EDIT_AUDIO_EQ_PRESET, ""))
                 If I < 0 Then I = 0 'If not Found then Select the first Preset
                 ComboBox_EQ_Preset.SelectedIndex = I
             Else
