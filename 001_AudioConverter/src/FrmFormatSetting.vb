@@ -284,6 +284,7 @@ Public Class FrmFormatSetting
 
                 Dim brush As Brush = New SolidBrush(e.BackColor)
                 e.Graphics.FillRectangle(brush, e.Bounds) 'cleaning combo item for redraw text 
+                brush.Dispose()
 
                 ' e.Index is used as a position in this array, so the filter must stay identical
                 ' to the RowFilter set in SelectMaker. Otherwise item N in the list and row N here
@@ -312,6 +313,7 @@ Public Class FrmFormatSetting
 
 
                 e.Graphics.DrawImage(PresetIcon, e.Bounds.Left, e.Bounds.Top)
+                PresetIcon.Dispose()
 
                 PresetTooltips = CStr(foundRows(e.Index)(Gdata.Preset_Tooltips_Value))
 
@@ -354,6 +356,10 @@ Public Class FrmFormatSetting
     Private Sub Button_Convert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Convert.Click
         'Button start to convert the tracks
         Try
+            If ComboBox_Preset.Items.Count > 0 AndAlso ComboBox_Preset.SelectedIndex = -1 Then
+                ComboBox_Preset.Focus()
+                Exit Sub
+            End If
             ' Path.Combine returns the second argument unchanged when it is rooted. Only a
             ' relative entry is resolved against the last saved folder. For example, "D:\Music\"
             ' with "Out" gives "D:\Music\Out", while "E:\X\" stays "E:\X\".
@@ -744,7 +750,7 @@ Public Class FrmFormatSetting
                 btn.TextAlign = ContentAlignment.BottomCenter
 
                 'Add tags info
-                btn.Tag = ButtonsArray(TagArrayPosition)
+                btn.Tag = ButtonTag
 
                 AddHandler btn.Click, AddressOf BrandNameButton_Click
                 PanelName.Controls.Add(btn)
