@@ -274,7 +274,8 @@ Partial Public Class FrmMain
                 FileList.GetNewTitle(CInt(strFileName_Full))                               'Start the message box whit the new file name
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            LogsForm_Add(ex.Message & " -> StripMenu_Properties_Click", LogsSection.ErrorMsg)
         End Try
     End Sub
 
