@@ -31,38 +31,42 @@ Partial Public Class FrmMain
 
                 Case "StripMenu_Numbers123"
 
-                    Dim Rename As New FrmRename With {.Rename_FormInputStyle = FrmRename.RenameFormInputStyle.RenameToNumber}
+                    Using Rename As New FrmRename With {.Rename_FormInputStyle = FrmRename.RenameFormInputStyle.RenameToNumber}
                     If Rename.ShowDialog(Me) = DialogResult.OK Then
                         ' Trimming happens before cleaning, so "  a:b " becomes "ab". The result
                         ' may be empty and is still passed on.
                         Dim CleanedTxtNumber As String = CleanInput(Trim(Rename.Txt_Input.Text))
                         FileList.RenameAll(FileListControl.Rename_All.Numbers, CleanedTxtNumber, "")
                     End If
+                    End Using
 
                 Case "StripMenu_AddBeforeName"
 
-                    Dim Rename As New FrmRename With {.Rename_FormInputStyle = FrmRename.RenameFormInputStyle.AddBeforeName}
+                    Using Rename As New FrmRename With {.Rename_FormInputStyle = FrmRename.RenameFormInputStyle.AddBeforeName}
                     If Rename.ShowDialog(Me) = DialogResult.OK Then
                         Dim CleanedTxtAdd As String = CleanInput(Trim(Rename.Txt_Input.Text))
                         FileList.RenameAll(FileListControl.Rename_All.AddBeforeName, CleanedTxtAdd, "")
                     End If
+                    End Using
 
                 Case "StripMenu_AddAfterName"
 
-                    Dim Rename As New FrmRename With {.Rename_FormInputStyle = FrmRename.RenameFormInputStyle.AddAfterName}
+                    Using Rename As New FrmRename With {.Rename_FormInputStyle = FrmRename.RenameFormInputStyle.AddAfterName}
                     If Rename.ShowDialog(Me) = DialogResult.OK Then
                         Dim CleanedTxtAdd As String = CleanInput(Trim(Rename.Txt_Input.Text))
                         FileList.RenameAll(FileListControl.Rename_All.AddAfterName, CleanedTxtAdd, "")
                     End If
+                    End Using
 
                 Case "StripMenu_Replace"
 
-                    Dim Rename As New FrmReplace
+                    Using Rename As New FrmReplace
                     If Rename.ShowDialog(Me) = DialogResult.OK Then
                         Dim CleanedTxtFind As String = CleanInput(Trim(Rename.Txt_Find.Text))
                         Dim CleanedTxtReplace As String = CleanInput(Trim(Rename.Txt_Replace.Text))
                         FileList.RenameAll(FileListControl.Rename_All.Replace, CleanedTxtFind, CleanedTxtReplace)
                     End If
+                    End Using
 
                 Case "StripMenu_ResetAll"
 
