@@ -131,7 +131,7 @@ Partial Public Class FrmMain
                 .Output_Merge = MergeOutputFiles
 
                 If .Input_FormatType = ConverterControl.InputTypeName.IsDVD Or .Input_FormatType = ConverterControl.InputTypeName.IsBluray Then
-                    .ConvertPassTotal = CInt(CDbl(MediaTools.GetFormatInfo(MediaTools.GetPresetInfo(OutputFormatSetting_Current, PresetValue.PRESET_FORMAT), "convert_pass_current")) + 1)
+                    .ConvertPassTotal = CInt(CDbl(MediaTools.GetFormatInfo(MediaTools.GetPresetInfo(OutputFormatSetting_Current, PresetValue.PRESET_FORMAT), "convert_pass_total")) + 1)
                     ' On pass 2 the input length becomes the trimmed span and both trim values are
                     ' reset to -1, so no trim is set for this pass.
                     If .ConvertPassCurrent = 2 Then
