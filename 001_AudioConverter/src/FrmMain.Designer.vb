@@ -549,7 +549,7 @@ Partial Class FrmMain
         Me.TableLayoutPanel_Output.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 10.0001!))
         Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output6, 5, 0)
         Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output5, 4, 0)
-        Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output4, 2, 0)
+        Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output4, 3, 0)
         Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output1, 0, 0)
         Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output8, 8, 0)
         Me.TableLayoutPanel_Output.Controls.Add(Me.Button_Output9, 6, 0)
