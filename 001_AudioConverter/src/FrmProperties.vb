@@ -8,6 +8,7 @@ Public Class FrmProperties
 
     Private FormLoaded As Boolean
     Private FileIndex As Integer
+    Private TitleFont As New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
 
     ''' <summary>
     ''' Activated fires on every focus change. FormLoaded limits filling to the first activation,
@@ -37,9 +38,9 @@ Public Class FrmProperties
     Private Sub FrmProperties_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
-        ElseIf e.KeyCode = Keys.Left And Button_Back.Visible Then
+        ElseIf e.KeyCode = Keys.Left And Button_Back.Enabled Then
             ReadBackItemInfo()
-        ElseIf e.KeyCode = Keys.Right And Button_Next.Visible Then
+        ElseIf e.KeyCode = Keys.Right And Button_Next.Enabled Then
             ReadNextItemInfo()
         End If
     End Sub
@@ -159,7 +160,7 @@ Public Class FrmProperties
                 ListView_Info.Items(ListView_Info.Items.Count - 1).BackColor = _
                     System.Drawing.Color.FromArgb(255, 0, 191, 243)
                 ListView_Info.Items(ListView_Info.Items.Count - 1).ForeColor = System.Drawing.Color.White
-                ListView_Info.Items(ListView_Info.Items.Count - 1).Font = New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
+                ListView_Info.Items(ListView_Info.Items.Count - 1).Font = TitleFont
             End If
 
             ' DoEvents repaints and runs queued messages after each row, so input such as key
@@ -442,7 +443,7 @@ Public Class FrmProperties
                     If MediaTools.GetMediaInfo(MFileName, MediaTools.MediaInfoType.AUDIO_CODEC, "") <> "N/D" Then
                         AddLine("", "")
                         AddLine(My.Resources.GlobalString.FileListControl_Add_Audio, "", True)
-                        If MediaTools.GetMediaInfo(MFileName, MediaTools.MediaInfoType.VIDEO_CODEC, "") = "N/A" Then
+                        If MediaTools.GetMediaInfo(MFileName, MediaTools.MediaInfoType.VIDEO_CODEC, "") = "N/D" Then
                             AddLine(My.Resources.GlobalString.FrmProperties_ShowInfo_Length & ":", MediaTools.GetMediaInfo(MFileName, MediaTools.MediaInfoType.LENGTH_TIME_FORMAT, ""))
                         End If
                         AddLine(My.Resources.GlobalString.FrmNewFormatSetting_FrmNewFormatSetting_Load_Codec & ":", UCase(Replace(MediaTools.GetMediaInfo(MFileName, MediaTools.MediaInfoType.AUDIO_CODEC, ""), "_", "", 1, -1, CompareMethod.Text)))
@@ -763,7 +764,17 @@ Public Class FrmProperties
     Private Sub ClearThumbnaillist()
         Try
 
+            Dim OldPanels(Me.FlowLayoutPanel_Thumbnail.Controls.Count - 1) As Control
+            Me.FlowLayoutPanel_Thumbnail.Controls.CopyTo(OldPanels, 0)
             Me.FlowLayoutPanel_Thumbnail.Controls.Clear()
+            For Each OldPanel As Control In OldPanels
+                For Each OldChild As Control In OldPanel.Controls
+                    If TypeOf OldChild Is PictureBox AndAlso CType(OldChild, PictureBox).Image IsNot Nothing Then
+                        CType(OldChild, PictureBox).Image.Dispose()
+                    End If
+                Next
+                OldPanel.Dispose()
+            Next
             Me.FlowLayoutPanel_Thumbnail.Refresh()
         Catch ex As Exception
             LogsForm_Add(ex.Message & " | Clear Thumbnail", LogsSection.ErrorMsg)
