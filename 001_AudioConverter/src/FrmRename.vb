@@ -59,7 +59,7 @@ Public Class FrmRename
                     If Not Char.IsDigit(e.KeyChar) And Not Char.IsControl(e.KeyChar) Then
                         e.Handled = True
                     End If
-                    If e.KeyChar = ControlChars.Cr Then
+                    If e.KeyChar = ControlChars.Cr AndAlso Trim(Txt_Input.Text) <> "" Then
                         Me.DialogResult = Windows.Forms.DialogResult.OK
                     End If
                 Case Else
