@@ -3,6 +3,7 @@ Imports System.IO
 Public Class FrmSearch
     Dim IsSearchingDB As Boolean = False
     Dim CancelSearchingDB As Boolean = False
+    Dim SearchAgain As Boolean = False
     Dim FormIsLoaded As Boolean = False
     ''' <summary>
     ''' Holds the chosen row as "Column=value;" pairs after OK.
@@ -67,7 +68,7 @@ Public Class FrmSearch
         ' No new search starts while one is still running, because SearchDB re-enters through
         ' DoEvents.
         If IsSearchingDB = True Then
-
+            SearchAgain = True
         Else
             CancelSearchingDB = False
             SearchDB()
@@ -85,6 +86,11 @@ Public Class FrmSearch
 
             foundRows = table.Select("")
 
+            For Each OldItem As Button In FlowLayoutPanel_Found.Controls.OfType(Of Button)().ToList()
+                Dim OldImage As Image = OldItem.Image
+                OldItem.Dispose()
+                If OldImage IsNot Nothing Then OldImage.Dispose()
+            Next
             FlowLayoutPanel_Found.Controls.Clear()
             FlowLayoutPanel_Found.Refresh()
 
@@ -162,6 +168,12 @@ Public Class FrmSearch
                 Button_Erase.Image = My.Resources.Resources.search_find
                 AdjustDpiScale.AdjustButtonImageDpiScale(Button_Erase)
                 Label_Info.Visible = True
+            End If
+
+            If SearchAgain = True AndAlso Not Me.IsDisposed Then
+                SearchAgain = False
+                CancelSearchingDB = False
+                SearchDB()
             End If
         Catch ex As Exception
             IsSearchingDB = False
