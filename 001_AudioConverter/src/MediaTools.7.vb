@@ -38,6 +38,7 @@ Partial Module MediaTools
             ' An empty read closes the progress window quietly, without a message or log entry.
             If DiscInfo = "" Then
                 WaitForm_Hide()
+                ImageArray.Dispose()
                 Exit Sub
             End If
             If DiscInfo = "" Then
