@@ -29,19 +29,19 @@ Partial Module MediaTools
             ' unchanged.
             If Value >= 0 AndAlso Value <= KB - 1 Then
                 If Val(BytesConvert(CDec(ObjectSize) / B)) >= 1000 Then
-                    ObjectSize = "" & My.Resources.GlobalString.RoundObjectSize_KB
+                    ObjectSize = BytesConvert(CDec(ObjectSize) / KB) & "KB" & My.Resources.GlobalString.RoundObjectSize_KB
                 Else
                     ObjectSize = Val(ObjectSize) / 1 & My.Resources.GlobalString.RoundObjectSize_Bytes
                 End If
             ElseIf Value >= KB AndAlso Value <= MB - 1 Then
                 If Val(BytesConvert(CDec(ObjectSize) / KB)) >= 1000 Then
-                    ObjectSize = "" & My.Resources.GlobalString.RoundObjectSize_MB
+                    ObjectSize = BytesConvert(CDec(ObjectSize) / MB) & "MB" & My.Resources.GlobalString.RoundObjectSize_MB
                 Else
                     ObjectSize = BytesConvert(CDec(ObjectSize) / KB) & "KB" & My.Resources.GlobalString.RoundObjectSize_KB
                 End If
             ElseIf Value >= MB AndAlso Value <= GB - 1 Then
                 If Val(BytesConvert(CDec(ObjectSize) / MB)) >= 1000 Then
-                    ObjectSize = "" & My.Resources.GlobalString.RoundObjectSize_GB
+                    ObjectSize = BytesConvert(CDec(ObjectSize) / GB) & "GB" & My.Resources.GlobalString.RoundObjectSize_GB
                 Else
                     ObjectSize = BytesConvert(CDec(ObjectSize) / MB) & "MB" & My.Resources.GlobalString.RoundObjectSize_MB
                 End If
@@ -49,13 +49,13 @@ Partial Module MediaTools
                 If Val(BytesConvert(CDec(ObjectSize) / GB)) < 1000 Then
                     ObjectSize = BytesConvert(CDec(ObjectSize) / GB) & "GB" & My.Resources.GlobalString.RoundObjectSize_GB
                 Else
-                    ObjectSize = "" & My.Resources.GlobalString.RoundObjectSize_TB
+                    ObjectSize = BytesConvert(CDec(ObjectSize) / TB) & "TB" & My.Resources.GlobalString.RoundObjectSize_TB
                 End If
             ElseIf Value >= TB AndAlso Value <= PB - 1 Then
                 If Val(BytesConvert(CDec(ObjectSize) / TB)) < 1000 Then
                     ObjectSize = BytesConvert(CDec(ObjectSize) / TB) & "TB" & My.Resources.GlobalString.RoundObjectSize_TB
                 Else
-                    ObjectSize = "" & My.Resources.GlobalString.RoundObjectSize_PB
+                    ObjectSize = BytesConvert(CDec(ObjectSize) / PB) & "PB" & My.Resources.GlobalString.RoundObjectSize_PB
                 End If
             End If
 
@@ -140,8 +140,7 @@ Partial Module MediaTools
     Public Function ExpandImageCanvas(ByVal image As Image, ByVal CanvasSize As Size, ByVal CanvasColor As Color, Optional ByVal BackgroundCanvas As Image = Nothing) As Image
         Try
             Dim bmp As New Bitmap(CanvasSize.Width, CanvasSize.Height)
-            Dim g As Graphics = Graphics.FromImage(bmp)
-            Dim ImageBrush As New SolidBrush(CanvasColor)
+            Using g As Graphics = Graphics.FromImage(bmp), ImageBrush As New SolidBrush(CanvasColor)
             ' The order of drawing matters: colour fill first, then the optional background
             ' stretched over the whole canvas, then the image on top. The fill colour only shows
             ' where the background is transparent or missing.
@@ -153,6 +152,7 @@ Partial Module MediaTools
             ' canvas is drawn at (100, 75). An image larger than the canvas gets negative offsets
             ' and is clipped equally on both sides.
             g.DrawImage(image, (CanvasSize.Width - image.Width) \ 2, (CanvasSize.Height - image.Height) \ 2, image.Width, image.Height)
+            End Using
             Return bmp
         Catch ex As Exception
             LogsForm_Add(ex.Message & vbNewLine &
