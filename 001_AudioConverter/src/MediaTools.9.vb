@@ -50,7 +50,7 @@ Partial Module MediaTools
 
                 Next : Next
 
-            Return B.Clone
+            Return B
 
         Catch ex As Exception
             LogsForm_Add(ex.Message & " - 0x00002E7D94F8 - ColorOld: " & ColorOld.ToString & ", ColorNew: " & ColorNew.ToString & ", Tolerance: " & Tolerance.ToString & ".", LogsSection.ErrorMsg)
@@ -152,9 +152,8 @@ Partial Module MediaTools
     ''' <param name="TagInfo">Info key to search in the string format info</param>
     Public Function GetFormatInfo(FormatTitle As String, TagInfo As String) As String
 
-        ' Returned when no entry matches, including a missing resource, so the result is "File1"
-        ' rather than "Unknown".
-        Dim V As String = "File1"
+        ' Returned when no entry matches, including a missing resource, so the result is "Unknown".
+        Dim V As String = "Unknown"
         Dim ResName As String
 
         Dim V1() As String
