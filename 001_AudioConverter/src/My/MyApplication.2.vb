@@ -6,7 +6,7 @@ Namespace My
 Partial Friend Class MyApplication
     Public ReadOnly Property Ver() As String
         Get
-#If DEBUG = 1 Then
+#If DEBUG Then
             ' In DEBUG builds this Return runs first, so callers get the test-marked string.
             Return My.Application.Info.Version.ToString & " " & "-------- For Test --------"
 #End If
