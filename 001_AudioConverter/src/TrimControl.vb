@@ -262,9 +262,9 @@ Public Class TrimControl
     Public Sub SelectPixel(Left As Integer, Width As Integer, Optional CanvasSize As Boolean = True)
         Try
             Dim Height As Integer = MainCanvas.Height
-            ' SelectAll re-enters with (0, MainCanvas.Width), so this branch ends only when the
-            ' canvas width is nonzero.
-            If (Left = 0 And Width = 0) Then
+            ' SelectAll re-enters with (0, MainCanvas.Width), so this branch is taken only when
+            ' the canvas width is nonzero.
+            If (Left = 0 And Width = 0 And MainCanvas.Width <> 0) Then
                 SelectAll()
                 Exit Sub
             End If
@@ -294,7 +294,7 @@ Public Class TrimControl
                         ResizeLine.Item(i).Width = Trim_LineSize
                         ResizeLine.Item(i).Height = Height
                     Case SizableLine.Bottom
-                        ResizeLine.Item(i).Top = Height
+                        ResizeLine.Item(i).Top = Height - Trim_LineSize
                         ResizeLine.Item(i).Left = Left
                         ' This is one line width longer so the bottom line reaches across the
                         ' right line drawn at Left + Width.
@@ -443,13 +443,14 @@ Public Class TrimControl
     ''' </summary>
     Private Sub ResizePoint_Paint(sender As Object, e As PaintEventArgs)
         Try
-            Dim LinePen As Pen = New Pen(Trim_LineColor, Trim_LineSize)
-            Select Case sender.name
-                Case "Top", "Bottom"
-                    e.Graphics.DrawLine(LinePen, 0, 0, sender.Width, 0)
-                Case "Left", "Right"
-                    e.Graphics.DrawLine(LinePen, 0, 0, 0, sender.Height)
-            End Select
+            Using LinePen As Pen = New Pen(Trim_LineColor, Trim_LineSize)
+                Select Case sender.name
+                    Case "Top", "Bottom"
+                        e.Graphics.DrawLine(LinePen, 0, 0, sender.Width, 0)
+                    Case "Left", "Right"
+                        e.Graphics.DrawLine(LinePen, 0, 0, 0, sender.Height)
+                End Select
+            End Using
         Catch ex As Exception
             LogsForm_Add(ex.Message & "ResizePoint_Paint" & "," & sender.Name & "," & "Error", LogsSection.ErrorMsg)
         End Try
@@ -520,7 +521,7 @@ Public Class TrimControl
                     End If
                     ' If the right edge would pass the canvas, Width is capped at MainCanvas.Width
                     ' - Left.
-                    If (Width + Left + (e.X - Trim_XYSelection.X)) <= MainCanvas.Width Then
+                    If (Width + Left) <= MainCanvas.Width Then
                     Else
                         Width = MainCanvas.Width - Left
                     End If

@@ -98,6 +98,11 @@ Public Class EditTests
     <Fact>
     Public Sub TheHandlesTrimAndTheSelectionLoops()
         Dim Edit As FrmEdit = Open(0)
+        ' Narrowed until the trim bar has no width, and widened again, the editor goes on.
+        Dim Wide As Integer = Edit.Width
+        Edit.Width = 120
+        Wait(300)
+        Edit.Width = Wide
         Dim Handle As PictureBox = Edit.Panel_Trim.Controls.OfType(Of PictureBox).Last(Function(P) P.Name = "Right")
         Dim Mouse = Sub(Method As String, X As Integer) GetType(Control).GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Handle, {New MouseEventArgs(MouseButtons.Left, 1, X, 5, 0)})
         Mouse("OnMouseDown", 0)
