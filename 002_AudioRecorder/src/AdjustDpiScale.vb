@@ -25,25 +25,25 @@ Public Module AdjustDpiScale
         ' update Image size according to the current Button size
         Try
             Dim img1 As Image = button.Image
-            If img1 Is Nothing Then Exit Sub
+            If img1 Is Nothing Then Exit Try
             Dim offset As Int32 = 1
             ' Roughly square buttons (width between half and twice the height) shrink both sides
             ' by 20% of the width, e.g. 50x40 gives offset 10 and a 40x30 box.
             If button.Width <= button.Height * 2 Then
                 If button.Width * 2 >= button.Height Then
                     offset = CInt(Math.Round((button.Width / 100) * 20))
-                    button.Image = ResizeImage(img1, New Size(button.Width - offset, button.Height - offset), ImageSizeStyle.AutoResize)
+                    button.Image = If(ResizeImage(img1, New Size(button.Width - offset, button.Height - offset), ImageSizeStyle.AutoResize), img1)
                 Else
                     ' Tall buttons (height more than twice the width) lose 20% of the height only.
                     offset = CInt(Math.Round((button.Height / 100) * 20))
-                    button.Image = ResizeImage(img1, New Size(button.Width, button.Height - offset), ImageSizeStyle.AutoResize)
+                    button.Image = If(ResizeImage(img1, New Size(button.Width, button.Height - offset), ImageSizeStyle.AutoResize), img1)
                 End If
             Else
                 ' Wide buttons (width more than twice the height) lose 20% of the width only, and
                 ' Center then fits the image into two thirds of that box. For example, 200x50
                 ' gives a 160x50 box.
                 offset = CInt(Math.Round((button.Width / 100) * 20))
-                button.Image = ResizeImage(img1, New Size(button.Width - offset, button.Height), ImageSizeStyle.Center)
+                button.Image = If(ResizeImage(img1, New Size(button.Width - offset, button.Height), ImageSizeStyle.Center), img1)
             End If
         Catch
         End Try
@@ -54,14 +54,14 @@ Public Module AdjustDpiScale
             Dim offset As Int32 = 1
             If button.Width > button.Height * 2 Then
                 offset = CInt(Math.Round((button.Width / 100) * 20))
-                button.BackgroundImage = ResizeImage(backImg, New Size(button.Width - offset, button.Height), ImageSizeStyle.Center)
+                button.BackgroundImage = If(ResizeImage(backImg, New Size(button.Width - offset, button.Height), ImageSizeStyle.Center), backImg)
             Else
                 If (button.Width * 2) < button.Height Then
                     offset = CInt(Math.Round((button.Height / 100) * 20))
-                    button.BackgroundImage = ResizeImage(backImg, New Size(button.Width, button.Height - offset), ImageSizeStyle.AutoResize)
+                    button.BackgroundImage = If(ResizeImage(backImg, New Size(button.Width, button.Height - offset), ImageSizeStyle.AutoResize), backImg)
                 Else
                     offset = CInt(Math.Round((button.Width / 100) * 20))
-                    button.BackgroundImage = ResizeImage(backImg, New Size(button.Width - offset, button.Height - offset), ImageSizeStyle.AutoResize)
+                    button.BackgroundImage = If(ResizeImage(backImg, New Size(button.Width - offset, button.Height - offset), ImageSizeStyle.AutoResize), backImg)
                 End If
             End If
         Catch
@@ -253,7 +253,7 @@ Public Module AdjustDpiScale
             Return bm
         Catch ex As Exception
             LogsForm_Add(ex.Message + "Error On resizing Image" + size.Width.ToString + "x" + size.Height.ToString + ", PreserveAspectRatio: " + PreserveAspectRatio.ToString + ".")
-            ' Every failure returns Nothing after logging, and callers assign the result straight
+            ' Every failure returns Nothing after logging, and most callers assign the result straight
             ' to the control's image property.
             Return Nothing
         End Try
