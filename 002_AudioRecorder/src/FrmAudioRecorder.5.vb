@@ -297,14 +297,14 @@ Partial Public Class FrmAudioRecorder
         Try
             Dim Input_Device_Index As Short = ComboBox_InputDevices.SelectedIndex
 
-            REC_CurrentInputDevice = CShort(ComboBox_InputDevices.SelectedIndex)
-
             Dim RESULT As AudioSoundRecorder.enumErrorCodes
 
             ' The channel list is rebuilt only for a device that passes this test.
             RESULT = AudioRecorder.TestInputDevice(Input_Device_Index)
 
             If RESULT = AudioSoundRecorder.enumErrorCodes.Success Then
+
+                REC_CurrentInputDevice = CShort(ComboBox_InputDevices.SelectedIndex)
 
                 UpdateInputChannels()
 
@@ -377,9 +377,8 @@ Partial Public Class FrmAudioRecorder
     Private Sub Timer_CheckInputDevices_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_CheckInputDevices.Tick
         Try
 
-            Dim DevicesList As System.Management.ManagementObjectCollection
             ' Win32_SoundDevice is queried through WMI on every tick.
-            DevicesList = New ManagementObjectSearcher("SELECT * FROM Win32_SoundDevice").Get()
+            Using Searcher As New ManagementObjectSearcher("SELECT * FROM Win32_SoundDevice"), DevicesList As System.Management.ManagementObjectCollection = Searcher.Get()
 
             ' -1 means no count has been taken yet. That first tick only records the count and
             ' refreshes nothing.
@@ -402,6 +401,7 @@ Partial Public Class FrmAudioRecorder
 
                 SetupRecorder()
             End If
+            End Using
 
         Catch ex As Exception
         End Try
