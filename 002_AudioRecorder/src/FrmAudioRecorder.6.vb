@@ -36,6 +36,7 @@ Partial Public Class FrmAudioRecorder
 
                 Me.AudioRecorder.CoreAudioDevices.EnableEndpointByName("")
                 Me.Activate()
+                Return False
             End If
 
             'Enable recorder ready check timer
