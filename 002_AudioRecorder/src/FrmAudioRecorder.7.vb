@@ -88,7 +88,7 @@ Partial Public Class FrmAudioRecorder
     End Sub
     Private Sub WaveEditor_SoundEditPerc(sender As Object, e As AudioSoundEditor.SoundEditPercEventArgs)
         If WaitForm_PushedCancel Then
-            WaveEditor_Current.WaveAnalysisAbort()
+            WaveEditor_Current.SoundEditAbort()
             Return
         End If
 

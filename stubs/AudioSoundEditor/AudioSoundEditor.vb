@@ -448,6 +448,10 @@ Namespace AudioSoundEditor
             Aborted = True
         End Sub
 
+        Public Sub SoundEditAbort()
+            Aborted = True
+        End Sub
+
         ' Loads a file in the current loading mode: WAV here, any other format through ffmpeg.
         Public Function LoadSound(strPathname As String) As enumErrorCodes
             Aborted = False
@@ -597,8 +601,10 @@ Namespace AudioSoundEditor
             UndoList.Push(Samples)
             Samples = Work(Copy, First, Last)
             LastError = enumErrorCodes.ERR_NOERROR
+            Aborted = False
             RaiseEvent SoundEditPerc(Me, New SoundEditPercEventArgs With {.nPercentage = 100})
-            RaiseEvent SoundEditDone(Me, New SoundEditDoneEventArgs With {.bResult = True})
+            If Aborted Then Samples = UndoList.Pop : LastError = enumErrorCodes.ERR_ABORTED
+            RaiseEvent SoundEditDone(Me, New SoundEditDoneEventArgs With {.bResult = Not Aborted})
             Analyze()
             Return LastError
         End Function
