@@ -171,10 +171,10 @@ Public Class FrmPreferences
                     sExample = String.Format("{0:" & sCDC & "}", DateTime.Now)
 
                 Case 2
-                    sExample = String.Format("{0:hh-mm-ss}", DateTime.Now)
+                    sExample = String.Format("{0:HH-mm-ss}", DateTime.Now)
 
                 Case 3
-                    sExample = String.Format("{0:" & sCDC & " hh-mm-ss}", DateTime.Now)
+                    sExample = String.Format("{0:" & sCDC & " HH-mm-ss}", DateTime.Now)
 
             End Select
 
