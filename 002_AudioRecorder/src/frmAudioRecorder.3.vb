@@ -29,21 +29,34 @@ Partial Public Class FrmAudioRecorder
         Try
             bmp = New Bitmap(img.Width, img.Height) ' Determining Width and Height of Source Image
 
-            Dim bmpGraphics As Graphics = Graphics.FromImage(bmp)
-            Dim opacityMatrix As New ColorMatrix()
+            Using bmpGraphics As Graphics = Graphics.FromImage(bmp)
+                Dim opacityMatrix As New ColorMatrix()
 
-            ' Matrix33 is the alpha-to-alpha factor of the colour matrix, so only transparency
-            ' changes and RGB is untouched.
-            opacityMatrix.Matrix33 = opacityvalue
-            Dim imgAttribute As New ImageAttributes()
-            imgAttribute.SetColorMatrix(opacityMatrix, ColorMatrixFlag.[Default], ColorAdjustType.Bitmap)
-            bmpGraphics.DrawImage(img, New Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, img.Width, img.Height, GraphicsUnit.Pixel, imgAttribute)
-            bmpGraphics.Dispose()
+                ' Matrix33 is the alpha-to-alpha factor of the colour matrix, so only transparency
+                ' changes and RGB is untouched.
+                opacityMatrix.Matrix33 = opacityvalue
+                Using imgAttribute As New ImageAttributes()
+                    imgAttribute.SetColorMatrix(opacityMatrix, ColorMatrixFlag.[Default], ColorAdjustType.Bitmap)
+                    bmpGraphics.DrawImage(img, New Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, img.Width, img.Height, GraphicsUnit.Pixel, imgAttribute)
+                End Using
+            End Using
             Return bmp
         Catch
             Return CType(img, Bitmap)
         End Try
     End Function
+
+    Private Shared Function FadedResource(src As Bitmap, opacityvalue As Single) As Bitmap
+        Dim faded As Bitmap = ChangeOpacity(src, opacityvalue)
+        If faded IsNot src Then src.Dispose()
+        Return faded
+    End Function
+
+    Private Shared Sub ReplaceButtonImage(btn As ButtonBase, newImage As Image)
+        Dim oldImage As Image = btn.Image
+        btn.Image = newImage
+        If oldImage IsNot Nothing AndAlso oldImage IsNot newImage Then oldImage.Dispose()
+    End Sub
 
 #End Region
 
@@ -69,7 +82,7 @@ Partial Public Class FrmAudioRecorder
                             Select Case Button_Setting.Enabled
                                 Case True
                                     Button_Setting.Enabled = False
-                                    Button_Setting.Image = ChangeOpacity(My.Resources.record_setting, 0.2)
+                                    ReplaceButtonImage(Button_Setting, FadedResource(My.Resources.record_setting, 0.2))
                                     ' Each newly assigned image is rescaled for the current DPI.
                                     ' Skipping this after a swap would show the unscaled resource.
                                     AdjustDpiScale.AdjustButtonImageDpiScale(Button_Setting)
@@ -79,7 +92,7 @@ Partial Public Class FrmAudioRecorder
                             Select Case Button_Rec_Options.Enabled
                                 Case True
                                     Button_Rec_Options.Enabled = False
-                                    Button_Rec_Options.Image = ChangeOpacity(My.Resources.record_more_options, 0.5)
+                                    ReplaceButtonImage(Button_Rec_Options, FadedResource(My.Resources.record_more_options, 0.5))
                                     AdjustDpiScale.AdjustButtonImageDpiScale(Button_Rec_Options)
                                 Case False
                             End Select
@@ -93,7 +106,7 @@ Partial Public Class FrmAudioRecorder
                                 Case True
                                 Case False
                                     Button_Setting.Enabled = True
-                                    Button_Setting.Image = My.Resources.record_setting
+                                    ReplaceButtonImage(Button_Setting, My.Resources.record_setting)
                                     AdjustDpiScale.AdjustButtonImageDpiScale(Button_Setting)
                             End Select
 
@@ -101,7 +114,7 @@ Partial Public Class FrmAudioRecorder
                                 Case True
                                 Case False
                                     Button_Rec_Options.Enabled = True
-                                    Button_Rec_Options.Image = My.Resources.record_more_options
+                                    ReplaceButtonImage(Button_Rec_Options, My.Resources.record_more_options)
                                     AdjustDpiScale.AdjustButtonImageDpiScale(Button_Rec_Options)
                             End Select
                     End Select
