@@ -52,11 +52,11 @@ Public Module AdjustDpiScale
                 imgThreshold = 1 'width or height lost during the dpiScale operation
 
                 ' A button wider than twice its height counts as wide, for example 120x40. It
-                ' loses 20% of its width from both target sides, so 24 px gives a 96x16 target.
+                ' loses 20% of each target side, so it gives a 96x32 target.
                 If button.Width > (button.Height * 2) Then
                     'Rectangular
                     imgThreshold = CInt(Math.Round(((button.Width / 100) * 20)))
-                    button.Image = ResizeImage(img, New Size((button.Width - imgThreshold), (button.Height - imgThreshold)))
+                    button.Image = ResizeImage(img, New Size((button.Width - imgThreshold), (button.Height - CInt(Math.Round(((button.Height / 100) * 20))))))
                 ElseIf button.Width * 2 < button.Height Then
                     'Rectangular
                     imgThreshold = CInt(Math.Round(((button.Height / 100) * 20)))
