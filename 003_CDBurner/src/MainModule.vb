@@ -72,7 +72,7 @@ Module MainModule
             Catch
                 RegValue = "_"
             End Try
-            Dim Info As String = My.Application.Info.ProductName & "_" & My.Application.Info.Version.ToString & "_" & IsAppActivated().ToString & "_" & GetActivationInfo() & "_" & GetOSVersion() & "_" & Original_OS_Language & "_" & Trim(My.Computer.Registry.GetValue(My.MySettings.Default.RegistryPath, "InstallDate", "")) & "_" & wm.ToString & "_" & RegValue & "_" & Report_ErrorMsg & "_"
+            Dim Info As String = My.Application.Info.ProductName & "_" & My.Application.Info.Version.ToString & "_" & IsAppActivated().ToString & "_" & GetActivationInfo() & "_" & GetOSVersion() & "_" & Original_OS_Language & "_" & Trim(My.Computer.Registry.GetValue(My.MySettings.Default.RegistryPath, "InstallDate", "")) & "_" & wm.ToString & "_" & RegValue & "_" & Uri.EscapeDataString(Report_ErrorMsg) & "_"
             ' The "Text" tag is the request prefix; every "_" in Info, including any inside the
             ' values, becomes "%20".
             Dim DownloadString As String = GetTag(TempURL, "Text", "") & Replace(Info, "_", "%20")
@@ -207,7 +207,7 @@ Module MainModule
     Public Function BytesConvert(ByVal value As String) As String
         Try
             If value.Contains(",") Then
-                value = Replace(value, ".", ",")
+                value = Replace(value, ",", ".")
             End If
 
             Dim NewValue As Double = Val(value)
@@ -222,7 +222,7 @@ Module MainModule
     ''' <summary>
     ''' Picks the unit by byte range and keeps two decimals, e.g. "1536" is 1536 / 1024 = 1.5,
     ''' giving "1.50" &amp; "KB" &amp; the KB resource text. A value of 1000 or more in a unit
-    ''' returns only the next unit's resource text. Negative values or values of PB and over match
+    ''' is shown in the next unit. Negative values or values of PB and over match
     ''' no case and come back unchanged.
     ''' </summary>
     Public Function RoundObjectSize(ByVal ObjectSize As String) As String
@@ -239,31 +239,31 @@ Module MainModule
                     If Val(BytesConvert(CType(ObjectSize, Decimal) / Counter)) < 1000 Then
                         ObjectSize = Val(ObjectSize) / 1 & My.Resources.GlobalString.RoundObjectSize_Bytes
                     Else
-                        ObjectSize = My.Resources.GlobalString.RoundObjectSize_KB
+                        ObjectSize = BytesConvert(CType(ObjectSize, Decimal) / KB) & "KB" & My.Resources.GlobalString.RoundObjectSize_KB
                     End If
                 Case KB To MB - 1
                     If Val(BytesConvert(CType(ObjectSize, Decimal) / KB)) < 1000 Then
                         ObjectSize = BytesConvert(CType(ObjectSize, Decimal) / KB) & "KB" & My.Resources.GlobalString.RoundObjectSize_KB
                     Else
-                        ObjectSize = My.Resources.GlobalString.RoundObjectSize_MB
+                        ObjectSize = BytesConvert(CType(ObjectSize, Decimal) / MB) & "MB" & My.Resources.GlobalString.RoundObjectSize_MB
                     End If
                 Case MB To GB - 1
                     If Val(BytesConvert(CType(ObjectSize, Decimal) / MB)) < 1000 Then
                         ObjectSize = BytesConvert(CType(ObjectSize, Decimal) / MB) & "MB" & My.Resources.GlobalString.RoundObjectSize_MB
                     Else
-                        ObjectSize = My.Resources.GlobalString.RoundObjectSize_GB
+                        ObjectSize = BytesConvert(CType(ObjectSize, Decimal) / GB) & "GB" & My.Resources.GlobalString.RoundObjectSize_GB
                     End If
                 Case GB To TB - 1
                     If Val(BytesConvert(CType(ObjectSize, Decimal) / GB)) < 1000 Then
                         ObjectSize = BytesConvert(CType(ObjectSize, Decimal) / GB) & "GB" & My.Resources.GlobalString.RoundObjectSize_GB
                     Else
-                        ObjectSize = My.Resources.GlobalString.RoundObjectSize_TB
+                        ObjectSize = BytesConvert(CType(ObjectSize, Decimal) / TB) & "TB" & My.Resources.GlobalString.RoundObjectSize_TB
                     End If
                 Case TB To PB - 1
                     If Val(BytesConvert(CType(ObjectSize, Decimal) / TB)) < 1000 Then
                         ObjectSize = BytesConvert(CType(ObjectSize, Decimal) / TB) & "TB" & My.Resources.GlobalString.RoundObjectSize_TB
                     Else
-                        ObjectSize = My.Resources.GlobalString.RoundObjectSize_PB
+                        ObjectSize = BytesConvert(CType(ObjectSize, Decimal) / PB) & "PB" & My.Resources.GlobalString.RoundObjectSize_PB
                     End If
             End Select
             RoundObjectSize = ObjectSize
@@ -403,7 +403,7 @@ Module MainModule
     ''' </summary>
     Public Function ReplaceImageColor(ByVal Image As Image, ByVal ColorOld As Color, ByVal ColorNew As Color, ByVal Tolerance As Integer) As Image
         Try
-            Dim Bmp As Bitmap = Image.Clone
+            Using Bmp As Bitmap = Image.Clone
             Dim x As Integer
             Dim y As Integer
             Dim bitmapColor As Color
@@ -434,6 +434,7 @@ Module MainModule
                 Next
             Next
             Return Bmp.Clone
+            End Using
         Catch ex As Exception
             LogsForm_Add(ex.Message & vbCrLf & "Error on Replace Color: " & ColorOld.ToString & vbCrLf & "Error on Replace with Color: " & ColorNew.ToString & vbCrLf & "Tolerance: " & Tolerance.ToString)
             Return Image
