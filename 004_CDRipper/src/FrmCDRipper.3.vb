@@ -153,6 +153,7 @@ Partial Public Class FrmCDRipper
                 Label_Title_Panel1.ForeColor = Color.Maroon
                 ShowDiscInfo(DiscInfoType.Disc_Error)
                 TableLayoutPanel_Drive.Visible = False
+                AudioSoundRecorder1.ReleaseCDInfo()
                 ' Lets the label repaint before the method returns.
                 Application.DoEvents()
 
@@ -165,6 +166,7 @@ Partial Public Class FrmCDRipper
             ShowDiscInfo(DiscInfoType.Disc_Error)
             'Displays infoMsg in in the error tex bloc
             Label_Title_Panel1.Text = ex.Message
+            AudioSoundRecorder1.ReleaseCDInfo()
             MainModule.LogsForm_Add("Error setting up the CD Ripper: " & ex.Message, LogsSection.ErrorMsg)
             Application.DoEvents()
         End Try
