@@ -209,7 +209,10 @@ Module MainModule
                 ' second argument to GetDecryptedString, and the rest is decrypted. Text shorter
                 ' than 20 characters makes Right throw, and the outer Catch then ends the send
                 ' silently.
-                Dim URL_SendReports As String = New System.Net.WebClient().DownloadString(My.Settings.SendEmailSettingLink)
+                Dim URL_SendReports As String = ""
+                Using settingsClient As New System.Net.WebClient()
+                    URL_SendReports = settingsClient.DownloadString(My.Settings.SendEmailSettingLink)
+                End Using
                 URL_SendReports =
                     GetDecryptedString(
                         Microsoft.VisualBasic.Right(
@@ -265,9 +268,10 @@ Module MainModule
                 ' The body is appended straight after "submit=" with no separator, so SubmitURL
                 ' must already end in "?" or "&". Line breaks cannot travel in a URL, so each one
                 ' is replaced by a fixed token.
-                Dim SendData As String = GetTag(URL_SendReports, "SubmitURL", "") + "submit=" + Replace(SendBodyData, vbNewLine, "%2e%2e%2d%2d%2e%2e")
-                Dim webClient As New System.Net.WebClient
-                webClient.DownloadString(SendData)
+                Dim SendData As String = GetTag(URL_SendReports, "SubmitURL", "") + "submit=" + Replace(Uri.EscapeDataString(SendBodyData), Uri.EscapeDataString(vbNewLine), "%2e%2e%2d%2d%2e%2e")
+                Using webClient As New System.Net.WebClient
+                    webClient.DownloadString(SendData)
+                End Using
             End If
         Catch ex As Exception
 
