@@ -31,9 +31,9 @@ Public Class FrmNewOffer
                 ActivateStatus = "NC"
             End If
 
-            ' A view is reported on close only if the link button has not already reported one.
-            ' OffersViewed keeps each form instance to a single report.
-            If (OffersViewed = False) Then
+            ' A view is reported on close only if the form was shown and the link button has not
+            ' already reported one. OffersViewed keeps each form instance to a single report.
+            If (OffersViewed = False AndAlso Me.Opacity > 0) Then
                 ' 3072 is the SecurityProtocolType value for TLS 1.2. The setting is process-wide,
                 ' so it is set again before every request here.
                 System.Net.ServicePointManager.SecurityProtocol = CType(3072, System.Net.SecurityProtocolType)
