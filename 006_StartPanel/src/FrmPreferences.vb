@@ -55,6 +55,7 @@ Public Class FrmPreferences
 
             ' Get Language Insall
             Dim LangValue As String = Trim(My.Computer.Registry.GetValue(My.Settings.RegistryPath, "Language", "En-US"))
+            If LangValue = "" Then LangValue = "En-US"
 
             Select Case LangValue
                 Case "ar-IQ"
