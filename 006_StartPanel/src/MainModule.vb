@@ -100,9 +100,9 @@ Module MainModule
                 & GetAntivirus() & vbCrLf _
                 & Report_ErrorMsg & vbCrLf
 
-            ' Line breaks become %0a so the whole report fits in one query-string parameter of a
-            ' GET request.
-            Dim r_PHPScript_Link As String = GetTag(DecryptedMAIL_WEBSET_PHPScript_Link, "SendReportLink", "") & "?input=" & Replace(GetReport, vbCrLf, "%0a")
+            ' The report is URL-encoded, with line breaks as %0a, so the whole report fits in one
+            ' query-string parameter of a GET request.
+            Dim r_PHPScript_Link As String = GetTag(DecryptedMAIL_WEBSET_PHPScript_Link, "SendReportLink", "") & "?input=" & System.Net.WebUtility.UrlEncode(Replace(GetReport, vbCrLf, vbLf))
 
             Call New System.Net.WebClient().DownloadString(r_PHPScript_Link)
 
@@ -211,7 +211,7 @@ Module MainModule
             If ShowSize = ShowDiscSize.ByteSize Then
                 GetDriveFreeSize = TotalFreeSize.ToString
             Else
-                GetDriveFreeSize = RoundObjectSize(BytesConvert(TotalFreeSize.ToString))
+                GetDriveFreeSize = RoundObjectSize(TotalFreeSize.ToString)
             End If
         Catch ex As Exception
             GetDriveFreeSize = 0
@@ -343,32 +343,32 @@ Module MainModule
 
             ElseIf ObjectSizeVal >= kb AndAlso ObjectSizeVal <= mb - 1 Then
 
-                If Val(BytesConvert(CStr(CDec(ObjectSize) / kb))) >= 1000 Then
+                If Val(BytesConvert((CDec(ObjectSize) / kb).ToString(System.Globalization.CultureInfo.InvariantCulture))) >= 1000 Then
                     ObjectSize = "1 " + GlobalString.RoundObjectSize_MB
                 Else
-                    ObjectSize = BytesConvert(CStr(CDec(ObjectSize) / kb)) + " " + GlobalString.RoundObjectSize_KB
+                    ObjectSize = BytesConvert((CDec(ObjectSize) / kb).ToString(System.Globalization.CultureInfo.InvariantCulture)) + " " + GlobalString.RoundObjectSize_KB
                 End If
 
             ElseIf ObjectSizeVal >= mb AndAlso ObjectSizeVal <= gb - 1 Then
 
-                If Val(BytesConvert(CStr(CDec(ObjectSize) / mb))) < 1000 Then
-                    ObjectSize = BytesConvert(CStr(CDec(ObjectSize) / mb)) + " " + GlobalString.RoundObjectSize_MB
+                If Val(BytesConvert((CDec(ObjectSize) / mb).ToString(System.Globalization.CultureInfo.InvariantCulture))) < 1000 Then
+                    ObjectSize = BytesConvert((CDec(ObjectSize) / mb).ToString(System.Globalization.CultureInfo.InvariantCulture)) + " " + GlobalString.RoundObjectSize_MB
                 Else
                     ObjectSize = "1 " + GlobalString.RoundObjectSize_GB
                 End If
 
             ElseIf ObjectSizeVal >= gb AndAlso ObjectSizeVal <= tb - 1 Then
 
-                If Val(BytesConvert(CStr(CDec(ObjectSize) / gb))) < 1000 Then
-                    ObjectSize = BytesConvert(CStr(CDec(ObjectSize) / gb)) + " " + GlobalString.RoundObjectSize_GB
+                If Val(BytesConvert((CDec(ObjectSize) / gb).ToString(System.Globalization.CultureInfo.InvariantCulture))) < 1000 Then
+                    ObjectSize = BytesConvert((CDec(ObjectSize) / gb).ToString(System.Globalization.CultureInfo.InvariantCulture)) + " " + GlobalString.RoundObjectSize_GB
                 Else
                     ObjectSize = "1 " + GlobalString.RoundObjectSize_TB
                 End If
 
             ElseIf ObjectSizeVal >= tb AndAlso ObjectSizeVal <= pb - 1 Then
 
-                If Val(BytesConvert(CStr(CDec(ObjectSize) / tb))) < 1000 Then
-                    ObjectSize = BytesConvert(CStr(CDec(ObjectSize) / tb)) + " " + GlobalString.RoundObjectSize_TB
+                If Val(BytesConvert((CDec(ObjectSize) / tb).ToString(System.Globalization.CultureInfo.InvariantCulture))) < 1000 Then
+                    ObjectSize = BytesConvert((CDec(ObjectSize) / tb).ToString(System.Globalization.CultureInfo.InvariantCulture)) + " " + GlobalString.RoundObjectSize_TB
                 Else
                     ObjectSize = "1 " + GlobalString.RoundObjectSize_PB
                 End If
@@ -434,7 +434,7 @@ Module MainModule
                 Next
             Next
 
-            ReplaceImageColor = DirectCast(bitTemp.Clone(), System.Drawing.Image)
+            ReplaceImageColor = bitTemp
         Catch ex As Exception
             LogsForm_Add(ex.Message & vbCrLf & "Old: " & ColorOld.ToString & " New: " & ColorNew.ToString & " Tolerance: " & Tolerance.ToString & vbCrLf, LogsSection.ErrorMsg)
             ReplaceImageColor = Image
