@@ -10,7 +10,9 @@ Public NotInheritable Class SplashScreen
     Protected Overrides Sub OnPaintBackground(ByVal pevent As System.Windows.Forms.PaintEventArgs)
         Try
             ' Stretches the picture over the whole form, including the caption strip.
-            pevent.Graphics.DrawImage(My.Resources.Splash, New Rectangle(0, 0, Width, Height))
+            Using splashImage As System.Drawing.Image = My.Resources.Splash
+                pevent.Graphics.DrawImage(splashImage, New Rectangle(0, 0, Width, Height))
+            End Using
         Catch ex As Exception
             LogsForm_Add(ex.Message & " (SplashScreen)", LogsSection.ErrorMsg)
         End Try
@@ -18,7 +20,7 @@ Public NotInheritable Class SplashScreen
 
     Private Sub SplashScreen_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Try
-            Label_Info.Text = GlobalString.frmAbout_FrmAbout_Load_Version & "Version " & Replace(My.Application.Info.Version.ToString, ".0", "") & vbCrLf & GlobalString.SplashScreen_SplashScreen_Load_Copyright
+            Label_Info.Text = GlobalString.frmAbout_FrmAbout_Load_Version & "Version " & System.Text.RegularExpressions.Regex.Replace(My.Application.Info.Version.ToString, "(\.0)+$", "") & vbCrLf & GlobalString.SplashScreen_SplashScreen_Load_Copyright
             Label_Info.BackColor = System.Drawing.Color.Transparent
             Label_Info.ForeColor = Color.FromArgb(255, 219, 219, 219)
         Catch ex As Exception
