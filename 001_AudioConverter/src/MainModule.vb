@@ -90,7 +90,10 @@ Module MainModule
                 My.Forms.FrmMain.Hide()
                 System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
                 ' The first 20 characters of the downloaded text are the key of the rest.
-                Dim URL_SendReports As String = New System.Net.WebClient().DownloadString(My.Settings.SendEmailSettingLink)
+                Dim URL_SendReports As String = ""
+                Using settingsClient As New System.Net.WebClient()
+                    URL_SendReports = settingsClient.DownloadString(My.Settings.SendEmailSettingLink)
+                End Using
                 URL_SendReports =
                     GetDecryptedString(
                         Microsoft.VisualBasic.Right(
@@ -132,9 +135,10 @@ Module MainModule
                     vbNewLine +
                     Report_ErrorMsg +
                     vbNewLine
-                Dim SendData As String = GetTag(URL_SendReports, "SubmitURL", "") + "submit=" + Replace(SendBodyData, vbNewLine, "%2e%2e%2d%2d%2e%2e")
-                Dim webClient As New System.Net.WebClient
-                webClient.DownloadString(SendData)
+                Dim SendData As String = GetTag(URL_SendReports, "SubmitURL", "") + "submit=" + Replace(Uri.EscapeDataString(SendBodyData), Uri.EscapeDataString(vbNewLine), "%2e%2e%2d%2d%2e%2e")
+                Using webClient As New System.Net.WebClient
+                    webClient.DownloadString(SendData)
+                End Using
             End If
         Catch ex As Exception
 
