@@ -33,8 +33,8 @@ Public Class FrmSave
         Dim Added As String = ""
         Select Case RenamingType
             Case 1 : Added = String.Format("{0:" & DatePattern & "}", Time)
-            Case 2 : Added = String.Format("{0:hh-mm-ss}", Time)
-            Case 3 : Added = String.Format("{0:" & DatePattern & " hh-mm-ss}", Time)
+            Case 2 : Added = String.Format("{0:HH-mm-ss}", Time)
+            Case 3 : Added = String.Format("{0:" & DatePattern & " HH-mm-ss}", Time)
         End Select
         If Added = "" Then Return Trim(FileName)
         Return Trim(If(Where = 1, Added & " " & FileName, FileName & " " & Added))

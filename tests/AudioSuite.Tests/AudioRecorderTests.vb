@@ -245,6 +245,8 @@ Public Class AudioRecorderTests
         Dim Time As New Date(2026, 3, 4, 5, 6, 7)
         Assert.Matches("^\d\d-\d\d-\d\d Take$", FrmSave.OutputFileName(Global.AudioRecorder.My.MySettings.Default.FileRenaimingFileName, Global.AudioRecorder.My.MySettings.Default.FileRenaimingType, Global.AudioRecorder.My.MySettings.Default.FileRenaimingWhere, Now))
         Assert.Equal({"Take", "Take 03-04-2026", "05-06-07 Take", "Take 03-04-2026 05-06-07"}, {FrmSave.OutputFileName("Take", 0, 1, Time), FrmSave.OutputFileName("Take", 1, 0, Time), FrmSave.OutputFileName("Take", 2, 1, Time), FrmSave.OutputFileName("Take", 3, 0, Time)})
+        ' An evening time keeps its hour, so it names no file of the morning.
+        Assert.Equal("17-06-07 Take", FrmSave.OutputFileName("Take", 2, 1, Time.AddHours(12)))
     End Sub
 
     <Fact>
