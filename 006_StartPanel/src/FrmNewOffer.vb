@@ -34,9 +34,9 @@ Public Class FrmNewOffer
             ' A view is reported on close only if the form was shown and the link button has not
             ' already reported one. OffersViewed keeps each form instance to a single report.
             If (OffersViewed = False AndAlso Me.Opacity > 0) Then
-                ' 3072 is the SecurityProtocolType value for TLS 1.2. The setting is process-wide,
-                ' so it is set again before every request here.
-                System.Net.ServicePointManager.SecurityProtocol = CType(3072, System.Net.SecurityProtocolType)
+                ' TLS 1.2 is set again before every request here, because the setting is
+                ' process-wide.
+                System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
                 ReportStr = String.Concat(Global.StartPanel.Activate.App_Sign, APP_NAME, ActivateStatus, "{sep}", MainModule.Original_OS_Language, "DontShow", Replace(Replace(APP_LINK, "{lng}", ""), "/r/", ""))
 
                 Dim Report As Net.WebClient = New Net.WebClient
@@ -56,7 +56,7 @@ Public Class FrmNewOffer
             Thread.CurrentThread.CurrentUICulture = New CultureInfo(OffersLng)
 
             If (CheckInternetConnection()) Then
-                System.Net.ServicePointManager.SecurityProtocol = CType(3072, System.Net.SecurityProtocolType)
+                System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
                 Dim client As New WebClient
                 Dim InitCode As String
                 client.Encoding = System.Text.Encoding.UTF8
@@ -152,7 +152,7 @@ Public Class FrmNewOffer
 
     Private Function CheckInternetConnection() As Boolean
         Try
-            System.Net.ServicePointManager.SecurityProtocol = CType(3072, System.Net.SecurityProtocolType)
+            System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
             Dim request As WebRequest = WebRequest.Create("#xxzeqczw&--#pv(w|z&fw")
             Dim response As WebResponse = request.GetResponse()
             response.Close()
@@ -205,7 +205,7 @@ Public Class FrmNewOffer
                 End If
 
                 If (OffersViewed = False) Then
-                    System.Net.ServicePointManager.SecurityProtocol = CType(3072, System.Net.SecurityProtocolType)
+                    System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
                     ReportStr = String.Concat(Global.StartPanel.Activate.App_Sign, APP_NAME, ActivateStatus, Global.StartPanel.Activate.Action_DialogClosed, MainModule.Original_OS_Language, "ShowLink", Replace(Replace(APP_LINK, "{lng}", ""), "/r/", ""))
 
                     Dim Report As Net.WebClient = New Net.WebClient
