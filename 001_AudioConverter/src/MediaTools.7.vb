@@ -16,7 +16,7 @@ Partial Module MediaTools
     ''' every path, including cancel and errors.
     ''' </summary>
     Public Sub AddDVD(ByVal DVDPath As String)
-        Dim ImageArray As New ConverterControl
+        Dim DiscReader As New ConverterControl
         Dim DiscInfo As String
         Dim HasTitleNum As Integer
         Dim DiscTitle As String
@@ -34,11 +34,11 @@ Partial Module MediaTools
 
             ' An empty title argument reads the disc as a whole. The first loop pass reuses this
             ' text instead of reading title 1 again.
-            DiscInfo = ImageArray.GetMediaInfo_RAW(ConverterControl.InputTypeName.IsDVD, DVDPath, "")
+            DiscInfo = DiscReader.GetMediaInfo_RAW(ConverterControl.InputTypeName.IsDVD, DVDPath, "")
             ' An empty read closes the progress window quietly, without a message or log entry.
             If DiscInfo = "" Then
                 WaitForm_Hide()
-                ImageArray.Dispose()
+                DiscReader.Dispose()
                 Exit Sub
             End If
             If DiscInfo = "" Then
@@ -75,7 +75,7 @@ Partial Module MediaTools
                 ' stopping the loop.
                 If TitleNumCount > 1 Then
                     DiscInfo = ""
-                    DiscInfo = ImageArray.GetMediaInfo_RAW(ConverterControl.InputTypeName.IsDVD, DVDPath, TitleNumCount)
+                    DiscInfo = DiscReader.GetMediaInfo_RAW(ConverterControl.InputTypeName.IsDVD, DVDPath, TitleNumCount)
                 End If
 
                 If DiscInfo <> "" And DiscInfo <> "" Then
@@ -96,7 +96,7 @@ Partial Module MediaTools
                         Snapshot_Time = (TitleLength \ 2)
                     End If
 
-                    TObj_ScreenShot = ImageArray.GetScreenShot(ConverterControl.InputTypeName.IsDVD, DVDPath, 1, Snapshot_Time, TitleNumCount)
+                    TObj_ScreenShot = DiscReader.GetScreenShot(ConverterControl.InputTypeName.IsDVD, DVDPath, 1, Snapshot_Time, TitleNumCount)
 
                     FileList.Add(DiscTitle + GlobalString.AddDVD_Title_ + FoundTitleNum.ToString, GetMediaInfo(DiscInfo, MediaTools.MediaInfoType.DVD_TITLE_LENGTH_TIME_FORMAT, TitleNumCount) + " " + GetAudioFileInfo(DiscInfo), "ALL", "", AudioNameList, AudioID, GetThumbnail(MediaTools.m_MediaType.MediaType_DVD, TObj_ScreenShot, FileList.ImageWidth, FileList.ImageHeight, ImageSizeStyle.AutoCropping), DiscInfo)
                     ' Keeps the window responsive between titles, which can take a while each.
@@ -104,15 +104,15 @@ Partial Module MediaTools
                 End If
             Next
             WaitForm_Hide()
-            ImageArray.Dispose()
+            DiscReader.Dispose()
         Catch ex As Security.SecurityException
-            ImageArray.Dispose()
+            DiscReader.Dispose()
             WaitForm_Hide()
             MessageBox.Show(GlobalString.AddFile_SecurityErrorPleaseContactYourAdministratorForDetails + vbCrLf + ex.Message + vbCrLf + ex.StackTrace, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             LogsForm_Add(ex.Message + " " + GlobalString.AddChapterFile_ThisCommandHasBeenTerminated_, LogsSection.ErrorMsg)
 
         Catch ex As Exception
-            ImageArray.Dispose()
+            DiscReader.Dispose()
             WaitForm_Hide()
             MessageBox.Show(GlobalString.AddDVD_CannotReadTheFolder + DVDPath + ": " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             LogsForm_Add(ex.Message + " " + GlobalString.AddChapterFile_ThisCommandHasBeenTerminated_, LogsSection.ErrorMsg)
@@ -125,7 +125,7 @@ Partial Module MediaTools
     ''' exit for an empty first read, so that case reaches the loop with whatever count Val gives.
     ''' </summary>
     Public Sub AddBD(ByVal BlurayPath As String)
-        Dim ImageArray As New ConverterControl
+        Dim DiscReader As New ConverterControl
         Dim DiscInfo As String
         Dim HasTitleNum As Integer
         Dim DiscTitle As String
@@ -141,7 +141,7 @@ Partial Module MediaTools
         Dim Snapshot_Time As Double = 0   '截图时间
         Dim TObj_ScreenShot As Image
         Try
-            DiscInfo = ImageArray.GetMediaInfo_RAW(ConverterControl.InputTypeName.IsBluray, BlurayPath, "")
+            DiscInfo = DiscReader.GetMediaInfo_RAW(ConverterControl.InputTypeName.IsBluray, BlurayPath, "")
             ' Val gives 0 here too when the info is empty or non-numeric, so no titles are added.
             HasTitleNum = Val(GetMediaInfo(DiscInfo, MediaTools.MediaInfoType.BLURAY_TOTAL_TITLES, ""))
 
@@ -162,7 +162,7 @@ Partial Module MediaTools
                 End If
                 If TitleNumCount > 1 Then
                     DiscInfo = ""
-                    DiscInfo = ImageArray.GetMediaInfo_RAW(ConverterControl.InputTypeName.IsBluray, BlurayPath, TitleNumCount)
+                    DiscInfo = DiscReader.GetMediaInfo_RAW(ConverterControl.InputTypeName.IsBluray, BlurayPath, TitleNumCount)
                 End If
 
                 '检查是否可适用此标题
@@ -199,7 +199,7 @@ Partial Module MediaTools
                         Snapshot_Time = DiscScreenShot_Time
                     End If
 
-                    TObj_ScreenShot = ImageArray.GetScreenShot(ConverterControl.InputTypeName.IsBluray, BlurayPath, 60, Snapshot_Time, TitleNumCount)
+                    TObj_ScreenShot = DiscReader.GetScreenShot(ConverterControl.InputTypeName.IsBluray, BlurayPath, 60, Snapshot_Time, TitleNumCount)
 
                     FileList.Add(DiscTitle + " " + GlobalString.GetMediaInfo_VideoStream_Title + FoundTitleNum.ToString, GetMediaInfo(DiscInfo, MediaTools.MediaInfoType.BLURAY_TITLE_LENGTH_TIME_FORMAT, TitleNumCount) + " " + OutputResolution, SubtitleNameList, SubtitleID, AudioNameList, AudioID, GetThumbnail(MediaTools.m_MediaType.MediaType_BD, TObj_ScreenShot, FileList.ImageWidth, FileList.ImageHeight, ImageSizeStyle.AutoCropping), DiscInfo)
                     My.Application.DoEvents()
@@ -207,16 +207,16 @@ Partial Module MediaTools
             Next
 
             WaitForm_Hide()
-            ImageArray.Dispose()
+            DiscReader.Dispose()
         Catch ex As Security.SecurityException
-            ImageArray.Dispose()
+            DiscReader.Dispose()
 
             WaitForm_Hide()
             MessageBox.Show(GlobalString.AddFile_SecurityErrorPleaseContactYourAdministratorForDetails + vbCrLf + ex.Message + vbCrLf + ex.StackTrace, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             LogsForm_Add(ex.Message + " " + GlobalString.AddChapterFile_ThisCommandHasBeenTerminated_, LogsSection.ErrorMsg)
 
         Catch ex As Exception
-            ImageArray.Dispose()
+            DiscReader.Dispose()
             WaitForm_Hide()
             MessageBox.Show(GlobalString.AddDVD_CannotReadTheFolder + BlurayPath + ": " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             LogsForm_Add(ex.Message + " " + GlobalString.AddChapterFile_ThisCommandHasBeenTerminated_, LogsSection.ErrorMsg)
