@@ -242,15 +242,13 @@ Partial Public Class FrmMain
 #End Region
 
     Private Sub StripMenu_Properties_Click(ByVal sender As Object, ByVal e As EventArgs) Handles StripMenu_Play.Click, StripMenu_Duplicate.Click, StripMenu_OpenFileLocation.Click, StripMenu_Edit.Click, StripMenu_Remove.Click, StripMenu_Rename.Click, StripMenu_Properties.Click
-        Dim strFileName_Full As String
+        Dim strRowIndex As String
         Dim sender_ButtonName As Object
         Dim strOriginalMediaPath As String
         Try           'Get index of the selected file
             ' The row index the right click stored before it opened the menu (Mono's menu keeps no
             ' SourceControl when shown by Show).
-            strFileName_Full = FileList_SelectedItemIndex
-
-            FileList_SelectedItemIndex = strFileName_Full             'Get selected file Index
+            strRowIndex = FileList_SelectedItemIndex
             sender_ButtonName = sender.Name
 
             If sender_ButtonName = StripMenu_Play.Name Then                                'If click button is Play file
@@ -258,20 +256,20 @@ Partial Public Class FrmMain
             ElseIf sender_ButtonName = StripMenu_Duplicate.Name Then                        'If click button is Replace source file
                 ' The original media path can hold several paths joined by "|"; all parts are
                 ' passed to AddFile, and -1 means no limit on the number of parts.
-                MediaTools.AddFile(Split(MediaTools.GetMediaInfo(FileList.GetFileData(CInt(strFileName_Full)), MediaTools.MediaInfoType.ORIGINAL_MEDIA_PATH), "|", -1, CompareMethod.Text), False)
+                MediaTools.AddFile(Split(MediaTools.GetMediaInfo(FileList.GetFileData(CInt(strRowIndex)), MediaTools.MediaInfoType.ORIGINAL_MEDIA_PATH), "|", -1, CompareMethod.Text), False)
             ElseIf sender_ButtonName = StripMenu_Properties.Name Then
                 FrmProperties.ShowDialog(Me)                                               'Load audio file properties info
             ElseIf sender_ButtonName = StripMenu_OpenFileLocation.Name Then
-                strOriginalMediaPath = MediaTools.GetMediaInfo(FileList.GetFileData(CInt(strFileName_Full)), MediaTools.MediaInfoType.ORIGINAL_MEDIA_PATH)
+                strOriginalMediaPath = MediaTools.GetMediaInfo(FileList.GetFileData(CInt(strRowIndex)), MediaTools.MediaInfoType.ORIGINAL_MEDIA_PATH)
                 ' The folder is quoted so xdg-open gets it as one argument even when it contains
                 ' spaces.
                 Process.Start("xdg-open", """" & Path.GetDirectoryName(strOriginalMediaPath) & """")   'Open current file location
             ElseIf sender_ButtonName = StripMenu_Edit.Name Then
                 FrmEdit.ShowDialog(Me)
             ElseIf sender_ButtonName = StripMenu_Remove.Name Then                          'If click button is Remove
-                FileList.Remove(CInt(strFileName_Full))                                    'Code run a remove the file
+                FileList.Remove(CInt(strRowIndex))                                    'Code run a remove the file
             ElseIf sender_ButtonName = StripMenu_Rename.Name Then                          'If click button is Rename
-                FileList.GetNewTitle(CInt(strFileName_Full))                               'Start the message box whit the new file name
+                FileList.GetNewTitle(CInt(strRowIndex))                               'Start the message box whit the new file name
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
