@@ -403,7 +403,7 @@ Module MainModule
     ''' </summary>
     Public Function ReplaceImageColor(ByVal Image As Image, ByVal ColorOld As Color, ByVal ColorNew As Color, ByVal Tolerance As Integer) As Image
         Try
-            Using Bmp As Bitmap = Image.Clone
+            Dim Bmp As Bitmap = Image.Clone
             Dim x As Integer
             Dim y As Integer
             Dim bitmapColor As Color
@@ -433,8 +433,7 @@ Module MainModule
                     End If
                 Next
             Next
-            Return Bmp.Clone
-            End Using
+            Return Bmp
         Catch ex As Exception
             LogsForm_Add(ex.Message & vbCrLf & "Error on Replace Color: " & ColorOld.ToString & vbCrLf & "Error on Replace with Color: " & ColorNew.ToString & vbCrLf & "Tolerance: " & Tolerance.ToString)
             Return Image
