@@ -21,7 +21,7 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
                 If InStr(ProcessLine, "Pos:") = 0 Then
                     Current = -1
                 Else
-                    Current = CInt(Val(Mid(ProcessLine, InStr(ProcessLine, "Pos:") + 1, InStr(ProcessLine, "s") - 2 - InStr(ProcessLine, "Pos:"))))
+                    Current = CInt(Val(Mid(ProcessLine, InStr(ProcessLine, "(") + 1, InStr(ProcessLine, "%)") - 1 - InStr(ProcessLine, "("))))
                     Percent = 0
                     If _Edit_Trim_Duration <> -1 And _Edit_Trim_Start <> -1 Then ' (Có cả thời gian bắt đầu và thời lượng video)
                         ' The MEncoder position is scaled as a percent of the whole input, so the

@@ -208,8 +208,8 @@ Partial Public Class ConverterControl
                 My.Computer.FileSystem.DeleteFile(fileContent_ffmpeg)
             End If
 
-            ' Runs whether or not the merge produced an output file.
-            If DeleteInputFile Then
+            ' Runs only when the merge produced an output file.
+            If DeleteInputFile AndAlso My.Computer.FileSystem.FileExists(Tmp_OutputFileName) Then
                 If My.Computer.FileSystem.FileExists(InputFile_1) Then My.Computer.FileSystem.DeleteFile(InputFile_1)
                 If My.Computer.FileSystem.FileExists(InputFile_2) Then My.Computer.FileSystem.DeleteFile(InputFile_2)
             End If

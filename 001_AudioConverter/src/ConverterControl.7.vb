@@ -292,12 +292,12 @@ Partial Public Class ConverterControl : Inherits EventArgs : Implements IDisposa
                 End If
 
             ElseIf _Output_Format = "WAV" Then 'MW5 or FFMpeg
-                AudioChannels = String.Concat(" -ac ", AudioChannels)
+                AudioChannels = If(Val(AudioChannels) > 0, String.Concat(" -ac ", AudioChannels), "")
 
             ElseIf _Output_Format = "M4A Encoder" Then 'FFMpeg
-                AudioChannels = String.Concat(" -ac ", AudioChannels)
+                AudioChannels = If(Val(AudioChannels) > 0, String.Concat(" -ac ", AudioChannels), "")
             ElseIf _Output_Format = "MKV" Then
-                AudioChannels = String.Concat(" -ac ", AudioChannels)
+                AudioChannels = If(Val(AudioChannels) > 0, String.Concat(" -ac ", AudioChannels), "")
 
             Else 'MW5 or FFMpeg
                 ' With no channel setting, these formats fall back to the input channel count.

@@ -83,6 +83,7 @@ Partial Public Class FileListControl
             End Using
 
             Dim cur_Pos As New Point With {.X = 10, .Y = 10}
+            If PicBox.Image IsNot Nothing Then PicBox.Image.Dispose()
             PicBox.Image = percent_image
         Catch ex As Exception
             LogsForm_Add(ex.Message & "-ProgressFunc", LogsSection.ErrorMsg)

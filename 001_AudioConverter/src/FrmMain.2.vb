@@ -25,7 +25,7 @@ Partial Public Class FrmMain
                     Dim Path As String = ""
 
                     'Añadir archivo
-                    If File.GetAttributes(Files(0)) <> FileAttributes.Directory Then
+                    If (File.GetAttributes(Files(0)) And FileAttributes.Directory) <> FileAttributes.Directory Then
                         MediaTools.AddFile(e.Data.GetData(DataFormats.FileDrop), False)
                         Exit Sub
                     End If

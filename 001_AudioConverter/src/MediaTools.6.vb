@@ -121,7 +121,7 @@ Partial Module MediaTools
             Return
         End If
         For Each filePath As String In FilePathList
-            If File.GetAttributes(filePath) <> FileAttributes.Directory Then
+            If (File.GetAttributes(filePath) And FileAttributes.Directory) <> FileAttributes.Directory Then
                 Try
                     Dim formatName As String = ""
                     Dictionary_Input_Format.TryGetValue(LCase(Replace(Path.GetExtension(filePath), "", "", 1, -1, CompareMethod.Text)), formatName)

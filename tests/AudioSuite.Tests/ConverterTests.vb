@@ -159,6 +159,11 @@ Public Class ConverterTests
             Dim Merged As String = Path.Combine(MainModule.TempFolder, "merged.mp3")
             Assert.Equal("", Converter.MergeMedia(First, Converter(1, "OUTPUT_FILE"), Merged, True))
             Assert.InRange(Val(Probe(Merged).Split("/"c)(3)), 21.9, 22.2)
+            ' a merge that gives no file keeps its inputs
+            Dim Bad As String = Path.Combine(Out, "bad.mp3")
+            File.WriteAllText(Bad, "not audio")
+            Assert.NotEqual("", Converter.MergeMedia(Bad, Bad, Path.Combine(Out, "none.mp3"), True))
+            Assert.True(File.Exists(Bad))
         Finally
             MainModule.MergeOutputFiles = False
             MainModule.FileList.RemoveAll()
@@ -195,6 +200,14 @@ Public Class ConverterTests
             Assert.Equal("top.mp3", MainModule.FileList.GetTitle(0))
             Assert.StartsWith("12.0", MediaTools.GetMediaInfo(MainModule.FileList.GetFileData(0), MediaTools.MediaInfoType.LENGTH))
             Assert.Equal(MediaTools.m_MediaType.MediaType_AUDIO, MediaTools.GetMediaType(MainModule.FileList.GetFileData(1)))
+            ' a hidden folder is scanned as well
+            MainModule.FileList.RemoveAll()
+            Dim Hidden As String = NewFolder(".hidden")
+            File.Copy(Mp3, Path.Combine(Hidden, "top.mp3"))
+            Dim Refused = Answer("MessageBoxForm", Sub(Box) Box.Close())
+            GetType(FrmMain).GetMethod("FrmMain_DragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {Main, New DragEventArgs(New DataObject(DataFormats.FileDrop, {Hidden}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+            Refused.Stop()
+            Assert.Equal("top.mp3", MainModule.FileList.GetTitle(0))
         Finally
             Main.Close()
             MainModule.FileList = Kept
@@ -211,6 +224,10 @@ Public Class ConverterTests
         Assert.EndsWith(" """ & Path.Combine(Folder, "tone.wav") & """", Command)
         Converter.Edit_Audio_Volume = 0
         Assert.DoesNotContain("-af", Converter.GetProcessParameter().Replace(" -af volume=1 ", " "))
+        ' a WAV preset with no channel count keeps the input's channels
+        Converter = Prepare(Wav, "wav_3", Folder)
+        Converter.Output_AudioChannels = ""
+        Assert.DoesNotContain(" -ac ", Converter.GetProcessParameter())
     End Sub
 
     <Fact>

@@ -142,7 +142,14 @@ Public Class ExtractorTests
     Public Sub ExtractsADiscTitlesAudioInTwoPasses()
         Dim Out As String = Path.Combine(Folder, "dvd_out")
         Dim Converter As ConverterControl = Prepare(New ConverterControl().GetMediaInfo_RAW(InputTypeName.IsDVD, Iso, "2"), Out)
+        Dim Seen As New HashSet(Of Integer)
+        AddHandler Converter.Converter_Progress, Sub(s, e)
+                                                     SyncLock Seen : Seen.Add(CType(e, ComponentModel.ProgressChangedEventArgs).ProgressPercentage) : End SyncLock
+                                                 End Sub
         Run(Converter)
+        ' MEncoder's progress follows its "(N%)"
+        Seen.ExceptWith({-1, 0})
+        Assert.True(Seen.Count > 2)
         Dim FirstPass As String = Converter.Output_FileName
         Assert.Matches("^mpeg2video,?/ac3/2\.", Probe(FirstPass))
         ' StartConversion's second pass: the trim is reset and the output named again.
