@@ -186,7 +186,7 @@ Public Class FrmNewFormatSetting
             If sender.name = "ComboBox_AudioCodec" Then
                 ' Available sampling frequency, channels and bit sizes
                 FillComboData(ComboBox_Samplerate, GetFormatInfo(Formatxml, "CODEC_SAMPLERATES_" & ComboBox_AudioCodec.Text), 0, "", ComboBox_Samplerate.Text)
-                FillComboData(ComboBox_Channels, GetFormatInfo(Formatxml, "CODEC_CHANNELS_" & ComboBox_AudioCodec.Text), 0, "", ChannelsName_tmp)
+                FillComboData(ComboBox_Channels, GetFormatInfo(Formatxml, "CODEC_CHANNELS_" & ComboBox_AudioCodec.Text), 0, "", Channels_tmp)
                 FillComboData(ComboBox_AudioBitSize, GetFormatInfo(Formatxml, "CODEC_BITSIZES_" & ComboBox_AudioCodec.Text), 0, "", ComboBox_AudioBitSize.Text)
                 Exit Sub
             End If

@@ -87,6 +87,11 @@ Public Class PresetTests
         Assert.Equal(Channels, Items(NewPreset.ComboBox_Channels))
         Assert.Equal("16", Items(NewPreset.ComboBox_AudioBitSize))
         Assert.Equal(Bitrates, Items(NewPreset.ComboBox_Audiobitrate))
+        ' another format's codec keeps the chosen channels
+        NewPreset.ComboBox_Channels.SelectedIndex = 1
+        NewPreset.ComboBox_Format.Items.Add("FLAC")
+        NewPreset.ComboBox_Format.SelectedIndex = 1
+        Assert.Equal("Stereo", NewPreset.ComboBox_Channels.Text)
         NewPreset.Close()
     End Sub
 
