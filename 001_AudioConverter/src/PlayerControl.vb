@@ -186,7 +186,9 @@ Public Class PlayerControl
             Dim idR As MediaTools.m_MediaType, Path As String, PathX As String
 
             ' Input and output are redirected because commands go to MPlayer's stdin and position
-            ' lines come from its stdout. Redirection requires UseShellExecute to be False.
+            ' lines come from its stdout. Redirection requires UseShellExecute to be False. A
+            ' player still running from an earlier Load is stopped and released first.
+            If ps IsNot Nothing Then StopPlayer() : ps.Dispose()
             ps = New Process
             ps.StartInfo.ErrorDialog = False
             ps.StartInfo.UseShellExecute = False
@@ -369,7 +371,7 @@ Public Class PlayerControl
             End If
 
             If StartTime <> "" Then
-                If Val(StartTime) > Val(DurationTime) Then
+                If DurationTime <> "" AndAlso Val(StartTime) > Val(DurationTime) Then
                     StartTime = "0"
                 End If
                 PreCmd = PreCmd & " -ss " & StartTime
@@ -406,7 +408,7 @@ Public Class PlayerControl
                 Case MediaTools.m_MediaType.MediaType_DVD
                     CmdArguments = """dvdnav://" & Replace(MediaTools.GetMediaInfo(MediaInfo_Data, MediaTools.MediaInfoType.SOURCE_MEDIA_PATH), "\", "/", 1, -1, CompareMethod.Text) & """ " & MediaFile & " " & PRM & AudioDriver & AudioPreDriverParameters & CanvasWnd & PreCmd & PreAudioFilter
                 Case MediaTools.m_MediaType.MediaType_BD
-                    CmdArguments = """bd://" & Replace(MediaTools.GetMediaInfo(MediaInfo_Data, MediaTools.MediaInfoType.SOURCE_MEDIA_PATH), "/", "\", 1, -1, CompareMethod.Text) & """ -msgmodule -vf-add yadif=0 -msglevel identify=4 " & MediaFile & """ -idx -sub-fuzziness 2 " & PRM & AudioDriver & CanvasWnd & PreCmd & PreAudioFilter
+                    CmdArguments = """bd://" & Replace(MediaTools.GetMediaInfo(MediaInfo_Data, MediaTools.MediaInfoType.SOURCE_MEDIA_PATH), "/", "\", 1, -1, CompareMethod.Text) & """ -msgmodule -vf-add yadif=0 -msglevel identify=4 " & MediaFile & " -idx -sub-fuzziness 2 " & PRM & AudioDriver & CanvasWnd & PreCmd & PreAudioFilter
             End Select
 
             LogsForm_Add("mplayer " & CmdArguments, LogsSection.ConversionLog)
@@ -628,7 +630,7 @@ Public Class PlayerControl
             Return _Volume
         End Get
         Set(ByVal value As Integer)
-            SendCommand("volume " & _Volume.ToString)
+            SendCommand("volume " & value.ToString & " 1")
             _Volume = value
         End Set
     End Property

@@ -73,6 +73,22 @@ Public Class EditTests
             Assert.Equal(Apply, MainModule.FileList.IsEdited(1))
         Next
         Assert.Equal("-1 -1 -auto 0 Stereo", Edits(0))
+        ' The preview takes the volume slider's level, and Reset goes on from where it played.
+        Dim Preview As FrmEdit = Open(0)
+        Preview.Button_TabAudio.PerformClick()
+        Preview.TrackBar_Volume.Value = 30
+        GetType(FrmEdit).GetMethod("TrackBar_Volume_Scroll", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Preview, {Preview.TrackBar_Volume, New ScrollEventArgs(ScrollEventType.ThumbPosition, 30)})
+        Player(Preview).Pause()
+        Wait(300)
+        Player(Preview).SendCommand("pausing_keep_force get_property volume")
+        Wait(300)
+        Assert.StartsWith("ANS_volume=30", Player(Preview).GetProcessOutputLine())
+        Player(Preview).Pause()
+        Wait(2500)
+        Preview.Button_AudioReset.PerformClick()
+        Wait(800)
+        Assert.InRange(Player(Preview).GetCurrentPos(), 2, 6)
+        Preview.Button_Cancel.PerformClick()
     End Sub
 
     ' The saved edits come back when the row is opened again, each channel mode with its own button.
