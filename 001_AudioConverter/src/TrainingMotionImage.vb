@@ -63,11 +63,11 @@ Public Class TrainingMotionImage
 
             '// Then create the animation internal timer
             TimerAnimation = New Windows.Forms.Timer
+            AddHandler TimerAnimation.Tick, AddressOf TimerAnimation_Tick
             ' Forms.Timer needs an Interval above zero, and CInt overflows on delays beyond
             ' Integer range. The first tick waits StartDelay; Show then switches the interval to
             ' Animation_Delay.
             TimerAnimation.Interval = CInt(StartDelay)
-            AddHandler TimerAnimation.Tick, AddressOf TimerAnimation_Tick
 
         Catch ex As Exception
             MainModule.LogsForm_Add(ex.Message & " - New TrainingMotionImage", MainModule.LogsSection.ErrorMsg)

@@ -48,11 +48,11 @@ Public Class TrainingMotionImage
             MoveDirection = MovementDirection
             Animation_Delay = AnimationDelay
             TimerAnimation = New Timer
+            AddHandler TimerAnimation.Tick, AddressOf TimerAnimation_Tick
             ' Only the first tick waits StartDelay; Show switches to AnimationDelay, e.g. 100 then
             ' every 10 ms.
             TimerAnimation.Interval = StartDelay
 
-            AddHandler TimerAnimation.Tick, AddressOf TimerAnimation_Tick
 
 
         Catch ex As Exception
