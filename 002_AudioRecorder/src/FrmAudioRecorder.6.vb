@@ -12,8 +12,8 @@ Partial Public Class FrmAudioRecorder
             With Me.AudioRecorder
 
                 .SetInputDeviceFormat = AudioSoundRecorder.enumEncodingFormats.ENCODING_FORMAT_WAV
-                .SetInputDeviceFrequency = AudioSoundRecorder.enumEncodingFormats.ENCODING_FORMAT_WAV
-                .SetInputDeviceBits = AudioSoundRecorder.enumEncodingFormats.ENCODING_FORMAT_WAV
+                .SetInputDeviceFrequency = 44100
+                .SetInputDeviceBits = 16
 
                 Call .Setup()
 
