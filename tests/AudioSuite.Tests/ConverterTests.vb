@@ -194,8 +194,9 @@ Public Class ConverterTests
         AudioConverter.My.MyProject.Forms.FrmMain = Nothing
         Dim Main As FrmMain = AudioConverter.My.MyProject.Forms.FrmMain
         Main.Show()
+        Dim Drop = Sub(Item As String) GetType(FrmMain).GetMethod("FrmMain_DragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {Main, New DragEventArgs(New DataObject(DataFormats.FileDrop, {Item}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
         Try
-            GetType(FrmMain).GetMethod("FrmMain_DragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {Main, New DragEventArgs(New DataObject(DataFormats.FileDrop, {Dropped}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+            Drop(Dropped)
             Assert.Equal(2, MainModule.FileList.Count())
             Assert.Equal("top.mp3", MainModule.FileList.GetTitle(0))
             Assert.StartsWith("12.0", MediaTools.GetMediaInfo(MainModule.FileList.GetFileData(0), MediaTools.MediaInfoType.LENGTH))
@@ -205,7 +206,7 @@ Public Class ConverterTests
             Dim Hidden As String = NewFolder(".hidden")
             File.Copy(Mp3, Path.Combine(Hidden, "top.mp3"))
             Dim Refused = Answer("MessageBoxForm", Sub(Box) Box.Close())
-            GetType(FrmMain).GetMethod("FrmMain_DragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {Main, New DragEventArgs(New DataObject(DataFormats.FileDrop, {Hidden}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+            Drop(Hidden)
             Refused.Stop()
             Assert.Equal("top.mp3", MainModule.FileList.GetTitle(0))
         Finally
